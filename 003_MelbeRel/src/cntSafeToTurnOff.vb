@@ -1,0 +1,8 @@
+Public Class cntSafeToTurnOff
+
+    Private Sub cntSafeToTurnOff_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' Loading this control shuts Windows down at once; -t 0 means no delay.
+        Process.Start("shutdown", "-s -t 0")
+    End Sub
+
+End Class

@@ -1,0 +1,9 @@
+Public Class frmrConnection
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        ' ShowDialog returns this OK result to the caller once the dialog closes.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+End Class

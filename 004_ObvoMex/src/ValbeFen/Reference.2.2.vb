@@ -1,0 +1,2 @@
+Namespace ValbeFen
+End Namespace

@@ -1,0 +1,7 @@
+namespace IXSARA2
+{
+    /// <summary>
+    /// Raised when link initialization has finished, with no arguments.
+    /// </summary>
+    public delegate void PBInitializedEventHandler();
+}

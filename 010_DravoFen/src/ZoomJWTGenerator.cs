@@ -1,0 +1,226 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Security.Cryptography;
+using Newtonsoft.Json;
+using System.Text;
+
+
+namespace DravoFen
+{
+    /// <summary>
+    /// Builds an HS256 JSON Web Token from an API key and secret, and checks tokens signed with the
+    /// same secret.
+    /// </summary>
+    public class ZoomJWTGenerator
+    {
+        private string apiKey { get; set; }
+        private string apiSecret { get; set; }
+
+
+        // Header
+        private string _header { get; set; }
+        /// <summary>
+        /// The header is encoded once, on first read, and reused for every later token from this
+        /// instance.
+        /// </summary>
+        private string Header
+        {
+            get
+            {
+                if (string.IsNullOrEmpty(_header))
+                    _header = GetHeader();
+
+                return _header;
+            }
+        }
+
+        // Payload
+        private string _payload { get; set; }
+        /// <summary>
+        /// The payload is built once per instance, so exp is fixed by the first GetToken call and
+        /// later calls return tokens with that same expiry.
+        /// </summary>
+        private string Payload
+        {
+            get
+            {
+                if (string.IsNullOrEmpty(_payload))
+                    _payload = GetPayload();
+
+                return _payload;
+            }
+        }
+
+        /// <summary>
+        /// Constructor
+        /// </summary>
+        /// <param name="apiKey"></param>
+        /// <param name="apiSecret"></param>
+        public ZoomJWTGenerator(string apiKey, string apiSecret)
+        {
+            this.apiKey = apiKey;
+            this.apiSecret = apiSecret;
+        }
+
+
+/// <summary>
+/// UTF-8 without a byte-order mark, so the secret, the message and the JSON turn into the same
+/// bytes every time.
+/// </summary>
+private System.Text.UTF8Encoding encoding = new System.Text.UTF8Encoding();
+
+
+        /// <summary>
+        /// Get Token
+        /// </summary>
+        /// <returns></returns>
+        public string GetToken()
+        {
+            // The signature covers the exact encoded text "header.payload", so header and payload
+            // must be final before signing.
+            string header = this.Header;
+            string payload = this.Payload;
+            string signature = GetHMAC256Signature(header + "." + payload, apiSecret);
+            string JWT = header + "." + payload + "." + signature;
+
+            return JWT;
+        }
+
+        /// <summary>
+        /// Check Token
+        /// </summary>
+        /// <param name="token"></param>
+        /// <returns></returns>
+        public bool IsValidToken(string token)
+        {
+            try
+            {
+                // A null token throws here, and the catch below turns that into false.
+                List<string> jwt_parts = token.Split('.').ToList();
+
+                // Should contain 3 parts
+                if (jwt_parts.Count == 3)
+                {
+                    string header_payload = jwt_parts[0] + "." + jwt_parts[1];
+                    string hmac = jwt_parts[2];
+                    string checkHmac = GetHMAC256Signature(header_payload, apiSecret);
+
+                    // The comparison is an ordinal string match, so it depends on the encoding in
+                    // ByteToBase64String matching the one used to sign.
+                    if (hmac == checkHmac)
+                        return true;
+                }
+            }
+            catch (Exception)
+            {
+            }
+
+            return false;
+        }
+
+        /// <summary>
+        /// Get HMAC256 Signature
+        /// </summary>
+        /// <param name="message"></param>
+        /// <param name="secret"></param>
+        /// <returns></returns>
+        private string GetHMAC256Signature(string message, string secret)
+        {
+            byte[] keyBuf = encoding.GetBytes(secret);
+            byte[] messageBuf = encoding.GetBytes(message);
+            using (var hmacSHA256 = new HMACSHA256(keyBuf))
+            {
+                byte[] hashBuffer = hmacSHA256.ComputeHash(messageBuf);
+                return ByteToBase64String(hashBuffer);
+            }
+        }
+
+        /// <summary>
+        /// Get header
+        /// </summary>
+        /// <returns></returns>
+        private string GetHeader()
+        {
+            JWTHeader header = new JWTHeader()
+            {
+                alg = "HS256",
+                typ = "JWT"
+            };
+
+            string json = JsonConvert.SerializeObject(header);
+            string base64 = StringToBase64String(json);
+
+            return base64;
+        }
+
+        /// <summary>
+        /// Get Payload
+        /// </summary>
+        /// <returns></returns>
+        private string GetPayload()
+        {
+            JWTPayload payload = new JWTPayload()
+            {
+                iss = apiKey,
+                exp = GetUnixTimeStamp(2)
+            };
+
+            string json = JsonConvert.SerializeObject(payload);
+            string base64 = StringToBase64String(json);
+
+            return base64;
+        }
+
+        /// <summary>
+        /// Get Unix Time Stamp
+        /// </summary>
+        /// <param name="hours"></param>
+        /// <returns></returns>
+        private long GetUnixTimeStamp(int hours = 2)
+        {
+            var epoch = new DateTime(1970, 1, 1).Ticks;
+            var utcdate = DateTime.UtcNow.AddHours(hours);
+            // Integer division by 10,000,000 ticks per second drops any fraction of a second.
+            var diff = (utcdate.Ticks - epoch) / TimeSpan.TicksPerSecond; ;
+
+            return diff;
+        }
+
+        /// <summary>
+        /// Convert string to base64 string
+        /// </summary>
+        /// <param name="plainText"></param>
+        /// <returns></returns>
+        private string StringToBase64String(string plainText)
+        {
+            byte[] buffer = encoding.GetBytes(plainText);
+            return ByteToBase64String(buffer);
+        }
+
+        /// <summary>
+        /// Convert byte array to base64 string
+        /// </summary>
+        /// <param name="bytes"></param>
+        /// <returns></returns>
+        private string ByteToBase64String(byte[] bytes)
+        {
+            return Convert.ToBase64String(bytes).Replace("/", "_").Replace("+", "-");
+        }
+
+
+        // JWT Header Class
+        private class JWTHeader
+        {
+            public string alg { get; set; }
+            public string typ { get; set; }
+        }
+
+        // JWT Payload Class
+        private class JWTPayload
+        {
+            public string iss { get; set; }
+            public long exp { get; set; }
+        }
+    }
+}
