@@ -1,4 +1,5 @@
 using System.Windows.Forms;
+using GALROBEX;
 
 /// <summary>
 /// Holds only native declarations. Every pointer passed in must stay pinned or unmanaged for the

@@ -434,6 +434,8 @@ namespace GALROBEX {
             if (this.hPort != null) {
                 Module.CloseHandle(this.hPort);
                 this.hPort = null;
+                // The reading thread ends within one read timeout; it must not outlive the buffers.
+                this.WorkThread?.Join();
                 this.raise_BPUnLoaded();
             }
         }
@@ -598,7 +600,10 @@ namespace GALROBEX {
         /// </summary>
         public enum BPType {
             TM_2655P = 1,
-            UA_767PC = 0
+            UA_767PC = 0,
+            // The names the Home Unit gives the same two cuffs (BP_MODE "A" and "B").
+            A_D_42 = UA_767PC,
+            BP506N = TM_2655P
         }
     }
 }

@@ -183,6 +183,8 @@ namespace GALROBEX {
             if (this.hPort != null) {
                 Module.CloseHandle(this.hPort);
                 this.hPort = null;
+                // The reading thread ends within one read timeout; it must not outlive the buffers.
+                this.WorkThread?.Join();
                 this.raise_GLUnLoaded();
             }
         }
@@ -201,6 +203,7 @@ namespace GALROBEX {
                 return;
             }
             thread = new Thread(new ThreadStart(this.CallBackOpen));
+            this.WorkThread = thread;
             thread.Start();
         }
 

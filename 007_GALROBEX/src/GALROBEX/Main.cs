@@ -35,7 +35,7 @@ namespace GALROBEX
         public uint WriteTotalTimeoutConstant;
     }
 
-    public unsafe class SPOComm
+    public unsafe partial class SPOComm
     {
         private const uint SETRTS = 3;
         private const uint CLRRTS = 4;

@@ -33,7 +33,10 @@ public partial class ScaleComm : IDisposable
 		AD_UC321PL_Mode_A = 1,
 		AD_UC321PL_Mode_B = 2,
 		AD_JL400_FairBanks_70_2453_4 = 3,
-		BabyWeighII = 4
+		BabyWeighII = 4,
+		// The names the Home Unit gives the same five scales (SCALE_MODE "A".."E", in this order).
+		RD_26 = THT_SC1, RD_54 = AD_UC321PL_Mode_A, Health_O_Meter = AD_UC321PL_Mode_B,
+		Cybex = AD_JL400_FairBanks_70_2453_4, Mobility = BabyWeighII
 	}
 
 	bool disposed;

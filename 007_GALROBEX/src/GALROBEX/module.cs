@@ -1,3 +1,4 @@
+using System;
 using System.Runtime.InteropServices;
 
 namespace GALROBEX
@@ -12,6 +13,8 @@ namespace GALROBEX
 		public uint DCBlength;
 		public uint BaudRate;
 		public uint Flags;
+		// BPComm and GLComm work on the same bits as a signed int under this name.
+		public int flags { get { return (int)Flags; } set { Flags = (uint)value; } }
 		public ushort wReserved;
 		public ushort XonLim;
 		public ushort XoffLim;
@@ -70,6 +73,26 @@ namespace GALROBEX
 
 		[DllImport("kernel32.dll", SetLastError = true)]
 		public static extern int CloseHandle(void* hObject);
+
+		// The buffers BPComm and GLComm hand to the Win32 calls: plain unmanaged memory, as SPOComm
+		// takes it (MSVCR100D exports no "new" or "delete").
+		public static void* @new(uint cb) { return (void*)Marshal.AllocHGlobal((int)cb); }
+
+		public static void delete(void* p) { Marshal.FreeHGlobal((IntPtr)p); }
+
+		/// <summary>
+		/// Opens serial port n ("\\.\COMn", the form that also reaches ports above 9) for
+		/// reading and writing, writing the name into the 15-byte buffer given. Returns null when
+		/// the port can't be opened.
+		/// </summary>
+		public static void* OpenCom(int port, sbyte* name)
+		{
+			byte[] text = System.Text.Encoding.ASCII.GetBytes("\\\\.\\COM" + port + "\0");
+			Marshal.Copy(text, 0, (IntPtr)name, text.Length);
+			// GENERIC_READ | GENERIC_WRITE, not shared, OPEN_EXISTING.
+			void* handle = global::Module.CreateFileA(name, 0xC0000000, 0, null, 3, 0, null);
+			return handle == (void*)-1 ? null : handle;
+		}
 
 		/// <summary>
 		/// Reads the error code the runtime saved right after the last call marked SetLastError. A

@@ -429,6 +429,12 @@ namespace IXSARA
         }
 
 
+        // Stops the box's handler on SerPort.
+        private void ShutDown()
+        {
+            Module.StopHandler(this.SerPort);
+        }
+
         public void StartNIBP()
         {
         }

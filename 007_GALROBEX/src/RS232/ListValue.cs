@@ -13,6 +13,14 @@ namespace RS232
 			mvar_Value=Value;
 			mvar_Text=Text;
 		}
+		/// <summary>
+		/// The Home Unit's message queues pass a third part (kept in Tag).
+		/// </summary>
+		public ListValue(string Text, string Value, string Tag) : this(Text, Value)
+		{
+			this.Tag=Tag;
+		}
+		public string Tag;
 		public string Text
 		{
 			get
