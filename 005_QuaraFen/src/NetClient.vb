@@ -250,6 +250,7 @@ Public Class NetClient
         Else
           Debug.WriteLine("Attach is connected", "NetClient " & _Id)
           FindInterfaceName()
+          NetManager.Instance.StartMonitoring()
           Dim e As New ConnectedEventArgs
           RaiseEvent Connected(Me, e)
         End If
@@ -781,8 +782,8 @@ Public Class NetClient
 
       _TempFileStream.Close()
       If _FilePath <> String.Empty Then
-        If _FilePath.Substring(_FilePath.Length - 1) <> "\" Then
-          _FilePath = _FilePath & "\"
+        If _FilePath.Substring(_FilePath.Length - 1) <> IO.Path.DirectorySeparatorChar Then
+          _FilePath = _FilePath & IO.Path.DirectorySeparatorChar
         End If
 
         Dim dataDoc As New Xml.XmlDocument

@@ -1,0 +1,87 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+Public Class NetClientTests
+    Implements IDisposable
+
+    Private ReadOnly _client As New NetClient, _server As New NetClient
+
+    ' Connect takes the port As Short: the test listens on a free loopback port below 32768 and
+    ' the accepted socket joins a NetClient as a server connection does.
+    Public Sub New()
+        Dim port As Integer = 20000, listener As TcpListener
+        Do
+            listener = New TcpListener(IPAddress.Loopback, port)
+            Try
+                listener.Start()
+                Exit Do
+            Catch ex As SocketException
+                port += 1
+            End Try
+        Loop
+        _client.Connect("127.0.0.1", CShort(port))
+        _server.AttachAndMonitor(New TCPClientEX With {.Client = listener.AcceptSocket()})
+        listener.Stop()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _client.Dispose()
+        _server.Dispose()
+    End Sub
+
+    Private Shared Function Receive(from As NetClient, [to] As NetClient, name As String, params As String, data As Byte()) As NetClient.ReceivedCommandEventArgs
+        Dim got As NetClient.ReceivedCommandEventArgs = Nothing, done As New ManualResetEventSlim
+        Dim h As NetClient.ReceivedCommandEventHandler = Sub(s, e)
+                                                             got = e
+                                                             done.Set()
+                                                         End Sub
+        AddHandler [to].ReceivedCommand, h
+        Assert.True(from.SendCommand(name, params, data))
+        Assert.True(done.Wait(5000))
+        RemoveHandler [to].ReceivedCommand, h
+        Return got
+    End Function
+
+    <Fact>
+    Public Sub CommandsWithParamsAndDataGoBothWays()
+        Assert.True(_client.IsConnected)
+        Dim big(100000) As Byte
+        big(100000) = 7
+        Dim got = Receive(_client, _server, "login", "<LG>a&amp;b</LG>", big)
+        Assert.Equal("LOGIN", got.CommandName)
+        Assert.Equal("<LG>a&amp;b</LG>", got.Parameters)
+        Assert.Equal(big, got.Data)
+        got = Receive(_server, _client, "LOGGED", "<SITE>1</SITE>", New Byte() {1, 2})
+        Assert.Equal("<SITE>1</SITE>", got.Parameters)
+        Assert.Equal(New Byte() {1, 2}, got.Data)
+    End Sub
+
+    <Fact>
+    Public Sub AFileFrameIsSavedIntoFilePath()
+        Dim src As String = Path.GetTempFileName(), dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(src, "ECG data")
+        File.SetLastWriteTime(src, New DateTime(2020, 5, 6, 7, 8, 9))
+        _server.FilePath = dir
+        Dim saved As String = Nothing, done As New ManualResetEventSlim
+        AddHandler _server.ReceivedFile, Sub(s, e)
+                                             saved = e.Name
+                                             done.Set()
+                                         End Sub
+        Assert.True(_client.SendFile(src))
+        Assert.True(done.Wait(5000))
+        Assert.Equal("ECG data", File.ReadAllText(Path.Combine(dir, Path.GetFileName(src))))
+        Assert.Equal(New DateTime(2020, 5, 6, 7, 8, 9), File.GetLastWriteTime(saved))
+    End Sub
+
+    <Fact>
+    Public Sub TheBandwidthTestFinishesOnBothSides()
+        Dim finished As New CountdownEvent(2)
+        AddHandler _client.FinishedBandwidthTest, Sub(s, e) finished.Signal()
+        AddHandler _server.FinishedBandwidthTest, Sub(s, e) finished.Signal()
+        _client.BeginBandwidthTest()
+        Assert.True(finished.Wait(10000))
+        Assert.True(_client.InterfaceStatistics.MeasuredReceiveBytesPerSecond > 0)
+    End Sub
+End Class
