@@ -31,6 +31,8 @@ namespace IXSARA2
         /// SO2 Modul t ausgesteckt
         /// </summary>
         NoModule = 9,
+        // The names the Home Unit uses for the same states.
+        ReadingGood = Data, OK = Data, ErrorNoSignal = SensorOff, ErrorReadingError = Unknown
     }
 
 }

@@ -48,6 +48,11 @@ namespace IXSARA2
         /// <summary>
         /// Valid NIBP  Data
         /// </summary>
-        Data = 0
+        Data = 0,
+        // The names the Home Unit uses: an existing state where it is the same one, else its own.
+        ReadingGood = Data, ReadingError = ModuleError, ReadyToRead = NoMeasureYetCompleted,
+        ErrorPRG_ReadingNotComplete = MeasureAborted, MovementArtifactDetected = SignalDisturbed,
+        Initializing = 10, ReadInProgress, InflationInProgress, DeflationInProgress, PulseNotDetected,
+        ErrorBPNotEstablished, NIBPCanceled
     }
 }

@@ -10,7 +10,9 @@ namespace IXSARA2
         Initializing,
         Running,
         Disconnected,
-        Stopping
+        Stopping,
+        // Before StartPB and after PBStopped: the same idle state as Stopped.
+        NotInitialized = Stopped
     }
 
 

@@ -34,6 +34,8 @@ namespace IXSARA2
         /// <summary>
         /// SO2 Modul ausgesteckt
         /// </summary>
-        NoModule = 9
+        NoModule = 9,
+        // The names the Home Unit uses for the same states.
+        ReadingGood = Data, OK = Data, NoSignal = SensorOff, ErrorOxiSpotError = Unknown
     }
 }

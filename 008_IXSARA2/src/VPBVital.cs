@@ -4,6 +4,7 @@ using System.IO;
 using System.Threading;
 using System.Runtime.InteropServices;
 using IXSARA2;
+using IXSARA;
 
 namespace IXSARA2
 {
