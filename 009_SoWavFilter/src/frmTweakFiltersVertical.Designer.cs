@@ -82,10 +82,10 @@ namespace SoWavFilter
             this.soRangeBar1.InnerColor = System.Drawing.SystemColors.ControlDark;
             this.soRangeBar1.Location = new System.Drawing.Point(6, 19);
             this.soRangeBar1.Name = "soRangeBar1";
-            this.soRangeBar1.Orientation = SORangeBar.SORangeBar.RangeBarOrientation.horizontal;
+            this.soRangeBar1.Orientation = SORangeBar.SORangeBar.RangeBarOrientation.Horizontal;
             this.soRangeBar1.RangeMaximum = 500;
             this.soRangeBar1.RangeMinimum = 30;
-            this.soRangeBar1.ScaleOrientation = SORangeBar.SORangeBar.TopBottomOrientation.bottom;
+            this.soRangeBar1.ScaleOrientation = SORangeBar.SORangeBar.TopBottomOrientation.Bottom;
             this.soRangeBar1.ShowHighMark = true;
             this.soRangeBar1.ShowLowMark = true;
             this.soRangeBar1.Size = new System.Drawing.Size(441, 53);
