@@ -47,7 +47,7 @@ Partial Public Class frmMain
 
         ' The licence folder is the shared application-data folder plus two subfolders, with a
         ' trailing backslash appended.
-        Dim licPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), Path.Combine("Second Opinion", "Home Unit")) & "\"
+        Dim licPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), Path.Combine("Northwind Health", "Home Unit")) & "\"
         If LFFile.EstablishMelbeRelLink(licPath, "MelbeRel.lfs") Then
 
             LFFile.SetDemo()
@@ -180,10 +180,10 @@ Partial Public Class frmMain
             System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
 
             Dim lic = checkLicense()
-            ' Close does not leave this method, so the lines below still run after a failed
-            ' licence check.
+            ' Close does not leave this method, so a failed licence check leaves it here.
             If lic = False Then
                 Me.Close()
+                Exit Sub
             End If
 
             Dim config As SoConfigFile.ConfigFile = SoConfigFile.ConfigFile.Instance()

@@ -166,6 +166,7 @@ Partial Class frmStyle
         '
         'lstLanguage
         '
+        Me.lstLanguage.DisplayMember = "Text"
         Me.lstLanguage.FormattingEnabled = True
         Me.lstLanguage.Location = New System.Drawing.Point(74, 141)
         Me.lstLanguage.Name = "lstLanguage"
