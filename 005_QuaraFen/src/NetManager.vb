@@ -222,18 +222,21 @@ Public Class NetManager
                         If elapsedMs > 0 And previousStats IsNot Nothing Then
                             ' If the interface counters restart, the delta is negative. The rate
                             ' is then negative and the peak is left unchanged.
-                            Dim deltaBytes As Long = currentStats.BytesSent - previousStats.BytesSent
+                            Dim deltaBytes As Long = currentStats.BytesSent - interfaceStats.BytesSent
                             interfaceStats.SendBytesPerSecond = deltaBytes / elapsedMs * 1000
                             ' Peaks only rise and are never reset here.
                             If interfaceStats.SendBytesPerSecond > interfaceStats.PeakSendBytesPerSecond Then
                                 interfaceStats.PeakSendBytesPerSecond = interfaceStats.SendBytesPerSecond
                             End If
-                            deltaBytes = currentStats.BytesReceived - previousStats.BytesReceived
+                            deltaBytes = currentStats.BytesReceived - interfaceStats.BytesReceived
                             interfaceStats.ReceiveBytesPerSecond = deltaBytes / elapsedMs * 1000
                             If interfaceStats.ReceiveBytesPerSecond > interfaceStats.PeakReceiveBytesPerSecond Then
                                 interfaceStats.PeakReceiveBytesPerSecond = interfaceStats.ReceiveBytesPerSecond
                             End If
                         End If
+                        ' Under Mono a statistics object reads the live counters: the counts are kept as numbers.
+                        interfaceStats.BytesSent = currentStats.BytesSent
+                        interfaceStats.BytesReceived = currentStats.BytesReceived
                         ' LastStatistics keeps the sample taken before the current one.
                         interfaceStats.LastStatistics = interfaceStats.Statistics
                         interfaceStats.Statistics = currentStats
@@ -260,6 +263,7 @@ Partial Public Class NetManager
         Public PeakReceiveBytesPerSecond As Double
         Public MeasuredSendBytesPerSecond As Double
         Public MeasuredReceiveBytesPerSecond As Double
+        Public BytesSent, BytesReceived As Long
     End Class
 
     Public Class NetStatistics

@@ -84,4 +84,16 @@ Public Class NetClientTests
         Assert.True(finished.Wait(10000))
         Assert.True(_client.InterfaceStatistics.MeasuredReceiveBytesPerSecond > 0)
     End Sub
+
+    <Fact>
+    Public Sub TheMonitorWindowShowsTheSampledRates()
+        Receive(_client, _server, "DATA", "", New Byte(1000000) {})
+        NetManager.Instance.OnStatisticsTimedEvent()
+        Dim lo As NetManager.InterfaceStatistics = NetManager.Instance.Statistics.Interfaces(_client.InterfaceName)
+        Assert.True(lo.PeakSendBytesPerSecond > 0)
+        NetManager.Instance.ShowMonitorWindow()
+        Dim text As String = System.Windows.Forms.Application.OpenForms.OfType(Of MonitorNetwork).Single().Controls(0).Text
+        NetManager.Instance.HideMonitorWindow()
+        Assert.Contains(lo.Name, text)
+    End Sub
 End Class
