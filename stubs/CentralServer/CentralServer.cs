@@ -129,6 +129,13 @@ class CentralServer
                             "</FLDID><FLDVID>" + p.GetAttribute("vid") + "</FLDVID><CREATED>" + p.GetAttribute("created") + "</CREATED></FLD>"));
                     Send("FLDLISTSTOP", "");
                     break;
+                case "PATIENT":
+                    // The Home Unit names the patient it serves: the site of that patient answers.
+                    XmlElement patient = data.SelectNodes("/central/site/patient").Cast<XmlElement>().FirstOrDefault(p => p.GetAttribute("id") == d.InnerText);
+                    if (patient == null) break;
+                    var ps = (XmlElement)patient.ParentNode;
+                    Send("CONNECTED", "<SITE><SITEID>" + ps.GetAttribute("id") + "</SITEID><SITENAME>" + SecurityEsc(ps.GetAttribute("name")) + "</SITENAME></SITE>");
+                    break;
                 case "PING":
                     Send("PING", d.InnerXml);
                     break;
