@@ -46,4 +46,4 @@ using System.Reflection;
 //     (3) 如果 KeyName 存在，但是指定是 KeyFile 为空字符串(""),
 //         则使用 KeyName 中的密钥对程序集进行签名。
 [assembly: AssemblyKeyFile("")]
-[assembly: AssemblyKeyName("VCProSDK")]
+[assembly: AssemblyKeyName("")]

@@ -239,9 +239,6 @@ public class IvcproRTPConfServerEvents_onRoomAddRemoveEvent {
 }
 #endregion IvcproRTPConfServerEvents_onRoomAddRemoveEvent
 
-public delegate void IvcproRTPConfServerEvents_onUserConnectEventHandler(object sender, IvcproRTPConfServerEvents_onUserConnectEvent e);
-public delegate void IvcproRTPConfServerEvents_onUserVerifyEventHandler(object sender, IvcproRTPConfServerEvents_onUserVerifyEvent e);
-public delegate void IvcproRTPConfServerEvents_onRoomAddRemoveEventHandler(object sender, IvcproRTPConfServerEvents_onRoomAddRemoveEvent e);
 
 #region AxHost Class AxvcproRTPConfServerX
 /// <summary>

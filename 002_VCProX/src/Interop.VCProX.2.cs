@@ -112,6 +112,7 @@ namespace VCProX
     [ComImport, ClassInterface((short) 0), ComSourceInterfaces("VCProX.IvcproBaseEvents\0\0"), Guid("28F18E01-DAB6-4CBE-A28D-805EEF71EF49"), TypeLibType((short) 0x26)]
     public class vcproAECXClass : IvcproAECX, vcproAECX, IvcproBaseEvents_Event, IvcproProvider, IvcproConsumer
     {
+        public virtual extern event IvcproBaseEvents_OnDataAvailableEventHandler OnDataAvailable;
         [DispId(0xc9), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object GetData();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xca)]
@@ -158,6 +159,23 @@ namespace VCProX
         public virtual extern void AddProvider([In, MarshalAs(UnmanagedType.Interface)] IvcproProvider Provider);
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void RemoveProvider([In, MarshalAs(UnmanagedType.Interface)] IvcproProvider Provider);
+        [DispId(206)] public virtual extern string DumpInput { get; set; }
+        [DispId(207)] public virtual extern string DumpOutput { get; set; }
+        [DispId(208)] public virtual extern bool IsFormatProvider { get; set; }
+        [DispId(209)] public virtual extern int DataSizeIn { get; }
+        [DispId(210)] public virtual extern int DataSizeOut { get; }
+        [DispId(211)] public virtual extern int OverNum { get; set; }
+        [DispId(212)] public virtual extern int PcmBitsPerSample { get; set; }
+        [DispId(213)] public virtual extern int PcmNumChannels { get; set; }
+        [DispId(214)] public virtual extern int PcmSamplesPerSec { get; set; }
+        [DispId(217)] public virtual extern bool SyncEvents { get; set; }
+        [DispId(218)] public virtual extern int DSRes { get; }
+        [DispId(219)] public virtual extern int AECStatus { get; }
+        [DispId(220)] public virtual extern int AECMode { get; }
+        [DispId(221)] public virtual extern string StatusStr { get; }
+        [DispId(203)] public virtual extern bool Active { get; set; }
+        [DispId(204)] public virtual extern bool AutoActivate { get; set; }
+        [DispId(205)] public virtual extern bool CalcVolume { get; set; }
     }
 
     /// <summary>
@@ -187,6 +205,10 @@ namespace VCProX
     [ComSourceInterfaces("VCProX.IvcproConferenceServerEvents\0\0"), ComImport, Guid("F5F20B13-717C-4536-822F-260CAE8385E6"), TypeLibType((short) 0x26), ClassInterface((short) 0)]
     public class vcproConferenceServerXClass : IvcproConferenceServerX, vcproConferenceServerX, IvcproConferenceServerEvents_Event
     {
+        public virtual extern event IvcproConferenceServerEvents_OnReceiveTextEventHandler OnReceiveText;
+        public virtual extern event IvcproConferenceServerEvents_OnClientConnectEventHandler OnClientConnect;
+        public virtual extern event IvcproConferenceServerEvents_OnClientDisconnectEventHandler OnClientDisconnect;
+        public virtual extern event IvcproConferenceServerEvents_OnAcceptClientEventHandler OnAcceptClient;
         [DispId(0xce), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void DisconnectClient([In] int ConnId);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xd0)]
@@ -203,11 +225,27 @@ namespace VCProX
         public virtual extern string GetRoomName([In] int RoomIndex);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xdf)]
         public virtual extern int GetRoomClientCount([In] int RoomIndex);
+        [DispId(203)] public virtual extern unaProtoType Proto { get; set; }
+        [DispId(204)] public virtual extern int ClientCount { get; }
+        [DispId(205)] public virtual extern bool SyncEvents { get; set; }
+        [DispId(207)] public virtual extern int MaxClients { get; }
+        [DispId(211)] public virtual extern int PcmBitsPerSample { get; set; }
+        [DispId(212)] public virtual extern int PcmNumChannels { get; set; }
+        [DispId(213)] public virtual extern int PcmSamplesPerSec { get; set; }
+        [DispId(214)] public virtual extern int FormatTag { get; set; }
+        [DispId(215)] public virtual extern int BytesReceived { get; }
+        [DispId(216)] public virtual extern int BytesSent { get; }
+        [DispId(217)] public virtual extern string BindTo { get; set; }
+        [DispId(218)] public virtual extern int RoomCount { get; }
+        [DispId(219)] public virtual extern bool RemoveEmptyRooms { get; set; }
+        [DispId(201)] public virtual extern bool Active { get; set; }
+        [DispId(202)] public virtual extern string Port { get; set; }
     }
 
     [ComSourceInterfaces("VCProX.IvcproBaseEvents\0\0"), TypeLibType((short) 0x26), Guid("EE356AF0-6920-4A6D-B11F-08A82EFBFD54"), ClassInterface((short) 0), ComImport]
     public class vcproEqualizerXClass : IvcproEqualizerX, vcproEqualizerX, IvcproBaseEvents_Event, IvcproConsumer, IvcproProvider
     {
+        public virtual extern event IvcproBaseEvents_OnDataAvailableEventHandler OnDataAvailable;
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0xd3)][return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object GetData();
         [DispId(0xd4), MethodImpl(MethodImplOptions.InternalCall)]
@@ -282,11 +320,22 @@ namespace VCProX
         public virtual extern void AddProvider([In, MarshalAs(UnmanagedType.Interface)] IvcproProvider Provider);
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void RemoveProvider([In, MarshalAs(UnmanagedType.Interface)] IvcproProvider Provider);
+        [DispId(205)] public virtual extern int BandWidth { get; set; }
+        [DispId(206)] public virtual extern int Steps { get; set; }
+        [DispId(207)] public virtual extern uint BandColorLow { get; set; }
+        [DispId(208)] public virtual extern uint BandColorMed { get; set; }
+        [DispId(209)] public virtual extern uint BandColorTop { get; set; }
+        [DispId(210)] public virtual extern uint Color { get; set; }
+        [DispId(201)] public virtual extern bool Active { get; set; }
+        [DispId(202)] public virtual extern int Interval { get; set; }
+        [DispId(203)] public virtual extern int Channel { get; set; }
+        [DispId(204)] public virtual extern int BandGap { get; set; }
     }
 
     [ComSourceInterfaces("VCProX.IvcproBaseEvents\0\0"), ComImport, Guid("278A4490-CB3F-4CC1-B0BB-19A80BD6AEF7"), ClassInterface((short) 0), TypeLibType((short) 0x26)]
     public class vcproIPReceiverXClass : IvcproIPReceiverX, vcproIPReceiverX, IvcproBaseEvents_Event, IvcproProvider
     {
+        public virtual extern event IvcproBaseEvents_OnDataAvailableEventHandler OnDataAvailable;
         [DispId(0x14d), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void addConsumer2([In, MarshalAs(UnmanagedType.BStr)] string Value);
         [DispId(0x14e), MethodImpl(MethodImplOptions.InternalCall)]
@@ -309,5 +358,12 @@ namespace VCProX
         public virtual extern void AddConsumer([In, MarshalAs(UnmanagedType.Interface)] IvcproConsumer Consumer);
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void RemoveConsumer([In, MarshalAs(UnmanagedType.Interface)] IvcproConsumer Consumer);
+        [DispId(207)] public virtual extern string SDP { get; set; }
+        [DispId(208)] public virtual extern string bind2port { get; set; }
+        [DispId(209)] public virtual extern string bind2ip { get; set; }
+        [DispId(203)] public virtual extern bool Active { get; set; }
+        [DispId(204)] public virtual extern string URI { get; set; }
+        [DispId(205)] public virtual extern bool IsFormatProvider { get; set; }
+        [DispId(206)] public virtual extern string Description { get; set; }
     }
 }

@@ -16,6 +16,7 @@ namespace VCProX
     [ComSourceInterfaces("VCProX.IvcproBaseEvents\0\0")]
     public class vcproRTPConfClientXClass : IvcproRTPConfClientX, vcproRTPConfClientX, IvcproBaseEvents_Event, IvcproProvider, IvcproConsumer
     {
+        public virtual extern event IvcproBaseEvents_OnDataAvailableEventHandler OnDataAvailable;
         
         /// <summary>
         /// DispIds must match the type library exactly. Late-bound callers dispatch by number, so
@@ -124,6 +125,13 @@ namespace VCProX
 
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void RemoveProvider([In()] [MarshalAs(UnmanagedType.Interface)] IvcproProvider Provider);
+        [DispId(209)] public virtual extern bool dsp_AGC { get; set; }
+        [DispId(210)] public virtual extern bool dsp_VAD { get; set; }
+        [DispId(211)] public virtual extern bool dsp_AEC { get; set; }
+        [DispId(212)] public virtual extern string URI { get; set; }
+        [DispId(213)] public virtual extern bool IsFormatProvider { get; set; }
+        [DispId(219)] public virtual extern bool Active { get; set; }
+        [DispId(207)] public virtual extern bool dsp_NS { get; set; }
     }
     
     /// <summary>
@@ -137,6 +145,9 @@ namespace VCProX
     [ComSourceInterfaces("VCProX.IvcproRTPConfServerEvents\0\0")]
     public class vcproRTPConfServerXClass : IvcproRTPConfServerX, vcproRTPConfServerX, IvcproRTPConfServerEvents_Event
     {
+        public virtual extern event IvcproRTPConfServerEvents_onUserConnectEventHandler onUserConnect;
+        public virtual extern event IvcproRTPConfServerEvents_onUserVerifyEventHandler onUserVerify;
+        public virtual extern event IvcproRTPConfServerEvents_onRoomAddRemoveEventHandler onRoomAddRemove;
         
         [DispId(224)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -174,6 +185,11 @@ namespace VCProX
         [DispId(232)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void roomSetUserIOFlags([In()] int roomID, [In()] int userID, [In()] bool isIn, [In()] bool ioEnable);
+        [DispId(203)] public virtual extern bool Active { get; set; }
+        [DispId(204)] public virtual extern string bind2ip { get; set; }
+        [DispId(205)] public virtual extern string Port { get; set; }
+        [DispId(206)] public virtual extern bool autoCreateRooms { get; set; }
+        [DispId(207)] public virtual extern bool autoRemoveRooms { get; set; }
     }
     
     /// <summary>
@@ -283,6 +299,7 @@ namespace VCProX
     [ComSourceInterfaces("VCProX.IvcproBaseEvents\0\0")]
     public class vcproWaveCodecDeviceXClass : IvcproWaveCodecDeviceX, vcproWaveCodecDeviceX, IvcproBaseEvents_Event, IvcproProvider, IvcproConsumer
     {
+        public virtual extern event IvcproBaseEvents_OnDataAvailableEventHandler OnDataAvailable;
         
         [DispId(201)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -364,6 +381,25 @@ namespace VCProX
 
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void RemoveProvider([In()] [MarshalAs(UnmanagedType.Interface)] IvcproProvider Provider);
+        [DispId(205)] public virtual extern bool CalcVolume { get; set; }
+        [DispId(208)] public virtual extern string DumpInput { get; set; }
+        [DispId(209)] public virtual extern string DumpOutput { get; set; }
+        [DispId(210)] public virtual extern int FormatTag { get; set; }
+        [DispId(211)] public virtual extern bool FormatTagImmunable { get; set; }
+        [DispId(212)] public virtual extern bool InputIsPcm { get; set; }
+        [DispId(213)] public virtual extern bool IsFormatProvider { get; set; }
+        [DispId(216)] public virtual extern int OverNum { get; set; }
+        [DispId(217)] public virtual extern int PcmBitsPerSample { get; set; }
+        [DispId(218)] public virtual extern int PcmNumChannels { get; set; }
+        [DispId(219)] public virtual extern int PcmSamplesPerSec { get; set; }
+        [DispId(220)] public virtual extern bool RealTime { get; set; }
+        [DispId(203)] public virtual extern bool Active { get; set; }
+        [DispId(207)] public virtual extern int DataSizeIn { get; }
+        [DispId(214)] public virtual extern int DataSizeOut { get; }
+        [DispId(221)] public virtual extern bool SyncEvents { get; set; }
+        [DispId(225)] public virtual extern unaSilenceDetectionMode SilenceDetectionMode { get; set; }
+        [DispId(226)] public virtual extern bool EnableDataProcessing { get; set; }
+        [DispId(204)] public virtual extern bool AutoActivate { get; set; }
     }
 
     /// <summary>
@@ -377,6 +413,7 @@ namespace VCProX
     [ComSourceInterfaces("VCProX.IvcproBaseEvents\0\0")]
     public class vcproWaveInDeviceXClass : IvcproWaveInDeviceX, vcproWaveInDeviceX, IvcproBaseEvents_Event, IvcproProvider
     {
+        public virtual extern event IvcproBaseEvents_OnDataAvailableEventHandler OnDataAvailable;
         
         [DispId(201)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -407,6 +444,7 @@ namespace VCProX
         [DispId(225)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern int GetMixerId([In()] int DeviceId, [In()] bool IsInput);
+        [DispId(226)] public virtual extern int DeviceId { get; set; }
         
         /// <summary>
         /// This DispId is out of numeric order, but dispatch goes by number, not by position, so it

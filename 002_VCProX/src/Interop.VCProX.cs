@@ -301,6 +301,13 @@ namespace VCProX
 		[DispId(335)]
 		[return: MarshalAs(UnmanagedType.BStr)]
 		string asConsumer();
+		[DispId(209)] bool dsp_AGC { get; set; }
+		[DispId(210)] bool dsp_VAD { get; set; }
+		[DispId(211)] bool dsp_AEC { get; set; }
+		[DispId(212)] string URI { get; set; }
+		[DispId(213)] bool IsFormatProvider { get; set; }
+		[DispId(219)] bool Active { get; set; }
+		[DispId(207)] bool dsp_NS { get; set; }
 	}
 
 	[ComImport]
@@ -370,6 +377,11 @@ namespace VCProX
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(232)]
 		void roomSetUserIOFlags([In] int roomID, [In] int userID, [In] bool isIn, [In] bool ioEnable);
+		[DispId(203)] bool Active { get; set; }
+		[DispId(204)] string bind2ip { get; set; }
+		[DispId(205)] string Port { get; set; }
+		[DispId(206)] bool autoCreateRooms { get; set; }
+		[DispId(207)] bool autoRemoveRooms { get; set; }
 	}
 
 	/// <summary>

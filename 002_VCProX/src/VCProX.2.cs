@@ -67,6 +67,27 @@ namespace VCProX
         [DispId(335)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string asConsumer();
+        [DispId(205)] bool AutoActivate { get; set; }
+        [DispId(206)] string DumpInput { get; set; }
+        [DispId(207)] string DumpOutput { get; set; }
+        [DispId(208)] bool IsFormatProvider { get; set; }
+        [DispId(201)] string Host { get; set; }
+        [DispId(211)] int DataSizeIn { get; }
+        [DispId(212)] int DataSizeOut { get; }
+        [DispId(213)] bool SyncEvents { get; set; }
+        [DispId(215)] int BytesReceived { get; }
+        [DispId(216)] int BytesSent { get; }
+        [DispId(217)] string BindTo { get; set; }
+        [DispId(218)] unaStreamingMode StreamingMode { get; set; }
+        [DispId(219)] unaStreamByteOrder StreamByteOrderInput { get; set; }
+        [DispId(220)] unaStreamByteOrder StreamByteOrderOutput { get; set; }
+        [DispId(221)] string RoomName { get; set; }
+        [DispId(222)] string RoomPassword { get; set; }
+        [DispId(223)] bool EnableDataProcessing { get; set; }
+        [DispId(224)] int PingInterval { get; set; }
+        [DispId(202)] string Port { get; set; }
+        [DispId(203)] unaProtoType Proto { get; set; }
+        [DispId(204)] bool Active { get; set; }
     }
 
     /// <summary>
@@ -175,6 +196,21 @@ namespace VCProX
         
         [DispId(223)]
         int GetRoomClientCount([In()] int RoomIndex);
+        [DispId(203)] unaProtoType Proto { get; set; }
+        [DispId(204)] int ClientCount { get; }
+        [DispId(205)] bool SyncEvents { get; set; }
+        [DispId(207)] int MaxClients { get; }
+        [DispId(211)] int PcmBitsPerSample { get; set; }
+        [DispId(212)] int PcmNumChannels { get; set; }
+        [DispId(213)] int PcmSamplesPerSec { get; set; }
+        [DispId(214)] int FormatTag { get; set; }
+        [DispId(215)] int BytesReceived { get; }
+        [DispId(216)] int BytesSent { get; }
+        [DispId(217)] string BindTo { get; set; }
+        [DispId(218)] int RoomCount { get; }
+        [DispId(219)] bool RemoveEmptyRooms { get; set; }
+        [DispId(201)] bool Active { get; set; }
+        [DispId(202)] string Port { get; set; }
     }
 
     [ComImport()]
@@ -204,6 +240,23 @@ namespace VCProX
         [DispId(335)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string asConsumer();
+        [DispId(206)] string DumpInput { get; set; }
+        [DispId(207)] string DumpOutput { get; set; }
+        [DispId(208)] bool IsFormatProvider { get; set; }
+        [DispId(209)] int DataSizeIn { get; }
+        [DispId(210)] int DataSizeOut { get; }
+        [DispId(211)] int OverNum { get; set; }
+        [DispId(212)] int PcmBitsPerSample { get; set; }
+        [DispId(213)] int PcmNumChannels { get; set; }
+        [DispId(214)] int PcmSamplesPerSec { get; set; }
+        [DispId(217)] bool SyncEvents { get; set; }
+        [DispId(218)] int DSRes { get; }
+        [DispId(219)] int AECStatus { get; }
+        [DispId(220)] int AECMode { get; }
+        [DispId(221)] string StatusStr { get; }
+        [DispId(203)] bool Active { get; set; }
+        [DispId(204)] bool AutoActivate { get; set; }
+        [DispId(205)] bool CalcVolume { get; set; }
     }
 
     [ComImport()]
@@ -289,6 +342,13 @@ namespace VCProX
         /// </summary>
         [DispId(336)]
         void getStreamInfo(out int dynType, out int encoding, [MarshalAs(UnmanagedType.BStr)] out string media, out int pcm_sps, out int pcm_nch, out int pcm_bits);
+        [DispId(207)] string SDP { get; set; }
+        [DispId(208)] string bind2port { get; set; }
+        [DispId(209)] string bind2ip { get; set; }
+        [DispId(203)] bool Active { get; set; }
+        [DispId(204)] string URI { get; set; }
+        [DispId(205)] bool IsFormatProvider { get; set; }
+        [DispId(206)] string Description { get; set; }
     }
 
     [ComImport()]
@@ -305,6 +365,14 @@ namespace VCProX
         
         [DispId(337)]
         void setFrameSize([In()] int frameSize);
+        [DispId(203)] bool Active { get; set; }
+        [DispId(204)] string URI { get; set; }
+        [DispId(205)] bool IsFormatProvider { get; set; }
+        [DispId(206)] string Description { get; set; }
+        [DispId(207)] string SDP { get; set; }
+        [DispId(208)] string bind2port { get; set; }
+        [DispId(209)] string bind2ip { get; set; }
+        [DispId(210)] bool DoEncode { get; set; }
     }
 
     [ComImport()]
@@ -325,6 +393,17 @@ namespace VCProX
         [DispId(335)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string asConsumer();
+        int DataSizeIn { get; }
+        int DataSizeOut { get; }
+        bool EnableDataProcessing { get; set; }
+        bool IsFormatProvider { get; set; }
+        string DumpInput { get; set; }
+        string DumpOutput { get; set; }
+        bool SyncEvents { get; set; }
+        string Port { get; set; }
+        bool Active { get; set; }
+        bool AutoActivate { get; set; }
+        string BindTo { get; set; }
     }
 
     [ComImport()]
