@@ -4,6 +4,7 @@
 // then n payload bytes. It answers from its data file (CentralServer.xml beside it, or the
 // second argument), records every frame it receives into ./received, and sends the command
 // lines "NAME params" typed on its console or written into ./outbox.txt to every client.
+// Tests may start it in their own process (Start, SendAll).
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -14,28 +15,42 @@ using System.Text;
 using System.Threading;
 using System.Xml;
 
-class CentralServer
+public static class CentralServer
 {
     static XmlDocument data = new XmlDocument();
     static readonly List<Client> clients = new List<Client>();
+    static string folder;
     static int seq;
 
     static void Main(string[] args)
     {
-        int port = args.Length > 0 ? int.Parse(args[0]) : 5555;
-        data.Load(args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CentralServer.xml"));
-        Directory.CreateDirectory("received");
+        Start(args.Length > 0 ? int.Parse(args[0]) : 5555, args.Length > 1 ? args[1] : Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CentralServer.xml"), ".");
+        Console.WriteLine("Central server stand-in listening on 127.0.0.1:" + (args.Length > 0 ? args[0] : "5555"));
+        string l;
+        while ((l = Console.ReadLine()) != null) SendAll(l);
+        Thread.Sleep(Timeout.Infinite);
+    }
+
+    // Serves on 127.0.0.1:port from dataFile; records into workFolder/received, reads workFolder/outbox.txt.
+    public static TcpListener Start(int port, string dataFile, string workFolder)
+    {
+        data.Load(dataFile);
+        folder = workFolder;
+        Directory.CreateDirectory(Path.Combine(folder, "received"));
         var listener = new TcpListener(IPAddress.Loopback, port);
         listener.Start();
-        Console.WriteLine("Central server stand-in listening on 127.0.0.1:" + port);
-        new Thread(() => { string l; while ((l = Console.ReadLine()) != null) SendAll(l); }) { IsBackground = true }.Start();
         new Thread(WatchOutbox) { IsBackground = true }.Start();
-        while (true)
+        new Thread(() =>
         {
-            var c = new Client(listener.AcceptTcpClient());
-            lock (clients) clients.Add(c);
-            new Thread(c.Run) { IsBackground = true }.Start();
-        }
+            while (true)
+            {
+                Client c;
+                try { c = new Client(listener.AcceptTcpClient()); } catch (Exception) { return; }
+                lock (clients) clients.Add(c);
+                new Thread(c.Run) { IsBackground = true }.Start();
+            }
+        }) { IsBackground = true }.Start();
+        return listener;
     }
 
     static void WatchOutbox()
@@ -43,14 +58,16 @@ class CentralServer
         while (true)
         {
             Thread.Sleep(200);
-            if (!File.Exists("outbox.txt")) continue;
-            string[] lines = File.ReadAllLines("outbox.txt");
-            File.Delete("outbox.txt");
+            string outbox = Path.Combine(folder, "outbox.txt");
+            if (!File.Exists(outbox)) continue;
+            string[] lines = File.ReadAllLines(outbox);
+            File.Delete(outbox);
             foreach (string l in lines) SendAll(l);
         }
     }
 
-    static void SendAll(string line)
+    // Sends the command line "NAME params" to every connected client.
+    public static void SendAll(string line)
     {
         if (line.Trim() == "") return;
         int sp = line.IndexOf(' ');
@@ -104,8 +121,8 @@ class CentralServer
         bool Handle(string type, string name, XmlElement d, byte[] payload)
         {
             int n = Interlocked.Increment(ref seq);
-            string rec = Path.Combine("received", n.ToString("D5") + "-" + name);
-            if (type == "F") File.WriteAllBytes(Path.Combine("received", d["FILE"]["Name"].InnerText), payload);
+            string rec = Path.Combine(folder, "received", n.ToString("D5") + "-" + name);
+            if (type == "F") File.WriteAllBytes(Path.Combine(folder, "received", d["FILE"]["Name"].InnerText), payload);
             else File.WriteAllText(rec + ".xml", d.InnerXml);
             if (type == "C" && payload.Length > 0) File.WriteAllBytes(rec + ".dat", payload);
             Console.WriteLine("received " + name);
