@@ -442,7 +442,9 @@ namespace SoWavFilter
             
             cF.Save();
 
-            this.filterPresets.Remove(selectedPreset);
+            // A new list rather than Remove: on a rebind Mono's combo takes the position the old
+            // list's binding kept, which is past the end of the shorter list.
+            this.filterPresets = this.filterPresets.Where(x => x != selectedPreset).ToList();
             // SelectedIndex still holds the removed item's position, because the unbound List<T>
             // change has not reached the combo yet.
             this.BindPresetDropDown(this.cbPreset.SelectedIndex);
