@@ -1,6 +1,6 @@
 ''' <summary>What NetClient and TCPClientEX share: the socket buffer size and the culture the
 ''' connection threads run in (taken from the thread that connects).</summary>
-Public Module NetGlobals
+Friend Module NetGlobals
     Public Const READ_BUFFER_SIZE As Integer = 8192
     Public Culture As Globalization.CultureInfo
 End Module
