@@ -1,0 +1,145 @@
+// Stand-in for Managed DirectX 1.1 (Microsoft.DirectX.Direct3D and
+// Microsoft.DirectX.AudioVideoPlayback), a Windows-only renderer and media player that can't be
+// had here. Only the members the Home Unit calls: the Device draws the line strips it is given
+// into a bitmap of the window it was made for and shows that bitmap on Present; the Video player
+// reads its file and, decoding nothing, ends after a length taken from the file's size.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.IO;
+using System.Threading;
+using System.Windows.Forms;
+
+namespace Microsoft.DirectX.Direct3D
+{
+    public enum DeviceType { Hardware = 1, Reference = 2, Software = 3 }
+    [Flags] public enum CreateFlags { SoftwareVertexProcessing = 32, HardwareVertexProcessing = 64 }
+    [Flags] public enum ClearFlags { Target = 1, ZBuffer = 2, Stencil = 4 }
+    public enum PresentInterval { Default = 0, One = 1, Immediate = -2147483648 }
+    public enum SwapEffect { Discard = 1, Flip = 2, Copy = 3 }
+    public enum Format { Unknown = 0 }
+    public enum PrimitiveType { PointList = 1, LineList = 2, LineStrip = 3 }
+    [Flags] public enum VertexFormats { Transformed = 4, Diffuse = 64 }
+
+    public class PresentParameters
+    {
+        public bool EnableAutoDepthStencil, Windowed;
+        public int BackBufferCount, BackBufferHeight, BackBufferWidth;
+        public Control DeviceWindow;
+        public PresentInterval PresentationInterval;
+        public SwapEffect SwapEffect;
+        public Format BackBufferFormat;
+    }
+
+    public static class CustomVertex
+    {
+        public struct TransformedColored
+        {
+            public float X, Y, Z, Rhw;
+            public int Color;
+            public const VertexFormats Format = VertexFormats.Transformed | VertexFormats.Diffuse;
+        }
+    }
+
+    public class Device : IDisposable
+    {
+        readonly Control window;
+        Bitmap buffer;
+        bool pending;
+
+        public event EventHandler DeviceLost, DeviceReset, Disposing;
+        public event CancelEventHandler DeviceResizing;
+        public VertexFormats VertexFormat { get; set; }
+
+        public Device(int adapter, DeviceType type, Control renderWindow, CreateFlags flags, params PresentParameters[] presentationParameters)
+        {
+            window = renderWindow;
+            buffer = new Bitmap(Math.Max(window.Width, 1), Math.Max(window.Height, 1));
+            window.Paint += (s, e) => { lock (this) e.Graphics.DrawImageUnscaled(buffer, 0, 0); };
+        }
+
+        public void BeginScene() { }
+        public void EndScene() { }
+
+        public void Clear(ClearFlags flags, Color color, float zdepth, int stencil)
+        {
+            Clear(flags, color, zdepth, stencil, new[] { new Rectangle(Point.Empty, buffer.Size) });
+        }
+
+        public void Clear(ClearFlags flags, Color color, float zdepth, int stencil, Rectangle[] regions)
+        {
+            lock (this)
+                using (Graphics g = Graphics.FromImage(buffer))
+                using (var b = new SolidBrush(color))
+                    foreach (Rectangle r in regions) g.FillRectangle(b, r);
+        }
+
+        // Draws primitiveCount segments of a line strip of TransformedColored vertices (X and Y
+        // are pixels of the window).
+        public void DrawUserPrimitives(PrimitiveType primitiveType, int primitiveCount, object vertexStreamZeroData)
+        {
+            var v = (CustomVertex.TransformedColored[])vertexStreamZeroData;
+            lock (this)
+                using (Graphics g = Graphics.FromImage(buffer))
+                    for (int i = 0; i < primitiveCount && i + 1 < v.Length; i++)
+                        using (var p = new Pen(Color.FromArgb(v[i + 1].Color)))
+                            g.DrawLine(p, v[i].X, v[i].Y, v[i + 1].X, v[i + 1].Y);
+        }
+
+        // Shows the bitmap: the window repaints on its own thread; frames coming faster than
+        // it repaints are shown together.
+        public void Present()
+        {
+            if (pending || !window.IsHandleCreated) return;
+            pending = true;
+            window.BeginInvoke((MethodInvoker)(() => { pending = false; window.Invalidate(); }));
+        }
+
+        public void Dispose()
+        {
+            Disposing?.Invoke(this, EventArgs.Empty);
+        }
+    }
+}
+
+namespace Microsoft.DirectX.AudioVideoPlayback
+{
+    public class Video : IDisposable
+    {
+        // Nominal rate used to give a file its length: 64 KiB a second, at least one second.
+        const double BytesPerSecond = 65536;
+        readonly double length;
+        System.Threading.Timer timer;
+        DateTime started;
+        double startPosition;
+
+        public event EventHandler Stopping, Ending;
+        public Control Owner { get; set; }
+        public Size Size { get; set; }
+
+        public Video(string fileName)
+        {
+            length = Math.Max(1, File.ReadAllBytes(fileName).Length / BytesPerSecond);
+        }
+
+        public double CurrentPosition
+        {
+            get { return timer == null ? startPosition : Math.Min(length, startPosition + (DateTime.Now - started).TotalSeconds); }
+            set { startPosition = Math.Max(0, Math.Min(length, value)); started = DateTime.Now; }
+        }
+
+        public void Play()
+        {
+            timer?.Dispose();
+            started = DateTime.Now;
+            timer = new System.Threading.Timer(_ => { timer = null; startPosition = length; Ending?.Invoke(this, EventArgs.Empty); },
+                null, (int)((length - startPosition) * 1000), Timeout.Infinite);
+        }
+
+        public void Dispose()
+        {
+            timer?.Dispose();
+            timer = null;
+        }
+    }
+}
