@@ -21,6 +21,7 @@ typedef struct { uint32_t ReadIntervalTimeout, ReadTotalTimeoutMultiplier, ReadT
 
 #define MAXFD 1024
 static COMMTIMEOUTS timeouts[MAXFD];
+static volatile int closes[MAXFD]; /* counts the closes of each descriptor */
 static const uint32_t bauds[] = { 1200, 2400, 4800, 9600, 19200, 38400, 57600, 115200 };
 static const speed_t speeds[] = { B1200, B2400, B4800, B9600, B19200, B38400, B57600, B115200 };
 
@@ -47,7 +48,7 @@ void *CreateFileA(const char *name, uint32_t access, uint32_t share, void *secur
   return fd < 0 ? (void *)-1 : (void *)(intptr_t)(fd + 1);
 }
 
-int CloseHandle(void *h) { return fd_of(h) >= 0 && close(fd_of(h)) == 0; }
+int CloseHandle(void *h) { return fd_of(h) >= 0 && ++closes[fd_of(h)] && close(fd_of(h)) == 0; }
 
 int SetupComm(void *h, uint32_t in, uint32_t out) { return fd_of(h) >= 0; }
 
@@ -89,30 +90,33 @@ static long now_ms(void) {
 
 /* As on Windows: ends when n bytes came, when ReadIntervalTimeout ms pass after a byte with no
  * next one, or at the total timeout (constant + multiplier * n); all zero waits for n bytes.
- * A line whose other end has gone fails after the total timeout. */
+ * A line whose other end has gone brings nothing until the timeout; one that another thread
+ * closes meanwhile fails within 50 ms. */
 int ReadFile(void *h, void *buf, uint32_t n, uint32_t *got, void *overlapped) {
   int fd = fd_of(h);
   uint32_t done = 0;
   if (got) *got = 0;
   if (fd < 0) { errno = EBADF; return 0; }
   COMMTIMEOUTS *t = &timeouts[fd];
-  long total = t->ReadTotalTimeoutConstant + (long)t->ReadTotalTimeoutMultiplier * n;
-  long end = now_ms() + total;
-  if (total == 0 && t->ReadIntervalTimeout == 0) total = -1;
+  int closed = closes[fd];
+  long total = t->ReadTotalTimeoutConstant + (long)t->ReadTotalTimeoutMultiplier * n, last = 0;
+  long end = total == 0 && t->ReadIntervalTimeout == 0 ? -1 : now_ms() + total;
   while (done < n) {
-    long wait = total < 0 ? -1 : end - now_ms();
-    if (total >= 0 && wait <= 0) break;
-    if (done > 0 && t->ReadIntervalTimeout && (wait < 0 || wait > (long)t->ReadIntervalTimeout)) wait = t->ReadIntervalTimeout;
+    long now = now_ms(), limit = end;
+    if (done && t->ReadIntervalTimeout && (limit < 0 || last + t->ReadIntervalTimeout < limit)) limit = last + t->ReadIntervalTimeout;
+    if (limit >= 0 && limit <= now) break;
     struct pollfd p = { fd, POLLIN, 0 };
-    if (poll(&p, 1, (int)wait) <= 0) break;
+    int ready = poll(&p, 1, limit < 0 || limit - now > 50 ? 50 : (int)(limit - now));
+    if (closes[fd] != closed) { errno = EBADF; return 0; }
+    if (ready <= 0) continue;
     ssize_t r = (p.revents & POLLIN) ? read(fd, (char *)buf + done, n - done) : -1;
     if (r <= 0) {
       if (done) break;
-      usleep((total < 0 ? 100 : total) * 1000);
-      errno = EIO;
-      return 0;
+      poll(NULL, 0, 50);
+      continue;
     }
     done += r;
+    last = now_ms();
   }
   if (got) *got = done;
   return 1;

@@ -33,6 +33,14 @@ sealed class Device : IDisposable
         return values;
     }
 
+    // Skips events until one whose first value is tag.
+    public object[] Until(string tag)
+    {
+        object[] values;
+        while (!Equals((values = Next())[0], tag)) { }
+        return values;
+    }
+
     public void Dispose()
     {
         if (!process.HasExited) process.Kill();
