@@ -123,7 +123,7 @@ def glucose_reply(a, command):
 
 
 def main():
-    p = argparse.ArgumentParser(description='serial device stand-ins on a pseudo-terminal')
+    p = argparse.ArgumentParser(description=__doc__, formatter_class=argparse.RawDescriptionHelpFormatter)
     sub = p.add_subparsers(dest='device', required=True)
     devices = {}
     for name in ('bp', 'scale', 'oximeter', 'glucose', 'vitalbox'):
