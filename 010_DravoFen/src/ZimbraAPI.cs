@@ -872,7 +872,7 @@ namespace DravoFen
                 {
                     var uri = new Uri(aUrl);
 
-                    if (!IsDomainAlive(uri.Host, aTimeoutSeconds))
+                    if (!IsDomainAlive(uri.Host, uri.Port, aTimeoutSeconds))
                         return false;
 
                     var request = WebRequest.Create(aUrl);
@@ -891,13 +891,13 @@ namespace DravoFen
                 return false;
             }
 
-            static bool IsDomainAlive(string aDomain, int aTimeoutSeconds)
+            static bool IsDomainAlive(string aDomain, int aPort, int aTimeoutSeconds)
             {
                 try
                 {
                     using (var client = new TcpClient())
                     {
-                        var result = client.BeginConnect(aDomain, 80, null, null);
+                        var result = client.BeginConnect(aDomain, aPort, null, null);
 
                         var success = result.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(aTimeoutSeconds));
 

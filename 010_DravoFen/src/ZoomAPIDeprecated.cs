@@ -128,7 +128,7 @@ namespace DravoFen
 			{
 				// Same 429 handling as getZoomResponse_v2: it waits one second and retries without
 				// limit.
-				if (((HttpWebResponse)e.Response).StatusCode.ToString() == "429")
+				if ((e.Response as HttpWebResponse)?.StatusCode.ToString() == "429")
 				{
 					Thread.Sleep(1000);
 					return getZoomResponse(requestURI);
@@ -640,7 +640,7 @@ namespace DravoFen
 
 		public string GetServerToServerAuthToken()
 		{
-			string uri = "https://zoom.us/oauth/token?grant_type=account_credentials&account_id=YOUR_ACCOUNT_ID";
+			string uri = _apiInfo.apiSite + "/oauth/token?grant_type=account_credentials&account_id=YOUR_ACCOUNT_ID";
 			string body = "";
 			try
 			{
@@ -662,7 +662,7 @@ namespace DravoFen
 		{
 			UserResponse userResp = new UserResponse();
 
-			string uri = "https://zoom.us/users/" + userID;
+			string uri = _apiInfo.apiSite + "/users/" + userID;
 			string responseStr = getZoomResponse_v2New(uri, RequestMethodVerb.GET, "", "Authorization: Basic " + accessToken);
 
 			return userResp;
@@ -670,7 +670,7 @@ namespace DravoFen
 
 		public bool Account_GetAccountSettings(string accessToken, string a)
 		{
-			string uri = "https://api.zoom.us/v2/accounts/me/settings?option=security";
+			string uri = _apiInfo.apiSite + "/v2/accounts/me/settings?option=security";
 			string jsonStr = "";
 			try
 			{
@@ -1821,9 +1821,8 @@ namespace DravoFen
 			catch (WebException e)
 			{
 				// On 429 the request waits one second and retries, with no limit on the number of
-				// retries. When there is no response at all, e.Response is null and the cast
-				// throws instead of wrapping the error.
-				if (((HttpWebResponse)e.Response).StatusCode.ToString() == "429")
+				// retries. With no response at all (e.g. a refused connection) the error is wrapped too.
+				if ((e.Response as HttpWebResponse)?.StatusCode.ToString() == "429")
 				{
 					Thread.Sleep(1000);
 					// Passes the URI after the slash fix; running that fix again on the retry
@@ -1874,7 +1873,7 @@ namespace DravoFen
 			}
 			catch (WebException e)
 			{
-				if (((HttpWebResponse)e.Response).StatusCode.ToString() == "429")
+				if ((e.Response as HttpWebResponse)?.StatusCode.ToString() == "429")
 				{
 					Thread.Sleep(1000);
 					// Unlike getZoomResponse_v2, a 429 here is not retried; callers get an empty

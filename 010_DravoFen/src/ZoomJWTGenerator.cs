@@ -108,8 +108,8 @@ private System.Text.UTF8Encoding encoding = new System.Text.UTF8Encoding();
 
                     // The comparison is an ordinal string match, so it depends on the encoding in
                     // ByteToBase64String matching the one used to sign.
-                    if (hmac == checkHmac)
-                        return true;
+                    if (hmac == checkHmac) // and not expired
+                        return JsonConvert.DeserializeObject<JWTPayload>(encoding.GetString(Convert.FromBase64String(jwt_parts[1].Replace('_', '/').Replace('-', '+')))).exp > GetUnixTimeStamp(0);
                 }
             }
             catch (Exception)

@@ -105,8 +105,8 @@ private System.Text.UTF8Encoding encoding = new System.Text.UTF8Encoding();
                     string hmac = jwt_parts[2];
                     string checkHmac = GetHMAC256Signature(header_payload, sdkSecret);
 
-                    if (hmac == checkHmac)
-                        return true;
+                    if (hmac == checkHmac) // and not expired
+                        return JsonConvert.DeserializeObject<JWTPayload>(encoding.GetString(Convert.FromBase64String(jwt_parts[1].Replace('_', '/').Replace('-', '+')))).exp > GetUnixTimeStamp(0);
                 }
             }
             catch (Exception)
