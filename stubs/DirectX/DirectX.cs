@@ -1,8 +1,7 @@
-// Stand-in for Managed DirectX 1.1 (Microsoft.DirectX.Direct3D and
-// Microsoft.DirectX.AudioVideoPlayback), a Windows-only renderer and media player that can't be
-// had here. Only the members the Home Unit calls: the Device draws the line strips it is given
-// into a bitmap of the window it was made for and shows that bitmap on Present; the Video player
-// reads its file and, decoding nothing, ends after a length taken from the file's size.
+// Stand-in for Managed DirectX 1.1 (Microsoft.DirectX.Direct3D), a Windows-only renderer that
+// can't be had here. Only the members the Home Unit calls: the Device draws the line strips it is
+// given into a bitmap of the window it was made for and shows that bitmap on Present. (The media
+// player, Microsoft.DirectX.AudioVideoPlayback, is in AudioVideoPlayback.cs.)
 using System;
 using System.ComponentModel;
 using System.Drawing;
@@ -98,48 +97,6 @@ namespace Microsoft.DirectX.Direct3D
         public void Dispose()
         {
             Disposing?.Invoke(this, EventArgs.Empty);
-        }
-    }
-}
-
-namespace Microsoft.DirectX.AudioVideoPlayback
-{
-    public class Video : IDisposable
-    {
-        // Nominal rate used to give a file its length: 64 KiB a second, at least one second.
-        const double BytesPerSecond = 65536;
-        readonly double length;
-        System.Threading.Timer timer;
-        DateTime started;
-        double startPosition;
-
-        public event EventHandler Stopping, Ending;
-        public Control Owner { get; set; }
-        public Size Size { get; set; }
-
-        public Video(string fileName)
-        {
-            length = Math.Max(1, File.ReadAllBytes(fileName).Length / BytesPerSecond);
-        }
-
-        public double CurrentPosition
-        {
-            get { return timer == null ? startPosition : Math.Min(length, startPosition + (DateTime.Now - started).TotalSeconds); }
-            set { startPosition = Math.Max(0, Math.Min(length, value)); started = DateTime.Now; }
-        }
-
-        public void Play()
-        {
-            timer?.Dispose();
-            started = DateTime.Now;
-            timer = new System.Threading.Timer(_ => { timer = null; startPosition = length; Ending?.Invoke(this, EventArgs.Empty); },
-                null, (int)((length - startPosition) * 1000), Timeout.Infinite);
-        }
-
-        public void Dispose()
-        {
-            timer?.Dispose();
-            timer = null;
         }
     }
 }
