@@ -126,7 +126,7 @@ Public Class ECGGraph
         Dim pt As ProcessThread
         Dim CTr As Object = GetCurrentThreadId()
         For Each pt In Process.GetCurrentProcess.Threads
-            If pt.Id = CTr Then Return pt
+            If pt IsNot Nothing AndAlso pt.Id = CTr Then Return pt
         Next
         Return Nothing
     End Function
@@ -222,8 +222,8 @@ Public Class ECGGraph
             ' Binds the managed thread to one OS thread, so the ProcessThread found by id stays
             ' the right one. Must come before the affinity call.
             Thread.BeginThreadAffinity()
-            ' Mask &H1 restricts the thread to processor 0.
-            CurrentThread.ProcessorAffinity = New IntPtr(&H1)
+            ' Mask &H1 restricts the thread to processor 0 (where the system lists its threads).
+            If CurrentThread() IsNot Nothing Then CurrentThread.ProcessorAffinity = New IntPtr(&H1)
 
             ts = New HighResTimer
             ' Counter ticks per frame, e.g. 10,000,000 Hz / 125 = 80,000. freqMS is ticks per

@@ -39,7 +39,7 @@ Public Class ECGStream
     Private Function CurrentThread() As ProcessThread
         Dim CurId = GetCurrentThreadId()
         For Each Thread As ProcessThread In Process.GetCurrentProcess.Threads
-            If Thread.Id = CurId Then Return Thread
+            If Thread IsNot Nothing AndAlso Thread.Id = CurId Then Return Thread
         Next
         Return Nothing
     End Function
@@ -189,7 +189,7 @@ Public Class ECGStream
                 Thread.BeginThreadAffinity()
                 Dim pThread As ProcessThread = CurrentThread()
                 Dim affinityMask As New IntPtr(1)
-                pThread.ProcessorAffinity = affinityMask
+                If pThread IsNot Nothing Then pThread.ProcessorAffinity = affinityMask
 
                 Dim ht As New HighResTimer
                 ' Timer counts between two drawn points: Frequency divided by 125.

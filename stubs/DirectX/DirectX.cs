@@ -44,6 +44,8 @@ namespace Microsoft.DirectX.Direct3D
     {
         readonly Control window;
         Bitmap buffer;
+        // Drawn since the last Present, and presented but not yet painted.
+        Rectangle drawn, presented;
         bool pending;
 
         public event EventHandler DeviceLost, DeviceReset, Disposing;
@@ -54,7 +56,23 @@ namespace Microsoft.DirectX.Direct3D
         {
             window = renderWindow;
             buffer = new Bitmap(Math.Max(window.Width, 1), Math.Max(window.Height, 1));
-            window.Paint += (s, e) => { lock (this) e.Graphics.DrawImageUnscaled(buffer, 0, 0); };
+            window.Paint += Paint;
+            window.Resize += Resize;
+        }
+
+        // As Direct3D does for a window: a resize (unless cancelled) resets the device with a
+        // back buffer of the window's new size.
+        void Resize(object sender, EventArgs e)
+        {
+            var resizing = new CancelEventArgs();
+            DeviceResizing?.Invoke(this, resizing);
+            if (resizing.Cancel) return;
+            lock (this)
+            {
+                buffer.Dispose();
+                buffer = new Bitmap(Math.Max(window.Width, 1), Math.Max(window.Height, 1));
+            }
+            DeviceReset?.Invoke(this, EventArgs.Empty);
         }
 
         public void BeginScene() { }
@@ -70,7 +88,11 @@ namespace Microsoft.DirectX.Direct3D
             lock (this)
                 using (Graphics g = Graphics.FromImage(buffer))
                 using (var b = new SolidBrush(color))
-                    foreach (Rectangle r in regions) g.FillRectangle(b, r);
+                    foreach (Rectangle r in regions)
+                    {
+                        g.FillRectangle(b, r);
+                        drawn = Add(drawn, r);
+                    }
         }
 
         // Draws primitiveCount segments of a line strip of TransformedColored vertices (X and Y
@@ -82,16 +104,38 @@ namespace Microsoft.DirectX.Direct3D
                 using (Graphics g = Graphics.FromImage(buffer))
                     for (int i = 0; i < primitiveCount && i + 1 < v.Length; i++)
                         using (var p = new Pen(Color.FromArgb(v[i + 1].Color)))
+                        {
                             g.DrawLine(p, v[i].X, v[i].Y, v[i + 1].X, v[i + 1].Y);
+                            drawn = Add(drawn, Rectangle.FromLTRB((int)Math.Min(v[i].X, v[i + 1].X) - 1, (int)Math.Min(v[i].Y, v[i + 1].Y) - 1,
+                                (int)Math.Max(v[i].X, v[i + 1].X) + 2, (int)Math.Max(v[i].Y, v[i + 1].Y) + 2));
+                        }
         }
 
-        // Shows the bitmap: the window repaints on its own thread; frames coming faster than
-        // it repaints are shown together.
+        // Shows what was drawn since the last Present, as Direct3D puts it over the window: the
+        // window repaints on its own thread, frames coming faster are shown together. Repaints the
+        // window asks for itself show what it painted (e.g. its background image) until then.
         public void Present()
         {
             if (pending || !window.IsHandleCreated) return;
             pending = true;
-            window.BeginInvoke((MethodInvoker)(() => { pending = false; window.Invalidate(); }));
+            window.BeginInvoke((MethodInvoker)(() =>
+            {
+                Rectangle r;
+                lock (this) { r = drawn; presented = Add(presented, r); drawn = Rectangle.Empty; pending = false; }
+                window.Invalidate(r);
+            }));
+        }
+
+        static Rectangle Add(Rectangle a, Rectangle b) { return a.IsEmpty ? b : b.IsEmpty ? a : Rectangle.Union(a, b); }
+
+        void Paint(object sender, PaintEventArgs e)
+        {
+            lock (this)
+            {
+                Rectangle r = Rectangle.Intersect(presented, e.ClipRectangle);
+                if (!r.IsEmpty) e.Graphics.DrawImage(buffer, r, r, GraphicsUnit.Pixel);
+                presented = Rectangle.Empty;
+            }
         }
 
         public void Dispose()
