@@ -171,12 +171,15 @@ Public Class frmMain
         If mvar_VitalDevs IsNot Nothing Then mvar_VitalDevs.StopVitals()
     End Sub
 
+    ''' <summary>Shows the station's questionnaire (a GROUP) in PWork, its media beside it.</summary>
     Public Sub ShowEvents(ByVal group As String)
-        Dim work As New Panel
+        Dim work As New Panel, video As New Panel With {.Dock = DockStyle.Right, .Width = 240}
         ShowWork(work)
-        mvar_Events = New Events(work, work)
+        work.Controls.Add(video)
+        mvar_Events = New Events(work, video)
         mvar_Events.QEvents = group
         mvar_Events.Start()
+        video.SendToBack()
     End Sub
 
     Public Sub StartVideo(ByVal address As String)
@@ -281,5 +284,12 @@ Public Class frmMain
 
     Private Sub mvar_Events_Description(ByVal Value As String) Handles mvar_Events.Description
         SetToolStripStatus(Value)
+    End Sub
+
+    ''' <summary>The answers go to the central station as the unit's other records do.</summary>
+    Private Sub mvar_Events_Done(ByVal Result As Xml.XmlDocument) Handles mvar_Events.Done
+        AddMessage("SENDVITALS", Result.OuterXml)
+        mvar_Events = Nothing
+        CloseWork()
     End Sub
 End Class

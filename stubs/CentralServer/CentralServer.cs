@@ -2,8 +2,9 @@
 // Listens on 127.0.0.1 (port 5555, or the first argument) and speaks the NetClient frames:
 // 8 hex digits of header length, header <H><T>C|F</T><F>NAME</F><S>n</S><D>params</D></H>,
 // then n payload bytes. It answers from its data file (CentralServer.xml beside it, or the
-// second argument), records every frame it receives into ./received, and sends the command
-// lines "NAME params" typed on its console or written into ./outbox.txt to every client.
+// second argument), records every frame it receives into ./received (a questionnaire's answers
+// come as SENDVITALS), and sends the command lines "NAME params" typed on its console or written
+// into ./outbox.txt to every client.
 // Tests may start it in their own process (Start, SendAll).
 using System;
 using System.Collections.Generic;
@@ -70,6 +71,8 @@ public static class CentralServer
     public static void SendAll(string line)
     {
         if (line.Trim() == "") return;
+        // EVENTSESSION (or RELOADEVENTS) alone sends the questionnaire of the data file.
+        if (line.Trim() == "EVENTSESSION" || line.Trim() == "RELOADEVENTS") line = line.Trim() + " " + data.SelectSingleNode("/central/GROUP").OuterXml;
         int sp = line.IndexOf(' ');
         lock (clients)
             foreach (Client c in clients) c.Send(sp < 0 ? line : line.Substring(0, sp), sp < 0 ? "" : line.Substring(sp + 1));
