@@ -8,14 +8,23 @@ Public Class CtrlVideoPreview
         BackColor = Color.Black
     End Sub
 
-    ''' <summary>Shows a JPEG frame; from another thread it goes through the control's thread.</summary>
+    ''' <summary>
+    ''' Shows a JPEG frame; from another thread it goes through the control's thread (a frame that
+    ''' comes once the window is gone isn't shown).
+    ''' </summary>
     Friend Sub ShowFrame(ByVal jpeg As Byte())
         If InvokeRequired Then
-            BeginInvoke(New Action(Of Byte())(AddressOf ShowFrame), jpeg)
+            Try
+                BeginInvoke(New Action(Of Byte())(AddressOf ShowFrame), jpeg)
+            Catch ex As InvalidOperationException
+            End Try
             Return
         End If
         Dim old As Image = Image
-        Image = Image.FromStream(New MemoryStream(jpeg))
+        ' A copy of the decoded frame: Mono's picture box left the JPEG read from its stream black.
+        Using decoded As Image = Image.FromStream(New MemoryStream(jpeg))
+            Image = New Bitmap(decoded)
+        End Using
         If old IsNot Nothing Then old.Dispose()
     End Sub
 End Class
