@@ -1,10 +1,10 @@
 ''' <summary>A blood-pressure reading in mmHg with its pulse.</summary>
-Public Structure __BP
+Public Class __BP
     Public Sys, Dia, Mean, Puls As Short
     Public Sub New(ByVal Sys As Short, ByVal Dia As Short, ByVal Mean As Short, ByVal Puls As Short)
         Me.Sys = Sys : Me.Dia = Dia : Me.Mean = Mean : Me.Puls = Puls
     End Sub
-End Structure
+End Class
 
 ''' <summary>A weight in kilograms (Metric) and pounds (US).</summary>
 Public Structure __Weight
@@ -23,13 +23,13 @@ Public Structure __Temp
 End Structure
 
 Namespace Global.IXSARA2.VitalDevice
-    ''' <summary>A blood-pressure reading of the vital box.</summary>
-    Public Structure NIBP
-        Public Sys, Dia, Mean, Puls As Short
+    ''' <summary>A blood-pressure reading of the vital box, as __BP.</summary>
+    Public Class NIBP
+        Inherits Global.MelbeRel.__BP
         Public Sub New(ByVal Sys As Short, ByVal Dia As Short, ByVal Mean As Short, ByVal Puls As Short)
-            Me.Sys = Sys : Me.Dia = Dia : Me.Mean = Mean : Me.Puls = Puls
+            MyBase.New(Sys, Dia, Mean, Puls)
         End Sub
-    End Structure
+    End Class
 End Namespace
 
 Namespace My.Resources
