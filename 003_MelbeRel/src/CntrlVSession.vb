@@ -146,6 +146,8 @@ Public Class cntrlVsession
     Public Sub StopSession()
 
         _SessionAborted = True
+        ' A manual-entry dialog still open goes with the session.
+        CloseLastPrompt()
 
         If Not Me.Parent Is Nothing Then
             Dim myindex As Integer = Parent.Controls.IndexOf(Me)
@@ -427,6 +429,8 @@ Public Class cntrlVsession
                             End If
                         End If
                     Case "GLUCOSE"
+                        ' The meter is opened here, so it exists for the check when its port is set.
+                        mvar_VitalDevs.resetVitGL()
                         If mvar_VitalDevs.VitGL Is Nothing And GL_PORT <> 999 Then
                             NextVital()
                             Exit Sub
@@ -434,16 +438,15 @@ Public Class cntrlVsession
                         SetBackgroundImage(GLUCOSEIMAGELOCATION)
                         lblInfo.Text = "Retrieving Glucose Readings..."
                         pbWait.Maximum = 60
-                        mvar_VitalDevs.resetVitGL()
                         If GL_PORT = 999 Then
                             Call Prompt_Glucose()
 
                         End If
 
                     Case "Temperature"
-                        ' Temperature has only a manual path, and any port other than 999 skips
-                        ' it.
-                        If TEMPERATURE_PORT <> 999 Then
+                        ' Temperature comes from the vital box, as HR does, or from the manual
+                        ' entry where the port is 999; otherwise the step is skipped.
+                        If TEMPERATURE_PORT <> 999 And VPB_PORT <= 0 Then
                             NextVital()
                         Else
                             SetBackgroundImage(TEMPERATUREIMAGELOCATION)

@@ -512,6 +512,22 @@ Partial Public Class Vitals
         End Try
     End Sub
 
+    Public Sub PBVital_TemperatureReceived(ByVal Value As Short, ByVal Status As IXSARA2.TemperatureStatus) Handles PBVital.TemperatureReceived
+        Try
+            ' The unit sends tenths of a degree Celsius: 369 is 36.9 °C, 98 °F once rounded.
+            Dim C As Double = Value / 10
+            Dim F As Short = CShort(C * 9 / 5 + 32)
+            Select Case Status
+                Case IXSARA2.TemperatureStatus.Data
+                    Me.Temp = New __Temp(C, F)
+                Case Else
+                    Me.Temp = New __Temp(0, 0)
+            End Select
+            RaiseEvent TemperatureReceived(C, F, Status)
+        Catch ex As System.Exception
+            System.Diagnostics.Trace.Write(ex.ToString)
+        End Try
+    End Sub
 
 #End Region
 #Region "IECGHub"

@@ -9,8 +9,11 @@ Public Class dlgGlucoseInput
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        If isValidDateTime() Then
-            GLData.Value = CShort(txtGlucose.Text)
+        ' An empty glucose box (or its hint) keeps the dialog open, its units red as the date's
+        ' and time's labels are for theirs.
+        Dim validValue As Boolean = Short.TryParse(txtGlucose.Text, GLData.Value)
+        lblGlucoseUnits.ForeColor = If(validValue, Color.Black, Color.Red)
+        If isValidDateTime() And validValue Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
@@ -46,12 +49,12 @@ Public Class dlgGlucoseInput
         Dim selectedDateFormat As String = frMain.ComputerCulureInfo.DateTimeFormat.ShortDatePattern.ToString()
         Dim defaultDateformat As String = System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern.ToString()
 
-        ' Patterns equal to the current culture's or "M/d/yyyy" keep the text as typed; any other
-        ' is read as day first and reordered to month/day/year, e.g. "25/12/2024" becomes
-        ' "12/25/2024".
+        ' Patterns equal to the current culture's or month first ("M/d/yyyy", or "MM/dd/yyyy" of
+        ' the invariant culture) keep the text as typed; any other is read as day first and
+        ' reordered to month/day/year, e.g. "25/12/2024" becomes "12/25/2024".
         Select Case selectedDateFormat
             Case defaultDateformat
-            Case "M/d/yyyy"
+            Case "M/d/yyyy", "MM/dd/yyyy"
             Case Else 'dd/MM/yyyy
                 convertedDate = True
                 ' Positions 0-1, 3-4 and 6-9 follow the fixed "00/00/0000" mask on txtDate.

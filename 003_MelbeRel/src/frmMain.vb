@@ -275,7 +275,8 @@ Public Class frmMain
     End Sub
 
     Private Sub mvar_Session_Closed() Handles mvar_Session.Closed
-        mvar_Session = Nothing
+        ' FinishVitals may follow: the session is let go after it.
+        BeginInvoke(New MethodInvoker(Sub() mvar_Session = Nothing))
     End Sub
 
     Private Sub mvar_Session_FinishVitals() Handles mvar_Session.FinishVitals

@@ -122,6 +122,8 @@ Module mdlMain
                     frMain.StartVitals()
                 Case "STOPVITALS"
                     frMain.StopVitals()
+                Case "UPLOADDATA"
+                    UploadFiles()
                 Case "EVENTSESSION", "RELOADEVENTS"
                     frMain.ShowEvents(msg.Value)
                 Case "STARTVIDEO"
@@ -150,6 +152,8 @@ Module mdlMain
                 frMain.SetToolStripStatus(HR.Error_NoPatientAssigned)
             Else
                 Net_Client.SendCommand("PATIENT", PATIENT_ID)
+                ' What was saved while off line goes up now.
+                AddMessage("UPLOADDATA")
                 frMain.SetToolStripStatus(HR.TSS_ConnectedToCentralStation)
             End If
         Catch ex As Exception
@@ -187,7 +191,18 @@ Module mdlMain
         If IsConnected() Then
             Dim count As Integer = If(IO.Directory.Exists(PatientUploadPath), IO.Directory.GetFiles(PatientUploadPath).Length, 0)
             Net_Client.SendCommand("UPLOADFILESCOUNT", count.ToString)
+            If count > 0 Then AddMessage("UPLOADDATA")
         End If
+    End Sub
+
+    ''' <summary>Sends the files waiting in the upload folder (vitals, ECG recordings) to the central
+    ''' station; each one sent leaves the folder.</summary>
+    Private Sub UploadFiles()
+        If Not IsConnected() OrElse Not IO.Directory.Exists(PatientUploadPath) Then Return
+        Dim files As String() = IO.Directory.GetFiles(PatientUploadPath)
+        For Each f As String In files
+            If Net_Client.SendFile(f) Then IO.File.Delete(f)
+        Next
     End Sub
 
     ''' <summary>The full name of a new ECG document in the upload folder.</summary>
