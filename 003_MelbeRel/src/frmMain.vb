@@ -292,5 +292,6 @@ Public Class frmMain
         AddMessage("SENDVITALS", Result.OuterXml)
         mvar_Events = Nothing
         CloseWork()
+        SetToolStripStatus(String.Empty)
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Class VideoConference
     Public Event Disconnected(ByVal sender As VideoConference, ByVal e As DisconnectedEventArgs)
     Public Event FrameReadyForUpload(ByVal sender As VideoConference, ByVal e As FrameReadyForUploadEventArgs)
 
-    Public Const FramesPerSecond As Integer = 10
+    Friend Const FramesPerSecond As Integer = 10
     Public FldId As String = ""
     Public MaxConferencingBytesPerSecond As Long = 64000
     Public RemoteAddress As String
