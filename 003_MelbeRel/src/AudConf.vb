@@ -33,7 +33,7 @@ Public Class AudConf
 
     Private Sub AudConf_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         StartConnection()
-        Net_Client.SendCommand("AUDIOCONFSTARTED", "", Nothing)
+        If Net_Client IsNot Nothing Then Net_Client.SendCommand("AUDIOCONFSTARTED", "", Nothing)
     End Sub
     ''' <summary>
     ''' The culture is set before reading resource strings so the status text follows the

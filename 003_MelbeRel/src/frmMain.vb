@@ -19,7 +19,8 @@ Public Class frmMain
     Public ComputerCulureInfo As CultureInfo = CultureInfo.CurrentCulture
     Friend lblBP, lblHR, lblSPO2, lblWeightKgs, lblWeightLbs, lblGlucose, lblTemp As Label
     Friend tsMain As New ToolStrip, tssStatus As New ToolStripStatusLabel
-    Friend tsbConnect, tsbECG As ToolStripImageButton
+    Friend tsbConnect, tsbECG, tsbSteth As ToolStripImageButton
+    Private AudioConf As AudConf
     Private WithEvents mvar_Session As cntrlVsession
     Private WithEvents mvar_Events As Events
     Private Volume As New VolumeControl
@@ -43,6 +44,7 @@ Public Class frmMain
         AddButton("Stop", "stop_{0}")
         tsbECG = AddButton("ECG", "ecgshow_{0}")
         AddButton("Audio", "zoom_{0}")
+        tsbSteth = AddButton("Steth", "StethOff")
         AddButton("Phone", "dial_{0}")
         AddButton("Network", "WiFi{0}62x62")
         AddButton("Louder", "volume_up_{0}")
@@ -84,7 +86,8 @@ Public Class frmMain
             Case "Start" : AddMessage("STARTVITALS")
             Case "Stop" : AddMessage("STOPVITALS")
             Case "ECG" : ShowECG(crvECGView Is Nothing)
-            Case "Audio" : ShowWork(New AudConf With {.IPAddress = HOST_ADDRESS})
+            Case "Audio" : If AudioConf Is Nothing Then StartAudio(HOST_ADDRESS) Else StopAudio()
+            Case "Steth" : If Steth Is Nothing Then OpenSteth() Else CloseSteth()
             Case "Phone" : ShowWork(New cntlPhone)
             Case "Network" : ShowWork(New cntrlWiFiDialUpDecision)
             Case "Louder" : Volume.Increase()
@@ -132,6 +135,8 @@ Public Class frmMain
         SetImages(tsbConnect, If(connected, "disconnect_{0}", "connect_{0}"))
         SetImages(tsbECG, If(crvECGView Is Nothing, "ecgshow_{0}", "ecghide_{0}"))
         tsbECG.Enabled = VPB_PORT > 0
+        tsbSteth.Visible = STETH_TYPE <> ""
+        SetImages(tsbSteth, If(Steth Is Nothing, "StethOff", "StethOn") & If(STETH_TYPE = "Bluetooth", "Littmann3200", ""))
         Text = ApplicationTitle & If(connected AndAlso SiteName <> "", " - " & String.Format(HR.SiteNameAndId, SiteName, SiteID), "")
     End Sub
 
@@ -188,6 +193,25 @@ Public Class frmMain
         video.Start(address)
     End Sub
 
+    Public Sub StopVideo()
+        For Each c As VidConf In PWork.Controls.OfType(Of VidConf).ToArray
+            c.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>Joins the audio conference at address (a small control of the window, beside any work).</summary>
+    Public Sub StartAudio(ByVal address As String)
+        If AudioConf IsNot Nothing Then Return
+        AudioConf = New AudConf With {.IPAddress = address}
+        Controls.Add(AudioConf)
+    End Sub
+
+    Public Sub StopAudio()
+        If AudioConf Is Nothing Then Return
+        AudioConf.Dispose()
+        AudioConf = Nothing
+    End Sub
+
     ''' <summary>Shows (or hides) the ECG of the vital box, made for it once it is configured.</summary>
     Public Sub ShowECG(ByVal show As Boolean)
         If crvECGView IsNot Nothing Then
@@ -212,6 +236,10 @@ Public Class frmMain
         Catch ex As Exception
             Trace.WriteLine(ex.ToString, "MelbeRel.frmMain")
         End Try
+        ' The conferences and the stethoscope end while the station can still be told.
+        StopAudio()
+        StopVideo()
+        CloseSteth()
         If Net_Client IsNot Nothing Then Net_Client.Dispose()
         Net_Client = Nothing
     End Sub

@@ -27,6 +27,10 @@ Module mdlMain
     Public gvar_Quit As Boolean
     Public MeasuredSendBytesPerSecond As Long
     Public crypt As New VitalsCrypt
+    ''' <summary>The stethoscope's type (steth/type) in the stethoscope style with a stethoscope set up, else "".</summary>
+    Public STETH_TYPE As String
+    ''' <summary>The stethoscope that streams to the central station.</summary>
+    Public Steth As SoSteth.SoSteth
 
     Public Sub AddMessage(ByVal Name As String, Optional ByVal Value As String = "")
         SyncLock Messages
@@ -69,6 +73,7 @@ Module mdlMain
         GLUCOSEIMAGELOCATION = config.GetString("homeUnit/devices/gl/image", "")
         SCALEIMAGELOCATION = config.GetString("homeUnit/devices/scale/image", "")
         TEMPERATUREIMAGELOCATION = config.GetString("homeUnit/devices/temperature/image", "")
+        STETH_TYPE = If(config.GetString("homeUnit/style", "WINDOWSTETH") = "WINDOWSTETH" AndAlso config.GetString("steth/port", "0") <> "0", config.GetString("steth/type", "COM"), "")
         PatientUploadPath = config.GetString("homeUnit/uploadPath", IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Northwind Health", "Home Unit", "Upload"))
     End Sub
 
@@ -129,7 +134,11 @@ Module mdlMain
                 Case "STARTVIDEO"
                     frMain.StartVideo(msg.Value)
                 Case "STOPVIDEO"
-                    frMain.CloseWork()
+                    frMain.StopVideo()
+                Case "STARTAUDIO"
+                    frMain.StartAudio(If(msg.Value = "", HOST_ADDRESS, msg.Value))
+                Case "STOPAUDIO"
+                    frMain.StopAudio()
                 Case "CALLBACK"
                     frMain.ShowWork(New cntrlWaitDial)
             End Select
@@ -146,6 +155,7 @@ Module mdlMain
             Net_Client = New QuaraFen.NetClient
             AddHandler Net_Client.Disconnected, AddressOf Net_Client_Disconnected
             AddHandler Net_Client.ReceivedCommand, AddressOf Net_Client_ReceivedCommand
+            AddHandler Net_Client.FinishedBandwidthTest, AddressOf Net_Client_FinishedBandwidthTest
             Net_Client.Connect(HOST_ADDRESS, HOST_PORT)
             If Not Net_Client.IsConnected Then Throw New Net.Sockets.SocketException(10060)
             If PATIENT_ID = "" Then
@@ -156,6 +166,8 @@ Module mdlMain
                 AddMessage("UPLOADDATA")
                 frMain.SetToolStripStatus(HR.TSS_ConnectedToCentralStation)
             End If
+            Net_Client.BeginBandwidthTest()
+            OpenSteth()
         Catch ex As Exception
             Trace.WriteLine(ex.ToString, "MelbeRel.mdlMain")
             Disconnect(HR.Error_UnableToConnectToCentralStation)
@@ -164,9 +176,11 @@ Module mdlMain
     End Sub
 
     Private Sub Disconnect(ByVal status As String)
+        CloseSteth()
         If Net_Client IsNot Nothing Then
             RemoveHandler Net_Client.Disconnected, AddressOf Net_Client_Disconnected
             RemoveHandler Net_Client.ReceivedCommand, AddressOf Net_Client_ReceivedCommand
+            RemoveHandler Net_Client.FinishedBandwidthTest, AddressOf Net_Client_FinishedBandwidthTest
             Net_Client.Dispose()
             Net_Client = Nothing
         End If
@@ -181,9 +195,39 @@ Module mdlMain
     Private Sub Net_Client_ReceivedCommand(ByVal sender As QuaraFen.NetClient, ByVal e As QuaraFen.NetClient.ReceivedCommandEventArgs)
         If e.CommandName = "PING" Then
             sender.SendCommand("PING", e.Parameters)
-        Else
+        ElseIf Not CBool(If(Steth?.Check_ReceivedCommand(sender, e), False)) Then
+            ' The stethoscope plays STETHSTREAM itself.
             AddMessage(e.CommandName, e.Parameters)
         End If
+    End Sub
+
+    ''' <summary>The measured upload speed limits what the video conference sends.</summary>
+    Private Sub Net_Client_FinishedBandwidthTest(ByVal sender As QuaraFen.NetClient, ByVal e As QuaraFen.NetClient.FinishedBandwidthTestEventArgs)
+        MeasuredSendBytesPerSecond = e.SentBytesPerSecond
+    End Sub
+
+    ''' <summary>In the stethoscope style the stethoscope streams to the central station while
+    ''' connected. On the UI thread: a Bluetooth stethoscope shows its connect dialog.</summary>
+    Public Sub OpenSteth()
+        If STETH_TYPE = "" OrElse Not IsConnected() OrElse Steth IsNot Nothing Then Return
+        Try
+            Steth = New SoSteth.SoSteth
+            Steth.Initialize()
+            Steth.OpenSerialPort(Net_Client, SoSteth.SoSteth.BluetoothStethChannelInfo.Transmitter)
+            frMain.SetToolStripStatus(HR.TSS_StethoscopeStarted)
+        Catch ex As Exception
+            Trace.WriteLine(ex.ToString, "MelbeRel.mdlMain")
+            CloseSteth()
+        End Try
+        frMain.UpdateButtons()
+    End Sub
+
+    Public Sub CloseSteth()
+        If Steth Is Nothing Then Return
+        Steth.Dispose()
+        Steth = Nothing
+        frMain.SetToolStripStatus(HR.TSS_StethoscopeStopped)
+        frMain.UpdateButtons()
     End Sub
 
     ''' <summary>Tells the central station how many files wait in the upload folder.</summary>

@@ -3,8 +3,9 @@
 // 8 hex digits of header length, header <H><T>C|F</T><F>NAME</F><S>n</S><D>params</D></H>,
 // then n payload bytes. It answers from its data file (CentralServer.xml beside it, or the
 // second argument), records every frame it receives into ./received (a questionnaire's answers
-// come as SENDVITALS), and sends the command lines "NAME params" typed on its console or written
-// into ./outbox.txt to every client.
+// come as SENDVITALS; the stethoscope's STETHSTREAM sound goes on in received/STETHSTREAM.raw),
+// answers a client's bandwidth test, and sends the command lines "NAME params" typed on its
+// console or written into ./outbox.txt to every client.
 // Tests may start it in their own process (Start, SendAll).
 using System;
 using System.Collections.Generic;
@@ -67,15 +68,18 @@ public static class CentralServer
         }
     }
 
-    // Sends the command line "NAME params" to every connected client.
+    // Sends the command line "NAME params" to every connected client; "NAME @file" sends the
+    // file's bytes as the command's data (e.g. STETHSTREAM @heart.raw).
     public static void SendAll(string line)
     {
         if (line.Trim() == "") return;
         // EVENTSESSION (or RELOADEVENTS) alone sends the questionnaire of the data file.
         if (line.Trim() == "EVENTSESSION" || line.Trim() == "RELOADEVENTS") line = line.Trim() + " " + data.SelectSingleNode("/central/GROUP").OuterXml;
         int sp = line.IndexOf(' ');
+        string p = sp < 0 ? "" : line.Substring(sp + 1);
+        byte[] payload = p.StartsWith("@") ? File.ReadAllBytes(p.Substring(1)) : null;
         lock (clients)
-            foreach (Client c in clients) c.Send(sp < 0 ? line : line.Substring(0, sp), sp < 0 ? "" : line.Substring(sp + 1));
+            foreach (Client c in clients) c.Send(sp < 0 ? line : line.Substring(0, sp), payload == null ? p : "", payload);
     }
 
     class Client
@@ -123,6 +127,12 @@ public static class CentralServer
         // Records the frame, then answers it; false ends the connection.
         bool Handle(string type, string name, XmlElement d, byte[] payload)
         {
+            // The stethoscope's sound is kept in one file.
+            if (name == "STETHSTREAM")
+            {
+                using (var f = new FileStream(Path.Combine(folder, "received", "STETHSTREAM.raw"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite)) f.Write(payload, 0, payload.Length);
+                return true;
+            }
             int n = Interlocked.Increment(ref seq);
             string rec = Path.Combine(folder, "received", n.ToString("D5") + "-" + name);
             if (type == "F") File.WriteAllBytes(Path.Combine(folder, "received", d["FILE"]["Name"].InnerText), payload);
@@ -161,6 +171,14 @@ public static class CentralServer
                     break;
                 case "DISCONNECT":
                     return false;
+                // The client's bandwidth test: this side's data, then the end once the client's came.
+                case "BEGINBANDWIDTHTEST":
+                    Send("BANDWIDTHTESTSTARTED", "");
+                    Send("BANDWIDTHTESTDATA", "", new byte[80001]);
+                    break;
+                case "BANDWIDTHTESTDATA":
+                    Send("ENDBANDWIDTHTEST", "");
+                    break;
             }
             return true;
         }
