@@ -12,6 +12,18 @@ Public Class Sheduler
     ''' <param name="Variebles"></param>
     Public Event OnSheduler(ByVal Variebles As String)
 
+    ''' <summary>
+    ''' A schedule: on each of Days, at the hour and minute of each of Times, OnSheduler is raised
+    ''' with Variebles.
+    ''' </summary>
+    Public Sub New(ByVal Variebles As String, ByVal Days() As DayOfWeek, ByVal Times() As Date)
+        mvar_Variebles = Variebles
+        DList = Days
+        DTList = Times
+        ShedTimer = New System.Timers.Timer
+        AddHandler ShedTimer.Elapsed, AddressOf OnTimedEvent
+    End Sub
+
     Public Sub Dispose()
         If ShedTimer IsNot Nothing Then
             ShedTimer.Enabled = False
@@ -41,10 +53,11 @@ Public Class Sheduler
                     Dim aDateTime As Date = DTList(aHour)
                     ' Now is cut to the minute, so entries match only if stored with zero seconds.
                     Dim CurrentDate As New Date(Date.Now.Year, Date.Now.Month, Date.Now.Day, Date.Now.Hour, Date.Now.Minute, 0)
-                    If aDateTime.Equals(CurrentDate) Then
-                        ' Moves the matched entry a day ahead so later ticks in the same minute do
-                        ' not fire again. At 2000 ms, about 30 ticks fall within each minute.
-                        DTList(aHour) = aDateTime.AddDays(1)
+                    If aDateTime <= CurrentDate AndAlso aDateTime.TimeOfDay = CurrentDate.TimeOfDay Then
+                        ' Moves the matched entry to tomorrow so later ticks in the same minute do
+                        ' not fire again, and it matches on the next scheduled day. At 2000 ms,
+                        ' about 30 ticks fall within each minute.
+                        DTList(aHour) = CurrentDate.AddDays(1)
                         ' Handlers run on this new thread, not the timer's or the UI thread.
                         Dim TmpThred As New System.Threading.Thread(AddressOf sEvent)
                         TmpThred.Name = "Timed event handler"

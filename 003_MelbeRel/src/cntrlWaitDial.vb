@@ -3,13 +3,15 @@ Public Class cntrlWaitDial
 
     Private _StopRequested As Boolean
     Private _WaitForDialogThread As System.Threading.Thread
+    ''' <summary>The wait before the next dial.</summary>
+    Friend Shared WaitTime As TimeSpan = TimeSpan.FromMinutes(2)
 
     Public Sub WaitForDialing()
         SetCurrentThreadCulture()
 
-        ' Each pass shows the time left until two minutes from now, e.g. 95 seconds left shows 1
+        ' Each pass shows the time left until WaitTime from now, e.g. 95 seconds left shows 1
         ' minute and 35 seconds.
-        Dim TimeToNext As DateTime = DateTime.Now.AddMinutes(2)
+        Dim TimeToNext As DateTime = DateTime.Now.Add(WaitTime)
         Dim msg As String
         ' Cancel or application quit is noticed within about a second, since the loop sleeps one
         ' second per pass.
@@ -21,10 +23,10 @@ Public Class cntrlWaitDial
         End While
 
         ' Only a countdown that ran out queues the connect; cancel or quit ends the wait without
-        ' connecting.
+        ' connecting. The wait is hidden first, so a new wait that the connect shows stays.
         If Not gvar_Quit AndAlso Not _StopRequested Then
-            AddMessage("CONNECT", "")
             frMain.HideWaitForDial()
+            AddMessage("CONNECT", "")
         End If
 
         _WaitForDialogThread = Nothing
@@ -59,6 +61,7 @@ Public Class cntrlWaitDial
         _StopRequested = False
         Dim waitThread As System.Threading.Thread = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf WaitForDialing))
         waitThread.Name = "WaitForDialing"
+        _WaitForDialogThread = waitThread
         waitThread.Start()
     End Sub
 
