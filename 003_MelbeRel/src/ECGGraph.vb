@@ -103,10 +103,12 @@ Public Class ECGGraph
 
     End Sub
     ''' <summary>
-    ''' Clears CanWrite, then wakes suspended threads so they can see the stream is closed.
+    ''' Clears CanWrite and ends the drawing loop, then wakes suspended threads so they can see
+    ''' the stream is closed.
     ''' </summary>
     Public Overrides Sub Close()
         mvar_CanWrite = False
+        mvarShowGraph = False
         If Not g_Drawing Is Nothing AndAlso _
             g_Drawing.ThreadState = System.Threading.ThreadState.Suspended Then
             g_Drawing.Resume()

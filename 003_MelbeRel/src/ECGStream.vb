@@ -122,6 +122,8 @@ Public Class ECGStream
 
     Public Overrides Sub Close()
         mvar_CanWrite = False
+        ' Ends the drawing loop too.
+        mvarShowGraph = False
         ' CanWrite is cleared before the handle is set, so the woken sender sees False and leaves
         ' its loop.
         If g_SendData IsNot Nothing Then _SendNextDataWaitHandle.Set()

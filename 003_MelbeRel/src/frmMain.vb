@@ -214,6 +214,8 @@ Public Class frmMain
 
     ''' <summary>Shows (or hides) the ECG of the vital box, made for it once it is configured.</summary>
     Public Sub ShowECG(ByVal show As Boolean)
+        ' What draws in the view stops before the view changes.
+        SetECGStream(Nothing)
         If crvECGView IsNot Nothing Then
             crvECGView.Dispose()
             crvECGView = Nothing
@@ -224,7 +226,30 @@ Public Class frmMain
             crvECGView = New cntrECGView(mvar_VitalDevs.PBVital) With {.Dock = DockStyle.Fill}
             PWork.Controls.Add(crvECGView)
         End If
+        UpdateECGStream()
         UpdateButtons()
+    End Sub
+
+    ''' <summary>Sends the vital box's ECG to the central station while both are connected
+    ''' (ECGStream, which also draws in the ECG view when shown), else to the view's graph.</summary>
+    Public Sub UpdateECGStream()
+        If InvokeRequired Then
+            BeginInvoke(New MethodInvoker(AddressOf UpdateECGStream))
+        ElseIf IsConnected() AndAlso mvar_VitalDevs IsNot Nothing AndAlso mvar_VitalDevs.IsVitalConnected Then
+            SetECGStream(New ECGStream(Net_Client))
+        ElseIf crvECGView Is Nothing Then
+            SetECGStream(Nothing)
+        ElseIf mvar_VitalDevs.PBVital.ECGStream IsNot crvECGView.eGraph Then
+            crvECGView.eGraph = New ECGGraph(crvECGView.pbView.Handle)
+            SetECGStream(crvECGView.eGraph)
+        End If
+    End Sub
+
+    ''' <summary>Closes the stream the vital box writes its ECG to and gives it stream.</summary>
+    Private Sub SetECGStream(ByVal stream As IO.Stream)
+        If mvar_VitalDevs Is Nothing OrElse mvar_VitalDevs.PBVital Is Nothing Then Return
+        If mvar_VitalDevs.PBVital.ECGStream IsNot Nothing Then mvar_VitalDevs.PBVital.ECGStream.Close()
+        mvar_VitalDevs.PBVital.ECGStream = stream
     End Sub
 
     ''' <summary>Ends the program's work: devices, connection and the threads that check isClosing.</summary>
@@ -244,9 +269,17 @@ Public Class frmMain
         Net_Client = Nothing
     End Sub
 
+    ''' <summary>Ends the ECG view's recording, which the view waits for: the packets the box
+    ''' recorded are saved for upload, as the vital session saves its recording, and the station
+    ''' is told.</summary>
     Private Sub TimerWaveRecord_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerWaveRecord.Tick
         TimerWaveRecord.Enabled = False
-        If mvar_VitalDevs IsNot Nothing AndAlso mvar_VitalDevs.PBVital IsNot Nothing Then mvar_VitalDevs.PBVital.BRecording_Wave = False
+        If mvar_VitalDevs Is Nothing OrElse mvar_VitalDevs.PBVital Is Nothing Then Return
+        Dim box As IXSARA2.VPBVital = mvar_VitalDevs.PBVital
+        box.BRecording_Wave = False
+        Dim xml As String = String.Format("<ECGSESION><KEY>{0}</KEY><DT>{1:MM/dd/yyyy HH:mm:ss}</DT><ECG>{2}</ECG></ECGSESION>", PATIENT_ID, Date.Now, Convert.ToBase64String(box.RecordStream.ToArray))
+        IO.File.WriteAllBytes(CreateDocECG(String.Format("VIG{0:yyyyMMddHHmmssfff}.SOV", Date.Now)), System.Text.Encoding.Default.GetBytes(xml))
+        SendUploadFilesCount()
     End Sub
 
     Private Sub SetReading(ByVal lbl As Label, ByVal value As String)
@@ -296,6 +329,7 @@ Public Class frmMain
     Private Sub mvar_VitalDevs_VPBLoaded() Handles mvar_VitalDevs.VPBLoaded
         SetToolStripStatus(String.Empty)
         UpdateButtons()
+        UpdateECGStream()
     End Sub
 
     Private Sub mvar_VitalDevs_PBDisconnected() Handles mvar_VitalDevs.PBDisconnected

@@ -112,6 +112,7 @@ Module mdlMain
                     SiteName = site.DocumentElement("SITENAME").InnerText
                     frMain.SetToolStripStatus(HR.TSS_ConnectedToCentralStation & ", " & String.Format(HR.SiteNameAndId, SiteName, SiteID))
                     frMain.UpdateButtons()
+                    frMain.UpdateECGStream()
                 Case "SENDVITALS"
                     If IsConnected() Then Net_Client.SendCommand("SENDVITALS", "", Text.Encoding.Default.GetBytes(msg.Value))
                 Case "ECGFREEZE"
@@ -186,6 +187,7 @@ Module mdlMain
         End If
         frMain.SetToolStripStatus(status)
         frMain.UpdateButtons()
+        frMain.UpdateECGStream()
     End Sub
 
     Private Sub Net_Client_Disconnected(ByVal sender As QuaraFen.NetClient, ByVal e As QuaraFen.NetClient.DisconnectedEventArgs)
