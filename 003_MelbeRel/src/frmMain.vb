@@ -24,6 +24,10 @@ Public Class frmMain
     Private WithEvents mvar_Session As cntrlVsession
     Private WithEvents mvar_Events As Events
     Private Volume As New VolumeControl
+    ''' <summary>The status in large type above the status strip, and the upload's progress.</summary>
+    Friend Status As New ucStatus With {.Dock = DockStyle.Bottom, .Visible = False}
+    Friend SendProgress As New ucSendProgress With {.Dock = DockStyle.Bottom, .Height = 90, .Visible = False}
+    Private WithEvents mvar_Sheduler As Sheduler
 
     Public Sub New()
         Text = ApplicationTitle
@@ -53,7 +57,7 @@ Public Class frmMain
         AddButton("Off", "off_{0}")
         Dim ssMain As New StatusStrip
         ssMain.Items.Add(tssStatus)
-        Controls.AddRange(New Control() {PWork, pReadings, tsMain, ssMain})
+        Controls.AddRange(New Control() {PWork, Status, SendProgress, pReadings, tsMain, ssMain})
     End Sub
 
     Private Function NewReading(ByVal panel As FlowLayoutPanel, ByVal caption As String) As Label
@@ -93,7 +97,7 @@ Public Class frmMain
             Case "Louder" : Volume.Increase()
             Case "Softer" : Volume.Decrease()
             Case "Mute" : Volume.ToggleMute()
-            Case "Off" : Close()
+            Case "Off" : Shutdown() : ShowWork(New cntSafeToTurnOff)
         End Select
     End Sub
 
@@ -121,7 +125,35 @@ Public Class frmMain
             BeginInvoke(New Action(Of String)(AddressOf SetToolStripStatus), msg)
         Else
             tssStatus.Text = msg
+            Status.UpdateStatus(msg)
+            Status.Visible = msg <> ""
+            Status.Close()
         End If
+    End Sub
+
+    ''' <summary>Shows the upload's progress from any thread: sent of count files; all sent hides it.</summary>
+    Public Sub SetSendProgress(ByVal sent As Short, ByVal count As Short)
+        If InvokeRequired Then
+            BeginInvoke(New Action(Of Short, Short)(AddressOf SetSendProgress), sent, count)
+            Return
+        End If
+        If sent = 0 Then SendProgress.Start(count, HR.Progress_SendingDataToCentralStation)
+        SendProgress.UpdateValue(sent, If(sent < count, HR.Progress_SendingDataToCentralStation, HR.TSS_DataSuccessfullyTransmitted))
+        SendProgress.Visible = sent < count
+    End Sub
+
+    ''' <summary>The central station's ALARM, e.g. &lt;ALARM TIME="09:30" DAYS="Monday,Thursday"&gt;VITALSESSION&lt;/ALARM&gt;,
+    ''' schedules its message to be posted at that minute on those days (it replaces the last).</summary>
+    Public Sub SetAlarm(ByVal alarm As String)
+        Dim x As New Xml.XmlDocument
+        x.LoadXml(alarm)
+        If mvar_Sheduler IsNot Nothing Then mvar_Sheduler.Dispose()
+        mvar_Sheduler = New Sheduler(x.DocumentElement.InnerText, x.DocumentElement.GetAttribute("DAYS").Split(","c).Select(Function(d) CType([Enum].Parse(GetType(DayOfWeek), d), DayOfWeek)).ToArray, {Date.Parse(x.DocumentElement.GetAttribute("TIME"))})
+        mvar_Sheduler.Start()
+    End Sub
+
+    Private Sub mvar_Sheduler_OnSheduler(ByVal Variebles As String) Handles mvar_Sheduler.OnSheduler
+        AddMessage(Variebles)
     End Sub
 
     Public Sub UpdateButtons()

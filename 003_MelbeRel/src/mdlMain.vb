@@ -31,6 +31,9 @@ Module mdlMain
     Public STETH_TYPE As String
     ''' <summary>The stethoscope that streams to the central station.</summary>
     Public Steth As SoSteth.SoSteth
+    ''' <summary>The dial-up link, used in place of the network once dial-up is chosen.</summary>
+    Public dialupcon As New DialUpClient.DialUp
+    Public UseDialUp As Boolean
 
     Public Sub AddMessage(ByVal Name As String, Optional ByVal Value As String = "")
         SyncLock Messages
@@ -103,6 +106,7 @@ Module mdlMain
                     Disconnect(HR.TSS_DisconnectedFromCentralStation)
                 Case "DISCONNECTED"
                     Disconnect(HR.TSS_CentralStationIsOffLine)
+                    Call New frmrConnection().Show(frMain)
                 Case "NETWORK"
                     frMain.UpdateButtons()
                 Case "CONNECTED"
@@ -142,6 +146,8 @@ Module mdlMain
                     frMain.StopAudio()
                 Case "CALLBACK"
                     frMain.ShowWork(New cntrlWaitDial)
+                Case "ALARM"
+                    frMain.SetAlarm(msg.Value)
             End Select
         Catch ex As Exception
             Trace.WriteLine(ex.ToString, "MelbeRel.mdlMain")
@@ -151,6 +157,13 @@ Module mdlMain
     ''' <summary>Connects to the central station and names the patient this unit serves.</summary>
     Private Sub Connect()
         If IsConnected() Then Return
+        ' Over dial-up, a link that is down waits and dials again (the wait-dial countdown, shown
+        ' after a last countdown's HideWaitForDial).
+        If UseDialUp AndAlso dialupcon.GetConnStatus <> DialUpClient.ConnectionStatus.WM_RAS_CONNECTED Then
+            frMain.SetToolStripStatus(HR.RASStatus_Disconnected)
+            frMain.BeginInvoke(New MethodInvoker(Sub() frMain.ShowWork(New cntrlWaitDial)))
+            Return
+        End If
         frMain.SetToolStripStatus(HR.TSS_ConnectingToCentralStation)
         Try
             Net_Client = New QuaraFen.NetClient
@@ -270,11 +283,16 @@ Module mdlMain
 
     ''' <summary>The WiFi choice: the connection goes over the network.</summary>
     Public Sub startWiFi()
+        UseDialUp = False
+        frMain.CloseWork()
         AddMessage("CONNECT")
     End Sub
 
-    ''' <summary>The dial-up choice: not joined to a dial-up connection yet.</summary>
+    ''' <summary>The dial-up choice: the connection waits for the dial-up link.</summary>
     Public Sub startDialup()
+        UseDialUp = True
+        frMain.CloseWork()
+        AddMessage("CONNECT")
     End Sub
 End Module
 
