@@ -223,9 +223,9 @@ Public Class cntrlVsession
         If DResult = DialogResult.OK Then
             lastPrompt = Nothing
             ' WeightStatus is still 0 here, which is the value the handler needs to accept the
-            ' entry.
+            ' entry; the handler counts it up, so the main form is given the good status itself.
             Call mvar_VitalDevs_WeightReceived(dlgwgt.LBSValue, dlgwgt.KGSValue, WeightStatus)
-            Call frMain.mvar_VitalDevs_WeightReceived(dlgwgt.LBSValue, dlgwgt.KGSValue, WeightStatus)
+            Call frMain.mvar_VitalDevs_WeightReceived(dlgwgt.LBSValue, dlgwgt.KGSValue, 0)
         ElseIf DResult <> DialogResult.Abort Then
             Call NextVital()
         End If
