@@ -167,6 +167,7 @@ Public Class frmMain
         SetImages(tsbConnect, If(connected, "disconnect_{0}", "connect_{0}"))
         SetImages(tsbECG, If(crvECGView Is Nothing, "ecgshow_{0}", "ecghide_{0}"))
         tsbECG.Enabled = VPB_PORT > 0
+        tsMain.Items("Network").Visible = WIFICONFIG
         tsbSteth.Visible = STETH_TYPE <> ""
         SetImages(tsbSteth, If(Steth Is Nothing, "StethOff", "StethOn") & If(STETH_TYPE = "Bluetooth", "Littmann3200", ""))
         Text = ApplicationTitle & If(connected AndAlso SiteName <> "", " - " & String.Format(HR.SiteNameAndId, SiteName, SiteID), "")

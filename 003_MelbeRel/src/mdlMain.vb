@@ -18,6 +18,8 @@ Module mdlMain
     Public HOST_ADDRESS As String
     Public HOST_PORT As Short
     Public AUTOCONNECT As Boolean
+    ''' <summary>The configuration tool's "Enable WiFi Configuration": the toolbar offers the WiFi/dial-up choice.</summary>
+    Public WIFICONFIG As Boolean
     Public PATIENT_ID, SiteID, SiteName, PhoneNumber, Language As String
     ''' <summary>Serial ports of the devices: 0 none, 999 entered by hand.</summary>
     Public VPB_PORT, BP_PORT, SPO2_PORT, GL_PORT, SCALE_PORT, TEMPERATURE_PORT As Integer
@@ -58,6 +60,7 @@ Module mdlMain
         HOST_ADDRESS = config.GetString("connection/hostAddress", "127.0.0.1")
         HOST_PORT = config.GetInteger("connection/hostPort", 5555)
         AUTOCONNECT = config.GetBoolean("AUTOCONNECT", True)
+        WIFICONFIG = config.GetBoolean("WIFICONFIG", False)
         PATIENT_ID = config.GetString("patients/defaultPatient/patientId", "")
         SiteID = config.GetString("connection/siteId", "")
         PhoneNumber = config.GetString("connection/phoneNumber", "")

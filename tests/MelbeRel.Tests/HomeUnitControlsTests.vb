@@ -21,7 +21,7 @@ Public Class HomeUnitControlsTests
         Dim off As String = Path.Combine(_dir, "off.sh")
         File.WriteAllText(off, "#!/bin/sh" & vbLf & "echo ""$@"" > " & Path.Combine(_dir, "off.txt") & vbLf)
         Process.Start("chmod", "+x " & off).WaitForExit()
-        File.WriteAllText(Path.Combine(_dir, "configHomeUnit.xml"), "<configuration><connection><hostPort>1</hostPort></connection><homeUnit><shutdownCommand>" &
+        File.WriteAllText(Path.Combine(_dir, "configHomeUnit.xml"), "<configuration><WIFICONFIG>true</WIFICONFIG><connection><hostPort>1</hostPort></connection><homeUnit><shutdownCommand>" &
             off & "</shutdownCommand></homeUnit></configuration>")
         gvar_Quit = False
         frMain = New frmMain
@@ -29,6 +29,7 @@ Public Class HomeUnitControlsTests
         ' The window's start loads the unit's own settings: the test's take their place.
         SoConfigFile.ConfigFile.Instance.LoadCommon(_dir, "configHomeUnit.xml", False)
         ReadSettings()
+        frMain.UpdateButtons()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -90,6 +91,9 @@ Public Class HomeUnitControlsTests
         Pump(Function() frMain.tssStatus.Text = HR.Error_UnableToConnectToCentralStation)
         Assert.Equal(HR.Error_UnableToConnectToCentralStation, frMain.tssStatus.Text)
         Assert.False(UseDialUp)
+        WIFICONFIG = False
+        frMain.UpdateButtons()
+        Assert.False(frMain.tsMain.Items("Network").Visible)
     End Sub
 
     <Fact>
