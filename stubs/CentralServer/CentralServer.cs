@@ -79,7 +79,11 @@ public static class CentralServer
         string p = sp < 0 ? "" : line.Substring(sp + 1);
         byte[] payload = p.StartsWith("@") ? File.ReadAllBytes(p.Substring(1)) : null;
         lock (clients)
-            foreach (Client c in clients) c.Send(sp < 0 ? line : line.Substring(0, sp), payload == null ? p : "", payload);
+            foreach (Client c in clients)
+            {
+                if (line.StartsWith("PING")) lock (c.pinged) c.pinged.Add(p);
+                c.Send(sp < 0 ? line : line.Substring(0, sp), payload == null ? p : "", payload);
+            }
     }
 
     class Client
@@ -87,6 +91,7 @@ public static class CentralServer
         readonly TcpClient tcp;
         readonly NetworkStream stream;
         XmlElement user;
+        public readonly HashSet<string> pinged = new HashSet<string>(); // pings sent from the console
 
         public Client(TcpClient t) { tcp = t; stream = t.GetStream(); }
 
@@ -166,7 +171,8 @@ public static class CentralServer
                     var ps = (XmlElement)patient.ParentNode;
                     Send("CONNECTED", "<SITE><SITEID>" + ps.GetAttribute("id") + "</SITEID><SITENAME>" + SecurityEsc(ps.GetAttribute("name")) + "</SITENAME></SITE>");
                     break;
-                case "PING":
+                case "PING": // a client's ping is echoed; the echo of our own ping is not
+                    lock (pinged) if (pinged.Remove(d.InnerXml)) break;
                     Send("PING", d.InnerXml);
                     break;
                 case "DISCONNECT":
