@@ -58,7 +58,7 @@ signed char de(unsigned char h, int timeout, short *data, unsigned char *kind) {
     if (*fd_at(h) < 0) return -1;
     if (lengths[h] == sizeof lines[h]) lengths[h] = 0;
     struct pollfd p = { fds[h], POLLIN, 0 };
-    if (poll(&p, 1, timeout) == 0) return 0;
+    if (poll(&p, 1, timeout) <= 0) return 0;
     ssize_t r = (p.revents & POLLIN) ? read(fds[h], lines[h] + lengths[h], sizeof lines[h] - lengths[h]) : -1;
     if (r <= 0) { StopHandler(h); return -1; }
     lengths[h] += r;
