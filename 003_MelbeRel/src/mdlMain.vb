@@ -258,13 +258,16 @@ Module mdlMain
     End Sub
 
     ''' <summary>Sends the files waiting in the upload folder (vitals, ECG recordings) to the central
-    ''' station; each one sent leaves the folder.</summary>
+    ''' station, its progress shown; each one sent leaves the folder.</summary>
     Private Sub UploadFiles()
         If Not IsConnected() OrElse Not IO.Directory.Exists(PatientUploadPath) Then Return
         Dim files As String() = IO.Directory.GetFiles(PatientUploadPath)
-        For Each f As String In files
-            If Net_Client.SendFile(f) Then IO.File.Delete(f)
+        If files.Length = 0 Then Return
+        For i As Integer = 0 To files.Length - 1
+            frMain.SetSendProgress(i, files.Length)
+            If Net_Client.SendFile(files(i)) Then IO.File.Delete(files(i))
         Next
+        frMain.SetSendProgress(files.Length, files.Length)
     End Sub
 
     ''' <summary>The full name of a new ECG document in the upload folder.</summary>
