@@ -62,11 +62,17 @@ Imports System.Reflection
         MyBase.Commit(savedState)
 
         ' Method to register the control
+        ' Mono's installutil passes no parameters: the program's own folder is then the install folder.
+        If Context Is Nothing Then Context = New InstallContext() : Context.Parameters("InstallDir") = Path.GetDirectoryName(GetType(Installer1).Assembly.Location)
         If Context.Parameters.ContainsKey("InstallDir") Then
             Dim controlPath As String = Context.Parameters("InstallDir")
             Dim strOCXFilePath As String = Path.Combine(controlPath, "vcprox.ocx")
             Trace.WriteLine("registering ocx at """ & strOCXFilePath & """")
-            Process.Start("regsvr32.exe", "/s """ & strOCXFilePath & """ ""/i:Jane Doe / Northwind Health|LICENSE-KEY-PLACEHOLDER""")
+            Try
+                Process.Start("regsvr32.exe", "/s """ & strOCXFilePath & """ ""/i:Jane Doe / Northwind Health|LICENSE-KEY-PLACEHOLDER""")
+            Catch ex As System.ComponentModel.Win32Exception
+                Trace.WriteLine(ex.Message) ' no regsvr32 (and no COM) off Windows
+            End Try
 
 
             MoveLicenseFileToProgramData(controlPath)
@@ -77,6 +83,7 @@ Imports System.Reflection
     End Sub
 
     Public Sub SetPermissions()
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return ' no Windows access rules (ACLs) off Windows
         Dim fileAssembly As Assembly
         Dim typeName As Type
         Dim someMethod As MethodInfo
@@ -173,6 +180,7 @@ Imports System.Reflection
     End Sub
 
     Public Sub SetFilePermissionToEveryone(ByVal filePath As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return ' no Windows access rules (ACLs) off Windows
         ' Create an empty FileSecurity object.
         Dim fSecurity As New FileSecurity()
         Dim user = New NTAccount("", "Everyone")

@@ -489,7 +489,7 @@ Module mdlMain
                     item.Tag = ob.PatientID.ToString
                     item.SubItems.Add(ob.PatientVisibleID)
                     item.SubItems.Add(ob.CreatedDate)
-                    item.SubItems.Add(ob.SiteName)
+                    item.SubItems.Add(New ListViewItem.ListViewSubItem(item, ob.SiteName) With {.Name = "SiteName", .Tag = ob.SiteID})
                     If PATIENT_ID = item.Tag.ToString Then
                         item.Selected = True
                     End If

@@ -81,7 +81,7 @@ public static class WebService
                     new XElement(m + "ObjectID", (string)p.Attribute("id")), new XElement(m + "Name", (string)p.Attribute("name")),
                     new XElement(m + "PatientID", (string)p.Attribute("id")), new XElement(m + "PatientName", (string)p.Attribute("name")),
                     new XElement(m + "PatientVisibleID", (string)p.Attribute("visibleId")), new XElement(m + "CreatedDate", (string)p.Attribute("created")),
-                    new XElement(m + "SiteName", sites[(string)p.Attribute("site")])));
+                    new XElement(m + "SiteName", sites[(string)p.Attribute("site")]), new XElement(m + "SiteID", (string)p.Attribute("site"))));
             Reply(c, Mit, name, new XElement(m + "ContainedObjects", items));
         }
         else

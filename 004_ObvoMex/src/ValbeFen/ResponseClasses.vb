@@ -26,6 +26,7 @@ Namespace ValbeFen
         Public Property PatientVisibleID As String
         Public Property CreatedDate As String
         Public Property SiteName As String
+        Public Property SiteID As Integer
     End Class
 
     <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://miteren.net/")>  _
