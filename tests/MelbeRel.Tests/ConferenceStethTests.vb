@@ -60,16 +60,6 @@ Public Class ConferenceStethTests
         Assert.True(Pump(Function() SiteName = "North Clinic"))
     End Sub
 
-    Private Shared Function Pump(ByVal done As Func(Of Boolean)) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(10)
-        Do Until done() OrElse Date.Now > until
-            MessageLoop(Nothing, Nothing)
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
-
     Private Function Received(ByVal name As String) As Byte()
         Using f As New FileStream(Path.Combine(_dir, name), FileMode.OpenOrCreate, FileAccess.Read, FileShare.ReadWrite), m As New MemoryStream
             f.CopyTo(m)

@@ -18,16 +18,8 @@ Public Class EcgTests
     Private ReadOnly _received As New BlockingCollection(Of NetClient.ReceivedCommandEventArgs)
 
     Public Sub New()
-        Dim port As Integer = 23000
-        Do
-            _listener = New TcpListener(IPAddress.Loopback, port)
-            Try
-                _listener.Start()
-                Exit Do
-            Catch ex As SocketException
-                port += 1
-            End Try
-        Loop
+        _listener = FreeListener(23000)
+        Dim port As Integer = CType(_listener.LocalEndpoint, IPEndPoint).Port
         Directory.CreateDirectory(_dir)
         Environment.SetEnvironmentVariable("SO_COMDIR", _dir)
         Dim root As String = AppDomain.CurrentDomain.BaseDirectory
@@ -57,17 +49,6 @@ Public Class EcgTests
         _box.WaitForExit()
         Directory.Delete(_dir, True)
     End Sub
-
-    ''' <summary>Runs the message loop and the window's queued calls until done holds (10 s at most).</summary>
-    Private Shared Function Pump(ByVal done As Func(Of Boolean)) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(10)
-        Do Until done() OrElse Date.Now > until
-            MessageLoop(Nothing, Nothing)
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
 
     ''' <summary>Shows the ECG view once the unit has connected to the station and it has taken
     ''' the patient (or once no station was found), and waits for the box's first ECG in it.</summary>

@@ -40,16 +40,6 @@ Public Class HomeUnitControlsTests
         Directory.Delete(_dir, True)
     End Sub
 
-    Private Shared Function Pump(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 8) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(seconds)
-        Do Until done() OrElse Date.Now > until
-            MessageLoop(Nothing, Nothing)
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
-
     Private Function Saved() As String
         Dim config As New Xml.XmlDocument
         config.Load(Path.Combine(_dir, "configHomeUnit.xml"))

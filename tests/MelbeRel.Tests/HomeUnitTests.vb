@@ -19,16 +19,8 @@ Public Class HomeUnitTests
     Private ReadOnly _received As New BlockingCollection(Of NetClient.ReceivedCommandEventArgs)
 
     Public Sub New()
-        Dim port As Integer = 21000
-        Do
-            _listener = New TcpListener(IPAddress.Loopback, port)
-            Try
-                _listener.Start()
-                Exit Do
-            Catch ex As SocketException
-                port += 1
-            End Try
-        Loop
+        _listener = FreeListener(21000)
+        Dim port As Integer = CType(_listener.LocalEndpoint, IPEndPoint).Port
         Directory.CreateDirectory(_dir)
         File.WriteAllText(Path.Combine(_dir, "configHomeUnit.xml"), "<configuration><connection><hostAddress>127.0.0.1</hostAddress><hostPort>" & port &
             "</hostPort></connection><patients><defaultPatient><patientId>1001</patientId></defaultPatient></patients><homeUnit><uploadPath>" & Path.Combine(_dir, "up") &
@@ -46,17 +38,6 @@ Public Class HomeUnitTests
         _listener.Stop()
         Directory.Delete(_dir, True)
     End Sub
-
-    ''' <summary>Runs the message loop and the window's queued calls until done holds (5 s at most).</summary>
-    Private Shared Function Pump(ByVal done As Func(Of Boolean)) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(5)
-        Do Until done() OrElse Date.Now > until
-            MessageLoop(Nothing, Nothing)
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
 
     ''' <summary>Connects as the program does and returns what the station got first.</summary>
     Private Function Connect() As NetClient.ReceivedCommandEventArgs

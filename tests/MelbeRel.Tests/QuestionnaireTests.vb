@@ -27,15 +27,6 @@ Public Class QuestionnaireTests
         Directory.Delete(_dir, True)
     End Sub
 
-    Private Shared Function Pump(ByVal done As Func(Of Boolean)) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(5)
-        Do
-            If done() Then Return True
-            MessageLoop(Nothing, Nothing) : Application.DoEvents() : Thread.Sleep(10)
-        Loop Until Date.Now > until
-        Return False
-    End Function
-
     ''' <summary>Clicks the questionnaire's button of that name (an answer's text, or NextQ).</summary>
     Private Shared Function Click(ByVal name As String) As Boolean
         Dim b = frMain.PWork.Controls.Find(name, True).OfType(Of Button).FirstOrDefault

@@ -51,16 +51,6 @@ Public Class VitalsSessionTests
         _devices.Last.StandardOutput.ReadLine()
     End Sub
 
-    Private Shared Function Pump(ByVal done As Func(Of Boolean), ByVal seconds As Integer) As Boolean
-        Dim until As Date = Date.Now.AddSeconds(seconds)
-        Do Until done() OrElse Date.Now > until
-            MessageLoop(Nothing, Nothing)
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
-
     ''' <summary>Starts a session as the station does, its ECG recording cut to half a second.</summary>
     Private Function StartSession() As cntrlVsession
         AddMessage("STARTVITALS")
