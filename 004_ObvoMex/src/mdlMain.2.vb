@@ -191,6 +191,8 @@ Module mdlMain
                 Case "RELOADEVENTS"
                 Case "DICICON"
                     frMain.UpdateButtons()
+                Case "GetSiteList"
+                    GetSiteList()
                 Case "getPatientListFromWeb"
                     getPatientListFromWeb(WEB_ADDRESS, enterpriseuserid, enterprisepassword)
             End Select
@@ -262,14 +264,14 @@ Module mdlMain
                     config.Save()
                     '</Config>
                     frMain.UpdateButtons()
-                    ' In stethoscope mode, the name prompt is queued and the site list is filled.
+                    ' In stethoscope mode, the name prompt and the site list are queued.
                     ' Otherwise, a Professional login asks the server for folders and an
                     ' Enterprise login queues the web patient list. Any other LoginType leaves the
                     ' list untouched.
                     Dim isSite As Boolean = False
                     If IsUsingSteth() Then
                         AddMessage("SHOWNAMEINPUT")
-                        GetSiteList()
+                        AddMessage("GetSiteList") ' the list's controls are filled on the window's thread
                     Else
                         isSite = True
                     End If

@@ -4,6 +4,22 @@ Imports System.Xml
 ' program's start, and answering the modal dialogs a job opens.
 <CollectionDefinition("ObvoMex program", DisableParallelization:=True)>
 Public Class ProgramCollection
+    Implements ICollectionFixture(Of HomeUnitFiles)
+End Class
+
+''' <summary>The tests write the machine's Home Unit folder: its files are put back afterwards.</summary>
+Public Class HomeUnitFiles
+    Implements IDisposable
+    Private ReadOnly files As Dictionary(Of String, Byte()) = If(Directory.Exists(HomeUnit), Directory.GetFiles(HomeUnit).ToDictionary(Function(f) f, Function(f) File.ReadAllBytes(f)), New Dictionary(Of String, Byte()))
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Directory.GetFiles(HomeUnit)
+            File.Delete(f)
+        Next
+        For Each f In files
+            File.WriteAllBytes(f.Key, f.Value)
+        Next
+    End Sub
 End Class
 
 Public Module ProgramHelpers
