@@ -16,8 +16,8 @@ Public Class frmSetup
 
     Public Sub New()
         Text = "Vitals Setup"
-        AutoSize = True
-        Dim grid As New TableLayoutPanel With {.ColumnCount = 5, .AutoSize = True, .Dock = DockStyle.Top}
+        ClientSize = New Drawing.Size(620, 250)
+        Dim grid As New TableLayoutPanel With {.ColumnCount = 5, .Dock = DockStyle.Fill}
         For Each h As String In {"Device", "Port", "Mode", "Show", "Image"}
             grid.Controls.Add(New Label With {.Text = h, .AutoSize = True})
         Next
