@@ -22,7 +22,6 @@ Public Class Conference
     Private _waveIn As IvcproWaveInDeviceX
     Private _localIp As String
     Private _connection As Object
-    Private _connected As Integer
 
     ''' <summary>Bytes per second the conference needs each way (8 kHz, 8-bit, mono).</summary>
     Public ReadOnly Property BandwidthNeeded() As Integer
@@ -67,7 +66,6 @@ Public Class Conference
         End If
         Dim connection As New Object
         _connection = connection
-        _connected = 1
         RaiseEvent Connected()
         Dim watcher As New Threading.Thread(Sub() Watch(connection))
         watcher.IsBackground = True
@@ -79,19 +77,15 @@ Public Class Conference
         Do While _connection Is connection AndAlso _client.getConnectionStatus(timeLeft) = StatusConnected
             Threading.Thread.Sleep(200)
         Loop
-        If _connection Is connection Then EndConnection()
-    End Sub
-
-    Private Sub EndConnection()
-        If Threading.Interlocked.Exchange(_connected, 0) = 1 Then RaiseEvent Disconnected()
+        If Threading.Interlocked.CompareExchange(_connection, Nothing, connection) Is connection Then RaiseEvent Disconnected()
     End Sub
 
     ''' <summary>Leaves the conference.</summary>
     Public Sub Shutdown()
         If _client Is Nothing Then Return
-        _connection = Nothing
+        Dim connection As Object = Threading.Interlocked.Exchange(_connection, Nothing)
         _client.disconnect_client()
-        EndConnection()
+        If connection IsNot Nothing Then RaiseEvent Disconnected()
     End Sub
 
     ''' <summary>The audio set-up: the recording device (saved) and its level (kept by the mixer).</summary>
