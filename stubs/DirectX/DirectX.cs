@@ -5,19 +5,17 @@
 using System;
 using System.ComponentModel;
 using System.Drawing;
-using System.IO;
-using System.Threading;
 using System.Windows.Forms;
 
 namespace Microsoft.DirectX.Direct3D
 {
-    public enum DeviceType { Hardware = 1, Reference = 2, Software = 3 }
-    [Flags] public enum CreateFlags { SoftwareVertexProcessing = 32, HardwareVertexProcessing = 64 }
-    [Flags] public enum ClearFlags { Target = 1, ZBuffer = 2, Stencil = 4 }
-    public enum PresentInterval { Default = 0, One = 1, Immediate = -2147483648 }
-    public enum SwapEffect { Discard = 1, Flip = 2, Copy = 3 }
+    public enum DeviceType { Hardware = 1 }
+    [Flags] public enum CreateFlags { SoftwareVertexProcessing = 32 }
+    [Flags] public enum ClearFlags { Target = 1 }
+    public enum PresentInterval { Immediate = -2147483648 }
+    public enum SwapEffect { Discard = 1 }
     public enum Format { Unknown = 0 }
-    public enum PrimitiveType { PointList = 1, LineList = 2, LineStrip = 3 }
+    public enum PrimitiveType { LineStrip = 3 }
     [Flags] public enum VertexFormats { Transformed = 4, Diffuse = 64 }
 
     public class PresentParameters
