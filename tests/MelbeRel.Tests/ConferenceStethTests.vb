@@ -15,17 +15,8 @@ Public Class ConferenceStethTests
 
     Public Sub New()
         Directory.CreateDirectory(_dir)
-        ' The station's port goes As Short.
-        Dim port As Integer = 22000
-        Do
-            Try
-                _servers = {CentralServer.Start(port, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CentralServer.xml"), _dir),
-                    New Sockets.TcpListener(IPAddress.Loopback, 0), New Sockets.TcpListener(IPAddress.Loopback, 0)}
-                Exit Do
-            Catch ex As Sockets.SocketException
-                port += 1
-            End Try
-        Loop
+        _servers = {FreeListener(22000, Function(p) CentralServer.Start(p, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CentralServer.xml"), _dir)),
+            New Sockets.TcpListener(IPAddress.Loopback, 0), New Sockets.TcpListener(IPAddress.Loopback, 0)}
         _servers(1).Start()
         _servers(2).Start()
     End Sub

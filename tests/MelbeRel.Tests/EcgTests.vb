@@ -22,12 +22,7 @@ Public Class EcgTests
         Dim port As Integer = CType(_listener.LocalEndpoint, IPEndPoint).Port
         Directory.CreateDirectory(_dir)
         Environment.SetEnvironmentVariable("SO_COMDIR", _dir)
-        Dim root As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(root, "stubs/devices/devices.py"))
-            root = Path.GetDirectoryName(root.TrimEnd("/"c))
-        Loop
-        _box = Process.Start(New ProcessStartInfo("python3", Path.Combine(root, "stubs/devices/devices.py") & " vitalbox 41 --hr 240 --ecg 400") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        _box.StandardOutput.ReadLine()
+        _box = Device("vitalbox 41 --hr 240 --ecg 400")
         File.WriteAllText(Path.Combine(_dir, "configHomeUnit.xml"), "<configuration><connection><hostAddress>127.0.0.1</hostAddress><hostPort>" & port &
             "</hostPort></connection><patients><defaultPatient><patientId>101</patientId></defaultPatient></patients><homeUnit><uploadPath>" & Path.Combine(_dir, "up") &
             "</uploadPath><devices><vpb><port>41</port></vpb></devices></homeUnit></configuration>")
@@ -53,16 +48,12 @@ Public Class EcgTests
     ''' <summary>Shows the ECG view once the unit has connected to the station and it has taken
     ''' the patient (or once no station was found), and waits for the box's first ECG in it.</summary>
     Private Sub ShowEcg(ByVal withStation As Boolean)
-        AddMessage("CONNECT")
         If Not withStation Then
+            AddMessage("CONNECT")
             _listener.Stop()
             Assert.True(Pump(Function() frMain.tssStatus.Text = Global.MelbeRel.My.Resources.HealthResorce.Error_UnableToConnectToCentralStation))
         Else
-            Dim accepted = _listener.AcceptSocketAsync()
-            Assert.True(Pump(Function() accepted.IsCompleted))
-            _station = New NetClient
-            AddHandler _station.ReceivedCommand, Sub(s, e) _received.Add(e)
-            _station.AttachAndMonitor(New TCPClientEX With {.Client = accepted.Result})
+            _station = AcceptStation(_listener, _received)
             Assert.Equal("PATIENT", Take("PATIENT").CommandName)
             _station.SendCommand("CONNECTED", "<SITE><SITEID>1</SITEID><SITENAME>North Clinic</SITENAME></SITE>")
             Assert.True(Pump(Function() SiteName = "North Clinic"))

@@ -41,12 +41,7 @@ Public Class HomeUnitTests
 
     ''' <summary>Connects as the program does and returns what the station got first.</summary>
     Private Function Connect() As NetClient.ReceivedCommandEventArgs
-        Dim accepted = _listener.AcceptSocketAsync()
-        AddMessage("CONNECT")
-        Assert.True(Pump(Function() accepted.IsCompleted))
-        _station = New NetClient
-        AddHandler _station.ReceivedCommand, Sub(s, e) _received.Add(e)
-        _station.AttachAndMonitor(New TCPClientEX With {.Client = accepted.Result})
+        _station = AcceptStation(_listener, _received)
         Return Take()
     End Function
 

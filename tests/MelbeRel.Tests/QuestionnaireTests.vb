@@ -36,14 +36,8 @@ Public Class QuestionnaireTests
 
     <Fact>
     Public Sub TheStationsQuestionnaireIsAnsweredByClicksAndTheAnswersGoBack()
-        HOST_PORT = 22000
-        Do Until _station IsNot Nothing
-            Try
-                _station = CentralServer.Start(HOST_PORT, _data, _dir)
-            Catch ex As SocketException
-                HOST_PORT += 1S
-            End Try
-        Loop
+        _station = FreeListener(22000, Function(p) CentralServer.Start(p, _data, _dir))
+        HOST_PORT = CType(_station.LocalEndpoint, Net.IPEndPoint).Port
         HOST_ADDRESS = "127.0.0.1" : PATIENT_ID = "101" : SiteID = ""
         AddMessage("CONNECT")
         Assert.True(Pump(Function() SiteID = "1"))

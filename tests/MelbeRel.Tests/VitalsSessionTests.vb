@@ -9,7 +9,6 @@ Imports System.Xml
 Public Class VitalsSessionTests
     Implements IDisposable
 
-    Private Shared ReadOnly Root As String = FindRoot()
     Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "vitals-" & Guid.NewGuid.ToString("N"))
     Private ReadOnly _devices As New List(Of Process)
     Private ReadOnly _user As New Windows.Forms.Timer With {.Interval = 100}
@@ -34,21 +33,6 @@ Public Class VitalsSessionTests
         frMain.Dispose()
         _devices.ForEach(Sub(p) p.Kill())
         If Directory.Exists(_dir) Then Directory.Delete(_dir, True)
-    End Sub
-
-    Private Shared Function FindRoot() As String
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(dir, "stubs/devices/devices.py"))
-            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
-        Loop
-        Return dir
-    End Function
-
-    ''' <summary>Starts a device stand-in on the COMn its arguments name.</summary>
-    Private Sub Device(ByVal arguments As String)
-        Dim start As New ProcessStartInfo("python3", Path.Combine(Root, "stubs/devices/devices.py") & " " & arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        _devices.Add(Process.Start(start))
-        _devices.Last.StandardOutput.ReadLine()
     End Sub
 
     ''' <summary>Starts a session as the station does, its ECG recording cut to half a second.</summary>
@@ -90,21 +74,14 @@ Public Class VitalsSessionTests
 
     <Fact>
     Public Sub DevicesGiveEachReadingAndTheFilesReachTheStation()
-        Dim station As Net.Sockets.TcpListener = Nothing
-        HOST_ADDRESS = "127.0.0.1" : HOST_PORT = 23100
-        Do Until station IsNot Nothing
-            Try
-                station = CentralServer.Start(HOST_PORT, Path.Combine(Root, "stubs/CentralServer/CentralServer.xml"), _dir)
-            Catch ex As Net.Sockets.SocketException
-                HOST_PORT += 1S
-            End Try
-        Loop
+        Dim station = FreeListener(23100, Function(p) CentralServer.Start(p, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CentralServer.xml"), _dir))
+        HOST_PORT = CType(station.LocalEndpoint, Net.IPEndPoint).Port
         AddMessage("CONNECT")
         Assert.True(Pump(Function() SiteName = "North Clinic", 10))
         VPB_PORT = 5 : SCALE_PORT = 6 : GL_PORT = 7
-        Device("vitalbox 5 --every 0.2 --hr 72 --spo2 97,71 --temp 36.9 --nibp 120/80/93/70 --ecg 400 --nibp-time 6")
-        Device("scale 6 70.5 --unit kg")
-        Device("glucose 7 104@12/15/26-07:30:00")
+        _devices.Add(Device("vitalbox 5 --every 0.2 --hr 72 --spo2 97,71 --temp 36.9 --nibp 120/80/93/70 --ecg 400 --nibp-time 6"))
+        _devices.Add(Device("scale 6 70.5 --unit kg"))
+        _devices.Add(Device("glucose 7 104@12/15/26-07:30:00"))
         Dim session = StartSession()
         Assert.True(Pump(Function() session.IsDisposed AndAlso Not Directory.EnumerateFiles(PatientUploadPath).Any, 60))
         station.Stop()
@@ -160,7 +137,7 @@ Public Class VitalsSessionTests
     <Fact>
     Public Sub AStepWhoseDeviceDoesNotAnswerTimesOut()
         BP_PORT = 8 : SPO2_PORT = 9
-        Device("bp 8 128/82/71/97")
+        _devices.Add(Device("bp 8 128/82/71/97"))
         Assert.Equal("NIBP=128/82 PULS=71", Values(RunSession(15)))
     End Sub
 
