@@ -14,13 +14,11 @@ namespace RS232
 			mvar_Text=Text;
 		}
 		/// <summary>
-		/// The Home Unit's message queues pass a third part (kept in Tag).
+		/// The Home Unit's message queues pass a third part, which nothing reads.
 		/// </summary>
 		public ListValue(string Text, string Value, string Tag) : this(Text, Value)
 		{
-			this.Tag=Tag;
 		}
-		public string Tag;
 		public string Text
 		{
 			get
