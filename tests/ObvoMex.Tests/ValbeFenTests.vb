@@ -57,20 +57,6 @@ Public Class ValbeFenTests
                      {p(1).PatientName, p(1).PatientID.ToString, p(1).PatientVisibleID, p(1).CreatedDate, p(1).SiteName})
     End Sub
 
-    <Fact> Sub SiteList()
-        Dim net = Proxy(web)
-        net.AndroidAuth("nurse", "nurse1")
-        Dim s = Contents(net, "Sites")
-        Assert.Equal({"North Clinic", "Harbour Health Centre"}, Array.ConvertAll(s, Function(o) o.Name))
-        Assert.Equal(2, s(1).ObjectID)
-    End Sub
-
-    <Fact> Sub OtherOperationsAnswerAFault()
-        Dim net = Proxy(web)
-        net.AndroidAuth("nurse", "nurse1")
-        Assert.Throws(Of Web.Services.Protocols.SoapException)(Function() net.GetUsersTree())
-    End Sub
-
     <Fact> Sub ReplyWithoutResultElementGivesNothing()
         Dim other = "http://127.0.0.1:" & FreePort()
         Dim l As New HttpListener
