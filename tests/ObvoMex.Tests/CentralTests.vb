@@ -82,7 +82,12 @@ Public Class CentralTests
     End Sub
 
     <Fact> Sub WrongPasswordIsDenied()
-        LogIn("WINDOWNORMAL", "nurse", "wrong", Function() frMain.TSSLStatus.Text = "Access denied").Close()
+        ' The status shows "Access denied" until the disconnect that follows: every text it shows is watched.
+        Dim seen As String = Nothing
+        LogIn("WINDOWNORMAL", "nurse", "wrong", Function()
+                                                    If seen Is Nothing Then seen = "" : AddHandler frMain.TSSLStatus.TextChanged, Sub() seen &= frMain.TSSLStatus.Text & "|"
+                                                    Return (seen & frMain.TSSLStatus.Text).Contains("Access denied")
+                                                End Function).Close()
     End Sub
 
     <Fact> Sub PingIsEchoed()

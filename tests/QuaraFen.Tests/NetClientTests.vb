@@ -87,9 +87,15 @@ Public Class NetClientTests
 
     <Fact>
     Public Sub TheMonitorWindowShowsTheSampledRates()
-        Receive(_client, _server, "DATA", "", New Byte(1000000) {})
+        ' A sample before and after the data; a sample that meets the monitor's own tick is dropped: sample again.
         NetManager.Instance.OnStatisticsTimedEvent()
-        Dim lo As NetManager.InterfaceStatistics = NetManager.Instance.Statistics.Interfaces(_client.InterfaceName)
+        Receive(_client, _server, "DATA", "", New Byte(1000000) {})
+        Dim lo As NetManager.InterfaceStatistics, until As Date = Date.Now.AddSeconds(5)
+        Do
+            Threading.Thread.Sleep(50)
+            NetManager.Instance.OnStatisticsTimedEvent()
+            lo = NetManager.Instance.Statistics.Interfaces(_client.InterfaceName)
+        Loop Until lo.PeakSendBytesPerSecond > 0 OrElse Date.Now > until
         Assert.True(lo.PeakSendBytesPerSecond > 0)
         NetManager.Instance.ShowMonitorWindow()
         Dim text As String = System.Windows.Forms.Application.OpenForms.OfType(Of MonitorNetwork).Single().Controls(0).Text
