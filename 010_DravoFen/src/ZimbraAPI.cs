@@ -408,7 +408,7 @@ namespace DravoFen
         {
             string envelope = HelperMethods.buildSOAPEnvelope("<CreateAccountRequest xmlns=\"urn:zimbraAdmin\">" +
                                                                 "<name>" + User.GeneralInfo.emailaddress + "</name>" +
-                                                                "<password> " + User.GeneralInfo.password + "</password>" +
+                                                                "<password>" + User.GeneralInfo.password + "</password>" +
 
                                                                     "<a n=\"givenName\">" + User.GeneralInfo.firstname + "</a>" +
                                                                     "<a n=\"initials\">" + User.GeneralInfo.initials + "</a>" +

@@ -640,11 +640,11 @@ namespace DravoFen
 
 		public string GetServerToServerAuthToken()
 		{
-			string uri = _apiInfo.apiSite + "/oauth/token?grant_type=account_credentials&account_id=YOUR_ACCOUNT_ID";
+			string uri = _apiInfo.apiSite + "/oauth/token?grant_type=account_credentials&account_id=" + _apiInfo.AccountId;
 			string body = "";
 			try
 			{
-				var responseStr = getZoomResponse_v2New(uri, RequestMethodVerb.POST, body, "Authorization: Basic " + Base64Encode("YOUR_CLIENT_ID:YOUR_CLIENT_SECRET"));
+				var responseStr = getZoomResponse_v2New(uri, RequestMethodVerb.POST, body, "Authorization: Basic " + Base64Encode(_apiInfo.apiKey + ":" + _apiInfo.apiSecret));
 				// An empty string returned after a 429 deserializes to null, and the cast and
 				// SelectToken then throw; the catch below turns that into "".
 				var jResult = (JObject)JsonConvert.DeserializeObject(responseStr);

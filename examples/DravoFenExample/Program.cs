@@ -62,7 +62,7 @@ static class Program
         Show("ZoomJWTGenerator", jwt.IsValidToken(jwt.GetToken()));
         var sdk = new ZoomJWTGeneratorSDK("key", secret);
         Show("ZoomJWTGeneratorSDK", sdk.IsValidToken(sdk.GetToken()));
-        var zoom = new Zoom(new Zoom.APIInfo { apiSite = site, apiKey = "key", apiSecret = secret });
+        var zoom = new Zoom(new Zoom.APIInfo { apiSite = site, apiKey = "key", apiSecret = secret, AccountId = "clinic" });
         var auto = zoom.User_Create_Auto(Zoom.UserType.Pro, "clinic.test");
         Show("User_Create_Auto", auto.UserID + " " + auto.Email + " host key " + auto.HostKey);
         var nurse = zoom.User_Create(Zoom.UserType.Basic, "clinic.test", "nurse" + tag, "654321");

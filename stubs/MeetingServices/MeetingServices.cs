@@ -2,8 +2,9 @@
 // meeting service (createMeeting), the SOAP 1.2 mail server (service/soap, service/admin/soap,
 // service/upload) and the v2 REST meeting API (users, meetings, groups, reports, /oauth/token).
 // Listens on 127.0.0.1, port from the first argument (8090 without one). The second argument
-// ("secret" without one) is the API secret the REST calls' tokens must be signed with, the mail
-// server's pre-auth key and the password of its "admin" account. It keeps what it is given in
+// ("secret" without one) is the API secret the REST calls' tokens must be signed with, the client
+// secret /oauth/token asks for (with an account id), the mail server's pre-auth key and the
+// password of its "admin" account. It keeps what it is given in
 // memory and answers from that; unknown items and bad credentials answer an error.
 using System;
 using System.Collections.Generic;
@@ -102,7 +103,7 @@ public static class MeetingServices
         XElement reply;
         if (op == "AuthRequest")
         {
-            string name = admin ? Text(req, "name") : Text(req, "account"), pw = Text(req, "password"), stored, ts = (string)req.Element("preauth")?.Attribute("timestamp");
+            string name = admin ? Text(req, "name") : Text(req, "account"), pw = (string)req.Element("password"), stored, ts = (string)req.Element("preauth")?.Attribute("timestamp");
             bool ok = admin ? name == "admin" && pw == secret
                 : accounts.TryGetValue(name, out stored) && (pw != null ? pw == stored : Text(req, "preauth") == Hex(new HMACSHA1(Encoding.UTF8.GetBytes(secret)), name + "|name|0|" + ts));
             if (!ok) { Fault(c, "account.AUTH_FAILED"); return; }
@@ -115,7 +116,7 @@ public static class MeetingServices
         {
             string name = Text(req, "name");
             if (accounts.ContainsKey(name)) { Fault(c, "account.ACCOUNT_EXISTS"); return; }
-            accounts[name] = Text(req, "password");
+            accounts[name] = (string)req.Element("password");
             reply = new XElement("CreateAccountResponse", new XElement("account", new XAttribute("name", name), new XAttribute("id", next++)));
         }
         else
@@ -202,6 +203,8 @@ public static class MeetingServices
         string auth = c.Request.Headers["Authorization"] ?? "";
         if (s[0] == "oauth")
         {
+            string client = auth.StartsWith("Basic ") ? Encoding.UTF8.GetString(Convert.FromBase64String(auth.Substring(6))) : "";
+            if (client.Substring(client.IndexOf(':') + 1) != secret || string.IsNullOrEmpty(q["account_id"])) { reply(401, new { reason = "Invalid client_id or client_secret" }); return; }
             string head = B64(Encoding.UTF8.GetBytes("{\"alg\":\"HS256\",\"typ\":\"JWT\"}")) + "." + B64(Encoding.UTF8.GetBytes("{\"exp\":" + (DateTimeOffset.UtcNow.ToUnixTimeSeconds() + 3600) + "}"));
             reply(200, new { access_token = head + "." + Sign(head), token_type = "bearer", expires_in = 3600 });
             return;

@@ -25,7 +25,7 @@ public class DravoFenTests : IClassFixture<StandIn>
     readonly ZimbraAPI mail;
     public DravoFenTests(StandIn s) { site = s.Site; mail = new ZimbraAPI(site, site, "secret"); }
 
-    Zoom Api(string host = "", string secret = "secret") => new Zoom(new Zoom.APIInfo { apiSite = site, apiKey = "key", apiSecret = secret, HostUserId = host });
+    Zoom Api(string host = "", string secret = "secret", string account = "clinic") => new Zoom(new Zoom.APIInfo { apiSite = site, apiKey = "key", apiSecret = secret, HostUserId = host, AccountId = account });
 
     ZimbraAPI.authTokenInfo User(string name)
     {
@@ -180,10 +180,17 @@ public class DravoFenTests : IClassFixture<StandIn>
             .SetValue(gen = new ZoomJWTGenerator("key", "secret"), Convert.ToBase64String(Encoding.UTF8.GetBytes("{\"exp\":1}")));
         Assert.False(gen.IsValidToken(gen.GetToken()));
         Assert.Throws<Exception>(() => Api("", "other").Meeting_List());
+    }
+
+    [Fact]
+    public void ServerToServerTokenFromTheApiInfosAccountAndCredentials()
+    {
         var zoom = Api();
         string access = zoom.GetServerToServerAuthToken();
         Assert.True(zoom.Account_GetAccountSettings(access, ""));
         Assert.False(zoom.Account_GetAccountSettings(access + "x", ""));
+        Assert.Equal("", Api("", "other").GetServerToServerAuthToken());
+        Assert.Equal("", Api("", "secret", "").GetServerToServerAuthToken());
     }
 
     [Fact]

@@ -67,7 +67,7 @@ public class SoWavFilterTests
 
     static Form OpenTuningForm(string dir, out Filter filter)
     {
-        SoConfigFile.ConfigFile.Instance().LoadCommon(dir, "configHomeUnit.xml", false);
+        SoConfigFile.ConfigFile.Instance().LoadCommon(dir, "configHomeUnit.xml", true);
         filter = new Filter(new SignalGenerator(8000, 1));
         var form = (Form)filter.InitFilterTweakWindow();
         form.Show();
@@ -79,6 +79,17 @@ public class SoWavFilterTests
         var doc = new XmlDocument();
         doc.Load(Path.Combine(dir, "configHomeUnit.xml"));
         return doc.DocumentElement.SelectSingleNode(key)?.InnerText;
+    }
+
+    [Fact]
+    public void AFreshSettingsFileOpensOnAPresetAndSaveAndDeleteDoNotThrow()
+    {
+        var form = OpenTuningForm(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString()), out var filter);
+        Assert.Equal(("Intense Bell Mode", 30), (Find<ComboBox>(form, "cbPreset").Text, filter.CutOffFreqBelow));
+        Find<Button>(form, "btnPresetSave").PerformClick();
+        Find<Button>(form, "btnPresetDelete").PerformClick();
+        Assert.Equal(3, Find<ComboBox>(form, "cbPreset").Items.Count);
+        form.Close();
     }
 
     [Fact]
