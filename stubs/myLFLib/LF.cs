@@ -1,7 +1,8 @@
 // Stand-in for myLFLib, the licensing library of the Home Unit programs (it can't be had here).
 // It reads the plain licence file (key=value lines) and keeps the check in force: it knows no
 // valid authorisation code, so doAuthorize always refuses and isAuthorized stays false; the
-// program runs only within the demo period counted from the first SetDemo.
+// program runs only within the 30-day demo counted from the first SetDemo on this machine, whose
+// day it records in its own file beside the Home Unit folder, not in the licence file.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -20,6 +21,8 @@ namespace myLFLib
             public static bool GetFlag(int value, int bit) { return (value & (1 << (bit - 1))) != 0; }
         }
 
+        const int DemoDays = 30;
+        static readonly string demoRecord = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Northwind Health", "myLFLib.demo");
         string file;
         Dictionary<string, string> values;
 
@@ -42,15 +45,15 @@ namespace myLFLib
 
         public void SetDemo()
         {
-            if (Get("DemoStart") == "") Set("DemoStart", DateTime.Today.ToString("yyyy-MM-dd"));
+            if (!File.Exists(demoRecord)) File.WriteAllText(demoRecord, DateTime.Today.ToString("yyyy-MM-dd"));
         }
 
         // Days of the demo period left; 0 once over, or when the clock stands before its start.
         public int DaysLeft()
         {
-            DateTime start = DateTime.ParseExact(Get("DemoStart"), "yyyy-MM-dd", null);
+            DateTime start = DateTime.ParseExact(File.ReadAllText(demoRecord), "yyyy-MM-dd", null);
             if (DateTime.Today < start) return 0;
-            return Math.Max(0, int.Parse(Get("DemoDays")) - (DateTime.Today - start).Days);
+            return Math.Max(0, DemoDays - (DateTime.Today - start).Days);
         }
 
         public bool isDemoExpired() { return DaysLeft() == 0; }

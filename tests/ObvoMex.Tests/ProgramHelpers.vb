@@ -7,13 +7,17 @@ Public Class ProgramCollection
     Implements ICollectionFixture(Of HomeUnitFiles)
 End Class
 
-''' <summary>The tests write the machine's Home Unit folder: its files are put back afterwards.</summary>
+''' <summary>The tests write the machine's Home Unit folder and demo record: they are put back afterwards.</summary>
 Public Class HomeUnitFiles
     Implements IDisposable
-    Private ReadOnly files As Dictionary(Of String, Byte()) = If(Directory.Exists(HomeUnit), Directory.GetFiles(HomeUnit).ToDictionary(Function(f) f, Function(f) File.ReadAllBytes(f)), New Dictionary(Of String, Byte()))
+    Private ReadOnly files As Dictionary(Of String, Byte()) = Kept().ToDictionary(Function(f) f, Function(f) File.ReadAllBytes(f))
+
+    Private Shared Function Kept() As IEnumerable(Of String)
+        Return If(Directory.Exists(HomeUnit), Directory.GetFiles(HomeUnit), {}).Append(DemoRecord).Where(AddressOf File.Exists)
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Directory.GetFiles(HomeUnit)
+        For Each f In Kept()
             File.Delete(f)
         Next
         For Each f In files
@@ -24,12 +28,15 @@ End Class
 
 Public Module ProgramHelpers
     Public ReadOnly HomeUnit As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "Northwind Health", "Home Unit")
+    Public ReadOnly DemoRecord As String = Path.Combine(Path.GetDirectoryName(HomeUnit), "myLFLib.demo")
     Public ReadOnly Shown As New List(Of String)
 
-    ''' <summary>Writes the licence file (demo begun daysAgo days ago; not yet without) and links the program to it.</summary>
+    ''' <summary>Writes the licence file and the demo record (demo begun daysAgo days ago; none without) and links the program to it.</summary>
     Public Sub WriteLicence(Optional daysAgo As Integer = -1, Optional additional As Integer = 3)
         Directory.CreateDirectory(HomeUnit)
-        File.WriteAllLines(Path.Combine(HomeUnit, "MelbeRel.lfs"), {"DemoDays=30", "DemoStart=" & If(daysAgo < 0, "", Date.Today.AddDays(-daysAgo).ToString("yyyy-MM-dd")), "Additional=" & additional})
+        File.WriteAllLines(Path.Combine(HomeUnit, "MelbeRel.lfs"), {"Additional=" & additional})
+        File.Delete(DemoRecord)
+        If daysAgo >= 0 Then File.WriteAllText(DemoRecord, Date.Today.AddDays(-daysAgo).ToString("yyyy-MM-dd"))
         LFFile.EstablishMelbeRelLink(HomeUnit & "\", "MelbeRel.lfs")
     End Sub
 

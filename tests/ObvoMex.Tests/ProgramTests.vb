@@ -14,12 +14,13 @@ Public Class ProgramTests
         Dim f = StartMain()
         Assert.True(f.Visible)
         Assert.Equal({"frmLicense"}, Shown)
-        Assert.Contains("DemoStart=" & Date.Today.ToString("yyyy-MM-dd"), File.ReadAllLines(Path.Combine(HomeUnit, "MelbeRel.lfs")))
+        Assert.Equal(Date.Today.ToString("yyyy-MM-dd"), File.ReadAllText(DemoRecord))
         f.Close()
     End Sub
 
-    <Fact> Sub AfterTheDemoPeriodTheStartEnds()
+    <Fact> Sub AfterTheDemoPeriodTheStartEndsWhateverTheLicenceFileSays()
         WriteLicence(30)
+        File.WriteAllLines(Path.Combine(HomeUnit, "MelbeRel.lfs"), {"DemoDays=9999", "DemoStart=", "Additional=3"})
         Assert.True(StartMain().IsDisposed)
     End Sub
 
