@@ -42,7 +42,7 @@ Public Class frmSetup
         Dim cfg As ConfigFile = ConfigFile.Instance()
         For i As Integer = 0 To 5
             Dim key As String = "homeUnit/devices/" & Devices(i) & "/"
-            cfg.SetInteger(key & "port", CInt(Ports(i).Value))
+            cfg.SetInteger(key & "port", CInt(Val(Ports(i).Text)))
             cfg.SetString(key & "mode", Modes(i).Text)
             cfg.SetBoolean(key & "show", Shows(i).Checked)
             cfg.SetString(key & "image", Images(i).Text)

@@ -101,7 +101,7 @@ Public Class ProgramTests
         Answering(Sub() Call New frmMain().tsbVitals.PerformClick(),
                   Sub(d)
                       Dim s = DirectCast(d, frmSetup)
-                      s.Ports(1).Value = 3
+                      s.Ports(1).Text = "3"
                       s.Modes(4).Text = "C"
                       s.Shows(2).Checked = False
                       s.btnOK.PerformClick()
