@@ -264,13 +264,13 @@ Module mdlMain
                     config.Save()
                     '</Config>
                     frMain.UpdateButtons()
-                    ' In stethoscope mode, the name prompt and the site list are queued.
+                    ' In stethoscope mode, the name prompt (unless it is never to show) and the site list are queued.
                     ' Otherwise, a Professional login asks the server for folders and an
                     ' Enterprise login queues the web patient list. Any other LoginType leaves the
                     ' list untouched.
                     Dim isSite As Boolean = False
                     If IsUsingSteth() Then
-                        AddMessage("SHOWNAMEINPUT")
+                        If Not config.GetBoolean("patients/nameinputbox/nevershow", False) Then AddMessage("SHOWNAMEINPUT")
                         AddMessage("GetSiteList") ' the list's controls are filled on the window's thread
                     Else
                         isSite = True

@@ -35,8 +35,9 @@ Public Class CentralTests
     End Sub
 
     ''' <summary>Starts the program in the style, logs in through the login dialog, and pumps until cond.</summary>
-    Private Function LogIn(style As String, user As String, password As String, cond As Func(Of Boolean), Optional loginType As String = "Professional") As frmMain
+    Private Function LogIn(style As String, user As String, password As String, cond As Func(Of Boolean), Optional loginType As String = "Professional", Optional neverShow As Boolean = False) As frmMain
         Dim config = NewConfig(style)
+        config.SetBoolean("patients/nameinputbox/nevershow", neverShow)
         config.SetString("connection/LoginType", loginType)
         config.SetString("connection/LoginView", If(loginType = "Enterprise", "Enterprise", "All"))
         config.Save()
@@ -112,5 +113,11 @@ Public Class CentralTests
         SelectRow(m, "Harbour Health Centre")
         Assert.Equal({"2", "nurse"}, {Saved("connection/siteId"), Saved("connection/EnterpriseUserID")})
         m.Close()
+    End Sub
+
+    <Fact> Sub StethStyleAsksNoNameOnceDontAskAgainIsSaved()
+        Shown.Clear()
+        LogIn("WINDOWSTETH", "nurse", "nurse1", Function() frMain.lvPatients.Items.Count = 2, "Enterprise", True).Close()
+        Assert.DoesNotContain("dlgNameInput", Shown)
     End Sub
 End Class
