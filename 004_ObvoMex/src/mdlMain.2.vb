@@ -409,6 +409,7 @@ Module mdlMain
 
             frMain.listViewSorter.SortColumn = 0
             frMain.listViewSorter.Order = SortOrder.Ascending
+            frMain.listViewSorter.IsDateColumn = False
             frMain.UpdateColumnHeaders(0, SortOrder.Ascending)
             frMain.lvPatients.Sort()
         End If
@@ -499,6 +500,7 @@ Module mdlMain
 
                 frMain.listViewSorter.SortColumn = 0
                 frMain.listViewSorter.Order = SortOrder.Ascending
+                frMain.listViewSorter.IsDateColumn = False
                 frMain.UpdateColumnHeaders(0, SortOrder.Ascending)
                 frMain.lvPatients.Sort()
             End If

@@ -120,4 +120,13 @@ Public Class CentralTests
         LogIn("WINDOWSTETH", "nurse", "nurse1", Function() frMain.lvPatients.Items.Count = 2, "Enterprise", True).Close()
         Assert.DoesNotContain("dlgNameInput", Shown)
     End Sub
+
+    <Fact> Sub ListReloadedAfterADateSortIsInNameOrder()
+        Dim m = LogIn("WINDOWNORMAL", "nurse", "nurse1", Function() frMain.lvPatients.Items.Count = 2, "Enterprise")
+        GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.lvPatients, {New ColumnClickEventArgs(2)})
+        AddMessage("GetSiteList")
+        PumpUntil(Function() m.lvPatients.Columns(0).Text = "Site Name ▲")
+        Assert.Equal({"Harbour Health Centre", "North Clinic"}, m.lvPatients.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        m.Close()
+    End Sub
 End Class
