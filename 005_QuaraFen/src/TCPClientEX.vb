@@ -57,8 +57,11 @@ Public Class TCPClientEX
                     ' returns 0 bytes means the peer closed the connection.
                     If (socket.Poll(0, SelectMode.SelectRead)) Then
                         ' Peek leaves any waiting bytes in the buffer for the next read.
-                        Dim buff(1) As [Byte]
-                        If (socket.Receive(buff, SocketFlags.Peek) = 0) Then
+                        Dim buff(1) As [Byte], err As SocketError
+                        socket.Blocking = False ' a pending BeginRead may take the bytes: the peek must not wait
+                        Dim n As Integer = socket.Receive(buff, 0, 1, SocketFlags.Peek, err)
+                        socket.Blocking = True
+                        If (n = 0 AndAlso err = SocketError.Success) Then
                             ' Client disconnected
                             Return False
                         End If

@@ -5,29 +5,29 @@ Imports System.Threading
 Public Class NetClientTests
     Implements IDisposable
 
-    Private ReadOnly _client As New NetClient, _server As New NetClient
+    Private ReadOnly _client As New NetClient, _server As New NetClient, _listener As TcpListener
 
     ' Connect takes the port As Short: the test listens on a free loopback port below 32768 and
     ' the accepted socket joins a NetClient as a server connection does.
     Public Sub New()
-        Dim port As Integer = 20000, listener As TcpListener
+        Dim port As Integer = 20000
         Do
-            listener = New TcpListener(IPAddress.Loopback, port)
+            _listener = New TcpListener(IPAddress.Loopback, port)
             Try
-                listener.Start()
+                _listener.Start()
                 Exit Do
             Catch ex As SocketException
                 port += 1
             End Try
         Loop
         _client.Connect("127.0.0.1", CShort(port))
-        _server.AttachAndMonitor(New TCPClientEX With {.Client = listener.AcceptSocket()})
-        listener.Stop()
+        _server.AttachAndMonitor(New TCPClientEX With {.Client = _listener.AcceptSocket()})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _client.Dispose()
         _server.Dispose()
+        _listener.Stop()
     End Sub
 
     Private Shared Function Receive(from As NetClient, [to] As NetClient, name As String, params As String, data As Byte()) As NetClient.ReceivedCommandEventArgs
@@ -55,6 +55,36 @@ Public Class NetClientTests
         got = Receive(_server, _client, "LOGGED", "<SITE>1</SITE>", New Byte() {1, 2})
         Assert.Equal("<SITE>1</SITE>", got.Parameters)
         Assert.Equal(New Byte() {1, 2}, got.Data)
+    End Sub
+
+    <Fact>
+    Public Sub SendingWhileThePeersFramesArriveNeverHangs()
+        ' The station's frames come at once after connect, a few ms apart, then it goes quiet. The
+        ' peer is a plain socket, so closing it frees a client that hangs.
+        Dim head As String = "<H><T>C</T><F>PING</F><S>0</S><D></D></H>", rnd As New Random
+        Dim frame As Byte() = Text.Encoding.Default.GetBytes(head.Length.ToString("X8") & head)
+        For i As Integer = 1 To 20
+            Dim client As New NetClient
+            client.Connect("127.0.0.1", CShort(CType(_listener.LocalEndpoint, IPEndPoint).Port))
+            Dim peer As Socket = _listener.AcceptSocket(), buffer(65535) As Byte
+            Tasks.Task.Run(Sub()
+                               Do While peer.Receive(buffer) > 0
+                               Loop
+                           End Sub)
+            Dim sending = Tasks.Task.Run(Sub()
+                                             Dim until As Date = Date.Now.AddMilliseconds(300)
+                                             Do While Date.Now < until AndAlso client.SendCommand("DATA")
+                                             Loop
+                                         End Sub)
+            For j As Integer = 1 To 20
+                peer.Send(frame)
+                Thread.Sleep(rnd.Next(16))
+            Next
+            Dim finished As Boolean = sending.Wait(5000)
+            peer.Close()
+            client.Dispose()
+            Assert.True(finished, "connection " & i & " hung")
+        Next
     End Sub
 
     <Fact>
