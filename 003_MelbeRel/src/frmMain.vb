@@ -298,6 +298,7 @@ Public Class frmMain
         StopAudio()
         StopVideo()
         CloseSteth()
+        If Net_Client IsNot Nothing Then RemoveHandler Net_Client.Disconnected, AddressOf Net_Client_Disconnected
         If Net_Client IsNot Nothing Then Net_Client.Dispose()
         Net_Client = Nothing
     End Sub

@@ -206,7 +206,7 @@ Module mdlMain
         frMain.UpdateECGStream()
     End Sub
 
-    Private Sub Net_Client_Disconnected(ByVal sender As QuaraFen.NetClient, ByVal e As QuaraFen.NetClient.DisconnectedEventArgs)
+    Public Sub Net_Client_Disconnected(ByVal sender As QuaraFen.NetClient, ByVal e As QuaraFen.NetClient.DisconnectedEventArgs)
         AddMessage("DISCONNECTED")
     End Sub
 

@@ -24,7 +24,7 @@ Public Class HomeUnitTests
         Directory.CreateDirectory(_dir)
         File.WriteAllText(Path.Combine(_dir, "configHomeUnit.xml"), "<configuration><connection><hostAddress>127.0.0.1</hostAddress><hostPort>" & port &
             "</hostPort></connection><patients><defaultPatient><patientId>1001</patientId></defaultPatient></patients><homeUnit><uploadPath>" & Path.Combine(_dir, "up") &
-            "</uploadPath><devices><bp><port>999</port><mode>B</mode></bp></devices></homeUnit></configuration>")
+            "</uploadPath><shutdownCommand>true</shutdownCommand><devices><bp><port>999</port><mode>B</mode></bp></devices></homeUnit></configuration>")
         SoConfigFile.ConfigFile.Instance.LoadCommon(_dir, "configHomeUnit.xml", False)
         ReadSettings()
         frMain = New frmMain
@@ -87,6 +87,14 @@ Public Class HomeUnitTests
         _station.Dispose()
         Assert.True(Pump(Function() Net_Client Is Nothing))
         Assert.Equal(Global.MelbeRel.My.Resources.HealthResorce.TSS_CentralStationIsOffLine, frMain.tssStatus.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OffEndsTheConnectionWithoutReportingItLost()
+        Connect()
+        frMain.tsMain.Items("Off").PerformClick()
+        Assert.Null(Net_Client)
+        Assert.False(Pump(Function() Application.OpenForms.OfType(Of frmrConnection).Any OrElse frMain.tssStatus.Text = Global.MelbeRel.My.Resources.HealthResorce.TSS_CentralStationIsOffLine, 2))
     End Sub
 
     <Fact>
