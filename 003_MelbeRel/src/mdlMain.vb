@@ -232,7 +232,8 @@ Module mdlMain
             Steth = New SoSteth.SoSteth
             Steth.Initialize()
             Steth.OpenSerialPort(Net_Client, SoSteth.SoSteth.BluetoothStethChannelInfo.Transmitter)
-            frMain.SetToolStripStatus(HR.TSS_StethoscopeStarted)
+            ' A cancelled Bluetooth connect leaves it closed; IsOpen is never True for a microphone.
+            If Steth.IsOpen OrElse STETH_TYPE = "Microphone" Then frMain.SetToolStripStatus(HR.TSS_StethoscopeStarted) Else CloseSteth()
         Catch ex As Exception
             Trace.WriteLine(ex.ToString, "MelbeRel.mdlMain")
             CloseSteth()

@@ -92,6 +92,25 @@ Public Class ConferenceStethTests
     End Sub
 
     <Fact>
+    Public Sub ACancelledStethoscopeIsNotStartedAndTheNextClickTriesAgain()
+        Environment.SetEnvironmentVariable("STETH_PAIRED", "SN-1")
+        Dim cancels As Integer, user As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+        AddHandler user.Tick, Sub()
+                                  Dim dialog = Application.OpenForms.OfType(Of Global.SoSteth.frmBluetoothConnect).SingleOrDefault
+                                  If dialog Is Nothing Then Return
+                                  cancels += 1
+                                  dialog.CancelButton.PerformClick()
+                              End Sub
+        Start("Bluetooth", "SN-9")
+        Dim keptAfterCancel As Boolean = Steth IsNot Nothing
+        frMain.tsMain.Items("Steth").PerformClick()
+        user.Dispose()
+        Assert.False(keptAfterCancel)
+        Assert.Equal(2, cancels)
+        Assert.NotEqual(HR.TSS_StethoscopeStarted, frMain.tssStatus.Text)
+    End Sub
+
+    <Fact>
     Public Sub TheStationsStethoscopeStreamIsPlayedOnTheSpeakers()
         File.WriteAllBytes(Path.Combine(_dir, "tone.raw"), Enumerable.Range(0, 8000).SelectMany(Function(i) BitConverter.GetBytes(CShort(If(i \ 20 Mod 2 = 0, 8000, -8000)))).ToArray)
         Environment.SetEnvironmentVariable("SONATIVE_WAVEOUT", Path.Combine(_dir, "speaker.wav"))
