@@ -298,8 +298,10 @@ Public Class frmMain
         StopAudio()
         StopVideo()
         CloseSteth()
-        If Net_Client IsNot Nothing Then RemoveHandler Net_Client.Disconnected, AddressOf Net_Client_Disconnected
-        If Net_Client IsNot Nothing Then Net_Client.Dispose()
+        If Net_Client IsNot Nothing Then
+            RemoveHandler Net_Client.Disconnected, AddressOf Net_Client_Disconnected
+            Net_Client.Dispose()
+        End If
         Net_Client = Nothing
     End Sub
 

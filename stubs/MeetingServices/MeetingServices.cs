@@ -4,8 +4,8 @@
 // Listens on 127.0.0.1, port from the first argument (8090 without one). The second argument
 // ("secret" without one) is the API secret the REST calls' tokens must be signed with, the client
 // secret /oauth/token asks for (with an account id), the mail server's pre-auth key and the
-// password of its "admin" account. It keeps what it is given in
-// memory and answers from that; unknown items and bad credentials answer an error.
+// password of its "admin" account. It keeps what it is given in memory and answers from that;
+// unknown items and bad credentials answer an error.
 using System;
 using System.Collections.Generic;
 using System.IO;
