@@ -210,9 +210,9 @@ namespace GALROBEX {
         public void SetupTime() {
             string stamp = null;
             DateTime time = DateTime.Now;
-            // The '/' and ':' in this pattern are replaced by the current culture's date and time
-            // separators. The stamp is 17 characters, with a two-digit year and a 24-hour clock.
-            stamp = time.ToString("MM/dd/yy HH:mm:ss");
+            // The '/' and ':' in this pattern are written as-is, whatever the current culture.
+            // The stamp is 17 characters, with a two-digit year and a 24-hour clock.
+            stamp = time.ToString("MM/dd/yy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture);
             mut.WaitOne();
             // The frame is "DMT", the 17-character stamp and a carriage return: 21 bytes.
             this.Port_Write($"DMT{stamp}{'\x000d'}");
