@@ -51,6 +51,22 @@ public class DriverTests
         }
     }
 
+    [Theory]
+    [InlineData("baby --unit kg", ScaleComm.ScaleType.Mobility)]
+    [InlineData("baby --unit lb", ScaleComm.ScaleType.Mobility)]
+    [InlineData("tht --unit LB", ScaleComm.ScaleType.RD_26)]
+    [InlineData("tht --unit KG", ScaleComm.ScaleType.RD_26)]
+    public void ScaleReportsAnEmptyPanAsZero(string model, ScaleComm.ScaleType type)
+    {
+        using (var scale = new Device("scale 18 0 --model " + model))
+        using (var driver = new ScaleComm(type))
+        {
+            driver.WeightReceived += (o, l, k, st) => scale.Add(l, k);
+            driver.Open_Port(18);
+            Assert.Equal(new object[] { 0.0, 0.0 }, scale.Next());
+        }
+    }
+
     [Fact]
     public void ScaleUsFrameRaisesWeightReceivedUS()
     {

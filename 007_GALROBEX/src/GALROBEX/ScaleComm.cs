@@ -137,10 +137,10 @@ public partial class ScaleComm : IDisposable
 
 			// Converts grams to kilograms rounded to four places, then derives pounds from those
 			// kilograms: 3000 g gives 3 kg and 6.6138 lb.
-			KGKg = string.Format("{0:##.####}", gram / 1000.0);
+			KGKg = string.Format("{0:#0.####}", gram / 1000.0);
 			KGWeight = Convert.ToDouble(KGKg);
 
-			USOz = string.Format("{0:##.####}", KGWeight * 2.2046);
+			USOz = string.Format("{0:#0.####}", KGWeight * 2.2046);
 			USWeight = Convert.ToDouble(USOz);
 
 			raise_WeightReceived(this, USWeight, KGWeight, 0);
@@ -267,7 +267,7 @@ public partial class ScaleComm : IDisposable
 			double TotalLbs = (totalOz / 16) + lb;
 			// Pounds are rounded to four places; kilograms come from that rounded value and stay
 			// unrounded. For "6.4.8": 4 + 8 / 10 = 4.8 oz, and 6 + 4.8 / 16 = 6.3 lb.
-			TotalLbs = Convert.ToDouble(string.Format("{0:##.####}", TotalLbs));
+			TotalLbs = Convert.ToDouble(string.Format("{0:#0.####}", TotalLbs));
 
 			Debug.Write("setting reals");
 			USWeight = TotalLbs;
@@ -308,7 +308,7 @@ public partial class ScaleComm : IDisposable
 				// Only the unit the scale did not report is rounded: kilograms to one place,
 				// pounds to two. For example, 150 LB gives 68.0 kg.
 				KGWeight = ActualWeight * 0.4535924;
-				KGStr = string.Format("{0:###.#}", KGWeight);
+				KGStr = string.Format("{0:##0.#}", KGWeight);
 				KGWeight = Convert.ToDouble(KGStr);
 				USWeight = ActualWeight;
 			}
@@ -317,7 +317,7 @@ public partial class ScaleComm : IDisposable
 				MesSystem = "KG";
 				USWeight = ActualWeight / 0.4535924;
 				KGWeight = ActualWeight;
-				USStr = string.Format("{0:###.##}", USWeight);
+				USStr = string.Format("{0:##0.##}", USWeight);
 				USWeight = Convert.ToDouble(USStr);
 			}
 			raise_WeightReceived(this, USWeight, KGWeight, 0);
