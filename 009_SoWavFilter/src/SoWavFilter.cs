@@ -127,13 +127,13 @@ namespace SoWavFilter
 
             if (samplesRead == 0) return 0;
 
-            if (EnableHPF && OrderHPFFirst)
+            if (EnableHPF && OrderHPFFirst && HPFBandWidth != 0)
                 for (int i = 0; i < samplesRead; i++)
                     buffer[offset + i] = hpf.Transform(buffer[offset + i]);
-            if (EnableLPF)
+            if (EnableLPF && LPFBandWidth != 0)
                 for (int i = 0; i < samplesRead; i++)
                     buffer[offset + i] = lpf.Transform(buffer[offset + i]);
-            if (EnableHPF && !OrderHPFFirst)
+            if (EnableHPF && !OrderHPFFirst && HPFBandWidth != 0)
                 for (int i = 0; i < samplesRead; i++)
                     buffer[offset + i] = hpf.Transform(buffer[offset + i]);
             for (int i = 0; i < samplesRead; i++)
