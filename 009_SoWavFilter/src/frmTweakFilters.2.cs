@@ -95,7 +95,7 @@ namespace SoWavFilter
                 }
                 else
                 {
-                    this.cbPreset.SelectedItem = this.filterPresets.Where(x => x.Name.ToString() == "Default").FirstOrDefault();
+                    this.cbPreset.SelectedItem = this.filterPresets.FirstOrDefault();
                     this.cbPreset_SelectedValueChanged(this, new EventArgs());
                 }
             }

@@ -122,7 +122,7 @@ namespace SoWavFilter
                 }
                 else
                 {
-                    cbPreset.SelectedItem = filterPresets.Where(x => x.Name.ToString() == "Default").FirstOrDefault();
+                    cbPreset.SelectedItem = filterPresets.FirstOrDefault();
                     cbPreset_SelectedValueChanged(this, new EventArgs());
                 }
 
