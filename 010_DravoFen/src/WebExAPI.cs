@@ -5,6 +5,7 @@ using System.Xml.Serialization;
 using System.Net;
 using System.IO;
 using System.Security;
+using System.Globalization;
 
 namespace DravoFen
 {
@@ -152,7 +153,7 @@ namespace DravoFen
                 // The format is month/day/year with a 24-hour clock. For example, 5 March 2024 at
                 // 14:07:09 gives "03/05/2024 14:07:09". The value is written as given, and the
                 // zone comes from Schedule.timeZone.
-                Datetime = datetime.ToString("MM/dd/yyyy HH:mm:ss");
+                Datetime = datetime.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture);
             }
 
             /// <summary>
