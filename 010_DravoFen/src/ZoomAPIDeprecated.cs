@@ -891,7 +891,7 @@ namespace DravoFen
 				pageNumber++;
 				string paging = "&page_size=300&page_number=" + pageNumber.ToString() + "&from="
 				   + dateFrom.ToString("yyyy-MM-dd") + "&to=" + dateTo.ToString("yyyy-MM-dd");
-				string uri = _apiInfo.apiSite + "/v2/metrics/meetings?access_token=" + new ZoomJWTGenerator(_apiInfo.apiKey, _apiInfo.apiSecret).GetToken() +
+				string uri = _apiInfo.apiSite + "/v2/report/users/" + UserId + "/meetings?access_token=" + new ZoomJWTGenerator(_apiInfo.apiKey, _apiInfo.apiSecret).GetToken() +
 					paging;
 				var response = getZoomResponse_v2(uri, RequestMethodVerb.GET);
 				List<ReportMeeting> meetings = new List<ReportMeeting>();
@@ -1410,7 +1410,7 @@ namespace DravoFen
 				timezone = XML_and_Enum_Helpers.StringValue_FromEnum(timeZone),
 				settings = new MeetingRequestSettings()
 				{
-					join_before_host = "true"
+					join_before_host = JoinBeforeHost.ToString().ToLower()
 				}
 			}
 			);
@@ -1485,7 +1485,7 @@ namespace DravoFen
 
 				string hostKey = Generate6DigitUId();
 				returnObj = User_Create_Auto(userType, managedEmailDomain, hostKey);
-			} while (String.IsNullOrEmpty(returnObj.HostKey));
+			} while (String.IsNullOrEmpty(returnObj.HostKey) && String.IsNullOrEmpty(returnObj.UserID));
 
 			return returnObj;
 		}
@@ -1550,8 +1550,8 @@ namespace DravoFen
 				}
 
 				// The host key is set in a separate PATCH after creation; if it fails, HostKey
-				// stays null, and that null is what the two-argument overload checks before
-				// retrying.
+				// stays null and the user is returned without one. The two-argument overload
+				// retries only when no user was created.
 				if (User_SetHostKey(returnObj.UserID, hostKey))
 				{
 					returnObj.HostKey = hostKey;
@@ -1675,7 +1675,7 @@ namespace DravoFen
 
 		public UsersResponse User_Assistant_List(string userID)
 		{
-			string uri = _apiInfo.apiSite + "/v2/users/" + userID + "/schedulers?access_token=" + new ZoomJWTGenerator(_apiInfo.apiKey, _apiInfo.apiSecret).GetToken();
+			string uri = _apiInfo.apiSite + "/v2/users/" + userID + "/assistants?access_token=" + new ZoomJWTGenerator(_apiInfo.apiKey, _apiInfo.apiSecret).GetToken();
 			UsersResponse returnObj = new UsersResponse();
 			returnObj.Users = new List<UserResponse>();
 			try
@@ -1683,7 +1683,7 @@ namespace DravoFen
 				var response = getZoomResponse_v2(uri, RequestMethodVerb.GET);
 				// Any failure, including HTTP errors, is swallowed, and an empty Users list is
 				// returned.
-				XmlNodeList nodeList = response.GetElementsByTagName("schedulers");
+				XmlNodeList nodeList = response.GetElementsByTagName("assistants");
 				foreach (XmlNode node in nodeList)
 				{
 					UserResponse user = new UserResponse();

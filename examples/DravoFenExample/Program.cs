@@ -73,7 +73,7 @@ static class Program
         Show("GetCurrentUserHostKey", zoom.GetCurrentUserHostKey());
         Show("User_SetHostKey", zoom.User_SetHostKey(nurse.UserID, "123123") + " -> " + zoom.GetCurrentUserHostKey());
         Show("User_Assistant_Add", zoom.User_Assistant_Add(auto.UserID, nurse));
-        Show("User_Assistant_List", string.Join(", ", zoom.User_Assistant_List(nurse.UserID).Users.Select(u => u.UserID)));
+        Show("User_Assistant_List", string.Join(", ", zoom.User_Assistant_List(auto.UserID).Users.Select(u => u.UserID)));
         string group = zoom.Group_Create("Nurses " + tag).Groups.Single().GroupID;
         Show("Group_Create", group);
         Show("Group_List", string.Join(", ", zoom.Group_List().Groups.Select(g => g.Name)));

@@ -210,6 +210,7 @@ public static class MeetingServices
             return;
         }
         if (!ValidToken(auth.Substring(auth.IndexOf(' ') + 1))) { reply(401, new { code = 124, message = "Invalid access token." }); return; }
+        if (s[0] == "report" && s.Length == 4) s = new[] { s[0], s[2], s[3] };
         string id = s.Length > 1 ? s[1] : null, sub = s.Length > 2 ? s[2] : null;
         JObject item;
         Func<IEnumerable<string>, object> userList = ids => ids.Where(users.ContainsKey).Select(u => new { id = u, email = users[u]["email"] });
@@ -242,7 +243,7 @@ public static class MeetingServices
                 assistants[id].AddRange(json["assistants"].Select(a => (string)a["id"]));
                 reply(201, new { ids = string.Join(",", assistants[id]) });
                 return;
-            case "users/schedulers GET": reply(200, new { schedulers = userList(assistants.Where(a => a.Value.Contains(id)).Select(a => a.Key)) }); return;
+            case "users/assistants GET": reply(200, new { assistants = userList(assistants.ContainsKey(id) ? assistants[id] : new List<string>()) }); return;
             case "meetings/ GET": if (meetings.TryGetValue(id, out item)) reply(200, new { meeting = item }); else missing("Meeting " + id); return;
             case "meetings/ PATCH":
                 if (!meetings.TryGetValue(id, out item)) { missing("Meeting " + id); return; }
@@ -252,9 +253,10 @@ public static class MeetingServices
                 return;
             case "meetings/ DELETE": if (meetings.Remove(id)) reply(204, null); else missing("Meeting " + id); return;
             case "metrics/ GET":
+            case "report/meetings GET":
                 reply(200, new
                 {
-                    meetings = meetings.Values.Where(m => string.CompareOrdinal(((string)m["start_time"]).Substring(0, 10), q["from"]) >= 0 && string.CompareOrdinal(((string)m["start_time"]).Substring(0, 10), q["to"]) <= 0)
+                    meetings = meetings.Values.Where(m => (sub == null || (string)m["host_id"] == id) && string.CompareOrdinal(((string)m["start_time"]).Substring(0, 10), q["from"]) >= 0 && string.CompareOrdinal(((string)m["start_time"]).Substring(0, 10), q["to"]) <= 0)
                         .Select(m => new { id = m["id"], topic = m["topic"], email = users.ContainsKey((string)m["host_id"]) ? users[(string)m["host_id"]]["email"] : null, start_time = m["start_time"],
                             end_time = DateTime.Parse((string)m["start_time"]).ToUniversalTime().AddMinutes((int)m["duration"]).ToString("yyyy-MM-ddTHH:mm:ssZ"), duration = m["duration"] })
                 });

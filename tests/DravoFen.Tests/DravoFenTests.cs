@@ -138,8 +138,8 @@ public class DravoFenTests : IClassFixture<StandIn>
         zoom.ChangeHostUserID(nurse.UserID);
         Assert.Equal("654321", zoom.GetCurrentUserHostKey());
         Assert.True(zoom.User_Assistant_Add(auto.UserID, nurse));
-        Assert.Equal(auto.UserID, zoom.User_Assistant_List(nurse.UserID).Users.Single().UserID);
-        Assert.Empty(zoom.User_Assistant_List(auto.UserID).Users);
+        Assert.Equal(nurse.UserID, zoom.User_Assistant_List(auto.UserID).Users.Single().UserID);
+        Assert.Empty(zoom.User_Assistant_List(nurse.UserID).Users);
         Assert.Contains(zoom.User_List().Users, u => u.Email == "nurse@clinic.test");
     }
 
@@ -163,6 +163,7 @@ public class DravoFenTests : IClassFixture<StandIn>
         zoom.Meeting_Create_Scheduled("Round", "", Zoom.StartType.Video, new DateTime(2023, 1, 2, 23, 40, 0, DateTimeKind.Utc), 50, Zoom.TimeZone.GMT_00_00, false);
         var row = zoom.Report_User("rep", new DateTime(2023, 1, 1), new DateTime(2023, 1, 3)).Meetings.Single();
         Assert.Equal("Round 2023-01-03T00:30:00Z", row.topic + " " + row.end_time);
+        Assert.Empty(zoom.Report_User("other", new DateTime(2023, 1, 1), new DateTime(2023, 1, 3)).Meetings);
         Assert.Empty(zoom.metrics_meeting_list(new DateTime(2023, 2, 1), new DateTime(2023, 2, 3)).Meetings);
     }
 
