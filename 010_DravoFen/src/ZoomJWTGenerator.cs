@@ -38,15 +38,13 @@ namespace DravoFen
         // Payload
         private string _payload { get; set; }
         /// <summary>
-        /// The payload is built once per instance, so exp is fixed by the first GetToken call and
-        /// later calls return tokens with that same expiry.
+        /// The payload is built afresh on every read, so each GetToken call carries its own exp.
         /// </summary>
         private string Payload
         {
             get
             {
-                if (string.IsNullOrEmpty(_payload))
-                    _payload = GetPayload();
+                _payload = GetPayload();
 
                 return _payload;
             }
@@ -109,7 +107,7 @@ private System.Text.UTF8Encoding encoding = new System.Text.UTF8Encoding();
                     // The comparison is an ordinal string match, so it depends on the encoding in
                     // ByteToBase64String matching the one used to sign.
                     if (hmac == checkHmac) // and not expired
-                        return JsonConvert.DeserializeObject<JWTPayload>(encoding.GetString(Convert.FromBase64String(jwt_parts[1].Replace('_', '/').Replace('-', '+')))).exp > GetUnixTimeStamp(0);
+                        return JsonConvert.DeserializeObject<JWTPayload>(encoding.GetString(Convert.FromBase64String(jwt_parts[1].Replace('_', '/').Replace('-', '+').PadRight((jwt_parts[1].Length + 3) / 4 * 4, '=')))).exp > GetUnixTimeStamp(0);
                 }
             }
             catch (Exception)
@@ -205,7 +203,7 @@ private System.Text.UTF8Encoding encoding = new System.Text.UTF8Encoding();
         /// <returns></returns>
         private string ByteToBase64String(byte[] bytes)
         {
-            return Convert.ToBase64String(bytes).Replace("/", "_").Replace("+", "-");
+            return Convert.ToBase64String(bytes).TrimEnd('=').Replace("/", "_").Replace("+", "-");
         }
 
 

@@ -175,7 +175,7 @@ public static class MeetingServices
 
     static string Hex(HashAlgorithm h, string text) => BitConverter.ToString(h.ComputeHash(Encoding.UTF8.GetBytes(text))).Replace("-", "").ToLower();
 
-    static string B64(byte[] b) => Convert.ToBase64String(b).Replace("/", "_").Replace("+", "-");
+    static string B64(byte[] b) => Convert.ToBase64String(b).TrimEnd('=').Replace("/", "_").Replace("+", "-");
 
     static string Sign(string headerPayload) => B64(new HMACSHA256(Encoding.UTF8.GetBytes(secret)).ComputeHash(Encoding.UTF8.GetBytes(headerPayload)));
 
@@ -183,7 +183,7 @@ public static class MeetingServices
     {
         var p = (token ?? "").Split('.');
         return p.Length == 3 && Sign(p[0] + "." + p[1]) == p[2] &&
-            (long)JObject.Parse(Encoding.UTF8.GetString(Convert.FromBase64String(p[1].Replace('_', '/').Replace('-', '+'))))["exp"] > DateTimeOffset.UtcNow.ToUnixTimeSeconds();
+            (long)JObject.Parse(Encoding.UTF8.GetString(Convert.FromBase64String(p[1].Replace('_', '/').Replace('-', '+').PadRight((p[1].Length + 3) / 4 * 4, '='))))["exp"] > DateTimeOffset.UtcNow.ToUnixTimeSeconds();
     }
 
     // v2 REST API: tokens signed with the secret and not expired; XML or JSON replies as asked.

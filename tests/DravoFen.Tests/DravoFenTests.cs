@@ -3,7 +3,7 @@ using System.IO;
 using System.Linq;
 using System.Net;
 using System.Net.Sockets;
-using System.Reflection;
+using System.Security.Cryptography;
 using System.Text;
 using System.Xml;
 using DravoFen;
@@ -177,9 +177,10 @@ public class DravoFenTests : IClassFixture<StandIn>
         Assert.False(new ZoomJWTGenerator("key", "other").IsValidToken(token));
         var sdk = new ZoomJWTGeneratorSDK("key", "secret");
         Assert.True(sdk.IsValidToken(sdk.GetToken()));
-        typeof(ZoomJWTGenerator).GetProperty("_payload", BindingFlags.NonPublic | BindingFlags.Instance)
-            .SetValue(gen = new ZoomJWTGenerator("key", "secret"), Convert.ToBase64String(Encoding.UTF8.GetBytes("{\"exp\":1}")));
-        Assert.False(gen.IsValidToken(gen.GetToken()));
+        Assert.DoesNotContain("=", token + sdk.GetToken());
+        string expired = token.Split('.')[0] + "." + Convert.ToBase64String(Encoding.UTF8.GetBytes("{\"exp\":1}"));
+        expired += "." + Convert.ToBase64String(new HMACSHA256(Encoding.UTF8.GetBytes("secret")).ComputeHash(Encoding.UTF8.GetBytes(expired))).TrimEnd('=').Replace('/', '_').Replace('+', '-');
+        Assert.False(gen.IsValidToken(expired));
         Assert.Throws<Exception>(() => Api("", "other").Meeting_List());
     }
 
