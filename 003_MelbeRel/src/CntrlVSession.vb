@@ -898,8 +898,8 @@ Public Class cntrlVsession
             mvar_VitalDevs.PBVital.RecordStream.Read(ByteBuf, 0, mvar_VitalDevs.PBVital.RecordStream.Length)
 
 
-            ' In custom formats, "/" and ":" stand for the current culture's separators.
-            Dim ts As String = String.Format("{0} {1}", Date.Now.ToString("MM/dd/yyyy"), Date.Now.ToString("HH:mm:ss"))
+            ' "/" and ":" are written as-is, whatever the current culture.
+            Dim ts As String = String.Format("{0} {1}", Date.Now.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture), Date.Now.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture))
             ' mvar_BP, mvar_Spo2 and mvar_HR stay 0 when that vital was not recorded in this
             ' session, which gives "0/0" and 0.
             Dim BP As String = CStr(mvar_BP.Sys) & "/" & CStr(mvar_BP.Dia)

@@ -313,7 +313,7 @@ Public Class frmMain
         If mvar_VitalDevs Is Nothing OrElse mvar_VitalDevs.PBVital Is Nothing Then Return
         Dim box As IXSARA2.VPBVital = mvar_VitalDevs.PBVital
         box.BRecording_Wave = False
-        Dim xml As String = String.Format("<ECGSESION><KEY>{0}</KEY><DT>{1:MM/dd/yyyy HH:mm:ss}</DT><ECG>{2}</ECG></ECGSESION>", PATIENT_ID, Date.Now, Convert.ToBase64String(box.RecordStream.ToArray))
+        Dim xml As String = String.Format(CultureInfo.InvariantCulture, "<ECGSESION><KEY>{0}</KEY><DT>{1:MM/dd/yyyy HH:mm:ss}</DT><ECG>{2}</ECG></ECGSESION>", PATIENT_ID, Date.Now, Convert.ToBase64String(box.RecordStream.ToArray))
         IO.File.WriteAllBytes(CreateDocECG(String.Format("VIG{0:yyyyMMddHHmmssfff}.SOV", Date.Now)), System.Text.Encoding.Default.GetBytes(xml))
         SendUploadFilesCount()
     End Sub

@@ -425,11 +425,11 @@ Public Class NetClient
         dataDoc.DocumentElement.AppendChild(element)
 
         element = dataDoc.CreateElement("CreationTime")
-        element.InnerText = fileInfo.CreationTime.ToString("MM/dd/yyyy HH:mm:ss")
+        element.InnerText = fileInfo.CreationTime.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
         dataDoc.DocumentElement.AppendChild(element)
 
         element = dataDoc.CreateElement("LastWriteTime")
-        element.InnerText = fileInfo.LastWriteTime.ToString("MM/dd/yyyy HH:mm:ss")
+        element.InnerText = fileInfo.LastWriteTime.ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
         dataDoc.DocumentElement.AppendChild(element)
 
         fileStream = IO.File.Open(fileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)

@@ -184,7 +184,7 @@ namespace DravoFen
 				// The seconds are always written as 00 and the value is given a Z suffix; callers
 				// convert to UTC first so the suffix matches, e.g. 14:37:52 UTC becomes
 				// "...T14:37:00Z".
-				Datetime = datetime.ToString("yyyy-MM-ddTHH:mm:00Z");
+				Datetime = datetime.ToString("yyyy-MM-ddTHH:mm:00Z", System.Globalization.CultureInfo.InvariantCulture);
 			}
 			public ZoomDateTime()
 			{ }
