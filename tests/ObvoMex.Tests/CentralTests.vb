@@ -1,5 +1,4 @@
-' ObvoMex's login, patient and site lists against the central server and web service stand-ins
-' (issue 08).
+' ObvoMex's login, patient and site lists against the central server and web service stand-ins.
 <Collection("ObvoMex program")>
 Public Class CentralTests
     Implements IDisposable

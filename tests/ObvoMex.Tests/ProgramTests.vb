@@ -1,4 +1,4 @@
-' ObvoMex's start behind its licence check and its configuration screens (issue 07).
+' ObvoMex's start behind its licence check and its configuration screens.
 <Collection("ObvoMex program")>
 Public Class ProgramTests
 
