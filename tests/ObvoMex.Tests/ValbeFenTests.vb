@@ -1,5 +1,5 @@
 ' The SOAP proxy (ValbeFen.utility) against the web service stand-in (stubs/WebService and its
-' data file), called the way frmLogin.vb and mdlMain.2.vb call it.
+' data file), called the way frmLogin.vb and mdlMain.vb call it.
 Public Class ValbeFenTests
     Implements IDisposable
 
