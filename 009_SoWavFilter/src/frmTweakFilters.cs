@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Linq;
 using System.Windows.Forms;
 using SoWavFilter;
 
@@ -8,406 +9,447 @@ namespace SoWavFilter
     public partial class frmTweakFilters : Form
     {
         /// <summary>
-        /// User32 imports used only by frmTweakFilters_Load to strip the last entry from this
-        /// window's system menu.
+        /// Only the constructor that takes a SoWavFilter sets this. Every handler below writes to
+        /// it.
         /// </summary>
-        [System.Runtime.InteropServices.DllImport("User32")]
-        private extern static int RemoveMenu(IntPtr hMenu, int nPosition, int wFlags);
-        [System.Runtime.InteropServices.DllImport("User32")]
-        private extern static IntPtr GetSystemMenu(IntPtr hWnd, bool bRevert);
-        [System.Runtime.InteropServices.DllImport("User32")]
-        private extern static int GetMenuItemCount(IntPtr hWnd);
-        /// <summary>
-        /// With this flag RemoveMenu reads nPosition as a zero-based item position, not as a
-        /// command identifier.
-        /// </summary>
-        private const int MF_BYPOSITION = 0x0400;
+        SoWavFilter filters;
 
-        /// <summary>
-        /// One entry of the preset drop-down, shown by Name. Guid keys its settings under
-        /// "steth/FilterPreset{Guid}/...". AllowDeleteAndSave is false only for the three built-in
-        /// modes, and it drives the Save and Delete buttons.
-        /// </summary>
-        public class FilterPreset
+        public frmTweakFilters()
         {
-            public string Name { get; set; }
-            public bool OrderHPFFirst { get; set; }
-            /// <summary>
-            /// Raw tbGain position (1–50). It is written straight back into the trackbar, so a
-            /// value outside that range throws when the preset is applied.
-            /// </summary>
-            public int Gain { get; set; }
-            public int CutOffFreqAbove { get; set; }
-            public int CutOffFreqBelow { get; set; }
-            public bool LPFEnabled { get; set; }
-            public bool HPFEnabled { get; set; }
-
-            /// <summary>
-            /// Raw trackbar positions (1–50), not the applied bandwidth. The filter gets the value
-            /// divided by 5.
-            /// </summary>
-            public int LPFBandwidth { get; set; }
-            public int HPFBandwidth { get; set; }
-            public string Guid { get; set; }
-            public bool AllowDeleteAndSave { get; set; }
+            InitializeComponent();
         }
 
-        List<FilterPreset> filterPresets = new List<FilterPreset>();
-
-        protected override void Dispose(bool disposing)
+        public frmTweakFilters(SoWavFilter f)
         {
-            if (disposing && (components != null))
+            filters = f;
+            InitializeComponent();
+            filters.pbWaveForm = pbWaveForm;
+            this.soRangeBar1.RangeChanging += new SORangeBar.SORangeBar.RangeChangedEventHandler(soRangeBar1_RangeChanging);
+            // Pushes the designer defaults into filters. LoadConfigPresets then overwrites them
+            // with the chosen preset.
+            this.TriggerAllChanged();
+            this.LoadConfigPresets();
+        }
+
+        /// <summary>
+        /// Calls each handler by hand. TrackBar.Scroll fires only on user interaction, so values
+        /// set in code never reach filters or the labels without this.
+        /// </summary>
+        private void TriggerAllChanged()
+        {
+            this.tbGain_Scroll(this.tbGain, new System.EventArgs());
+            this.tbLPFBandwidth_Scroll(this.tbLPFBandwidth, new System.EventArgs());
+            this.tbHPFBandwidth_Scroll(this.tbHPFBandwidth, new System.EventArgs());
+            this.chkHPF_CheckedChanged(this.chkHPF, new System.EventArgs());
+            this.chkLPF_CheckedChanged(this.chkLPF, new System.EventArgs());
+            this.rbHPFFirst_CheckedChanged(this.rbHPFFirst, new System.EventArgs());
+            this.rbLPFFirst_CheckedChanged(this.rbLPFFirst, new System.EventArgs());
+            this.soRangeBar1_RangeChanging(this.soRangeBar1, new System.EventArgs());
+        }
+
+        /// <summary>
+        /// Rebuilds the preset list: the three built-ins first (indices 0–2), then user presets in
+        /// the order of the comma list. Any exception is swallowed, so the list may end up partly
+        /// loaded.
+        /// </summary>
+        private void LoadConfigPresets()
+        {
+            this.filterPresets = new List<FilterPreset>();
+
+            this.LoadDefaultConfigPreset();
+            SoConfigFile.ConfigFile cF = SoConfigFile.ConfigFile.Instance();
+            try
             {
-                components.Dispose();
+                string paresets = cF.GetString("steth/FilterPresets", "");
+                // The stored list has the form "guid1,guid2,". The trailing comma yields an empty
+                // last entry, which the check below skips.
+                var split = paresets.Split(new Char[] { ',' });
+                foreach (string s in split)
+                {
+                    if (!string.IsNullOrEmpty(s))
+                    {
+                        FilterPreset preset = new FilterPreset();
+                        preset.Guid = s;
+                        preset.Name = cF.GetString("steth/FilterPreset" + s + "/Name", "");
+                        preset.OrderHPFFirst = cF.GetBoolean("steth/FilterPreset" + s + "/OrderHPFFirst", true);
+                        preset.Gain = cF.GetInteger("steth/FilterPreset" + s + "/Gain", 6);
+                        preset.CutOffFreqAbove = cF.GetInteger("steth/FilterPreset" + s + "/CutOffFreqAbove", 337);
+                        preset.CutOffFreqBelow = cF.GetInteger("steth/FilterPreset" + s + "/CutOffFreqBelow", 152);
+                        preset.LPFEnabled = cF.GetBoolean("steth/FilterPreset" + s + "/LPFEnabled", true);
+                        preset.HPFEnabled = cF.GetBoolean("steth/FilterPreset" + s + "/HPFEnabled", true);
+                        preset.LPFBandwidth = cF.GetInteger("steth/FilterPreset" + s + "/LPFBandwidth", 6);
+                        preset.HPFBandwidth = cF.GetInteger("steth/FilterPreset" + s + "/HPFBandwidth", 20);
+                        preset.AllowDeleteAndSave = true;
+                        this.filterPresets.Add(preset);
+                    }
+                }
+                // SelectionChangeCommitted fires only when the user picks an item. Selections set
+                // in code therefore call the handler directly, as below.
+                this.cbPreset.SelectionChangeCommitted += new System.EventHandler(this.cbPreset_SelectedValueChanged);
+                this.BindPresetDropDown();
+                string defaultPresetGuid = cF.GetString("steth/LastFilterPreset", "");
+                if (!string.IsNullOrEmpty(defaultPresetGuid))
+                {
+                    this.cbPreset.SelectedItem = this.filterPresets.Where(x => x.Guid.ToString() == defaultPresetGuid).FirstOrDefault();
+                    this.cbPreset_SelectedValueChanged(this, new EventArgs());
+                }
+                else
+                {
+                    this.cbPreset.SelectedItem = this.filterPresets.FirstOrDefault();
+                    this.cbPreset_SelectedValueChanged(this, new EventArgs());
+                }
             }
-            base.Dispose(disposing);
+            catch (Exception) { }
         }
 
-        private void InitializeComponent()
+        /// <summary>
+        /// lastIndexUsed is the removed item's old index, and the item just above it gets selected.
+        /// For example, deleting index 4 selects index 3. Built-ins can't be deleted, so the value
+        /// is at least 3 here. -1 leaves the selection alone.
+        /// </summary>
+        private void BindPresetDropDown(int lastIndexUsed = -1)
         {
-            this.tbHPFBandwidth = new System.Windows.Forms.TrackBar();
-            this.groupBox5 = new System.Windows.Forms.GroupBox();
-            this.soRangeBar1 = new SORangeBar.SORangeBar();
-            this.lblHPFBandwidth = new System.Windows.Forms.Label();
-            this.groupBox4 = new System.Windows.Forms.GroupBox();
-            this.rbHPFFirst = new System.Windows.Forms.RadioButton();
-            this.rbLPFFirst = new System.Windows.Forms.RadioButton();
-            this.groupBox3 = new System.Windows.Forms.GroupBox();
-            this.lblGain = new System.Windows.Forms.Label();
-            this.tbGain = new System.Windows.Forms.TrackBar();
-            this.groupBox1 = new System.Windows.Forms.GroupBox();
-            this.lblLPFBandwidth = new System.Windows.Forms.Label();
-            this.tbLPFBandwidth = new System.Windows.Forms.TrackBar();
-            this.chkLPF = new System.Windows.Forms.CheckBox();
-            this.groupBox2 = new System.Windows.Forms.GroupBox();
-            this.chkHPF = new System.Windows.Forms.CheckBox();
-            this.groupBox6 = new System.Windows.Forms.GroupBox();
-            this.btnPresetSaveNew = new System.Windows.Forms.Button();
-            this.btnPresetSave = new System.Windows.Forms.Button();
-            this.btnPresetDelete = new System.Windows.Forms.Button();
-            this.cbPreset = new System.Windows.Forms.ComboBox();
-            this.pbWaveForm = new System.Windows.Forms.PictureBox();
-            ((System.ComponentModel.ISupportInitialize)(this.tbHPFBandwidth)).BeginInit();
-            this.groupBox5.SuspendLayout();
-            this.groupBox4.SuspendLayout();
-            this.groupBox3.SuspendLayout();
-            ((System.ComponentModel.ISupportInitialize)(this.tbGain)).BeginInit();
-            this.groupBox1.SuspendLayout();
-            ((System.ComponentModel.ISupportInitialize)(this.tbLPFBandwidth)).BeginInit();
-            this.groupBox2.SuspendLayout();
-            this.groupBox6.SuspendLayout();
-            ((System.ComponentModel.ISupportInitialize)(this.pbWaveForm)).BeginInit();
-            this.SuspendLayout();
-            // 
-            // tbHPFBandwidth
-            // 
-            this.tbHPFBandwidth.Location = new System.Drawing.Point(4, 42);
-            this.tbHPFBandwidth.Maximum = 50;
-            this.tbHPFBandwidth.Minimum = 1;
-            this.tbHPFBandwidth.Name = "tbHPFBandwidth";
-            this.tbHPFBandwidth.Size = new System.Drawing.Size(442, 45);
-            this.tbHPFBandwidth.TabIndex = 9;
-            this.tbHPFBandwidth.Value = 1;
-            this.tbHPFBandwidth.Scroll += new System.EventHandler(this.tbHPFBandwidth_Scroll);
-            // 
-            // groupBox5
-            // 
-            this.groupBox5.Controls.Add(this.soRangeBar1);
-            this.groupBox5.Location = new System.Drawing.Point(5, 118);
-            this.groupBox5.Name = "groupBox5";
-            this.groupBox5.Size = new System.Drawing.Size(911, 78);
-            this.groupBox5.TabIndex = 10;
-            this.groupBox5.TabStop = false;
-            this.groupBox5.Text = "Filter Range";
-            // 
-            // soRangeBar1
-            // 
-            this.soRangeBar1.AlwaysShowMarkValue = true;
-            this.soRangeBar1.DivisionNum = 40;
-            this.soRangeBar1.HeightOfBar = 5;
-            this.soRangeBar1.HeightOfMark = 24;
-            this.soRangeBar1.HeightOfTick = 4;
-            this.soRangeBar1.InnerColor = System.Drawing.SystemColors.ControlDark;
-            this.soRangeBar1.Location = new System.Drawing.Point(6, 19);
-            this.soRangeBar1.Name = "soRangeBar1";
-            this.soRangeBar1.Orientation = SORangeBar.SORangeBar.RangeBarOrientation.Horizontal;
-            this.soRangeBar1.RangeMaximum = 500;
-            this.soRangeBar1.RangeMinimum = 30;
-            this.soRangeBar1.ScaleOrientation = SORangeBar.SORangeBar.TopBottomOrientation.Bottom;
-            this.soRangeBar1.ShowHighMark = true;
-            this.soRangeBar1.ShowLowMark = true;
-            this.soRangeBar1.Size = new System.Drawing.Size(899, 53);
-            this.soRangeBar1.TabIndex = 5;
-            this.soRangeBar1.TotalMaximum = 2000;
-            this.soRangeBar1.TotalMinimum = 1;
-            this.soRangeBar1.Load += new System.EventHandler(this.soRangeBar1_Load);
-            // 
-            // lblHPFBandwidth
-            // 
-            this.lblHPFBandwidth.AutoSize = true;
-            this.lblHPFBandwidth.Location = new System.Drawing.Point(140, 74);
-            this.lblHPFBandwidth.Name = "lblHPFBandwidth";
-            this.lblHPFBandwidth.Size = new System.Drawing.Size(35, 13);
-            this.lblHPFBandwidth.TabIndex = 10;
-            this.lblHPFBandwidth.Text = "label1";
-            // 
-            // groupBox4
-            // 
-            this.groupBox4.Controls.Add(this.rbHPFFirst);
-            this.groupBox4.Controls.Add(this.rbLPFFirst);
-            this.groupBox4.Location = new System.Drawing.Point(5, 493);
-            this.groupBox4.Name = "groupBox4";
-            this.groupBox4.Size = new System.Drawing.Size(911, 49);
-            this.groupBox4.TabIndex = 9;
-            this.groupBox4.TabStop = false;
-            this.groupBox4.Text = "Order";
-            this.groupBox4.Visible = false;
-            // 
-            // rbHPFFirst
-            // 
-            this.rbHPFFirst.AutoSize = true;
-            this.rbHPFFirst.Checked = true;
-            this.rbHPFFirst.Location = new System.Drawing.Point(471, 19);
-            this.rbHPFFirst.Name = "rbHPFFirst";
-            this.rbHPFFirst.Size = new System.Drawing.Size(92, 17);
-            this.rbHPFFirst.TabIndex = 1;
-            this.rbHPFFirst.TabStop = true;
-            this.rbHPFFirst.Text = "HPF then LPF";
-            this.rbHPFFirst.UseVisualStyleBackColor = true;
-            this.rbHPFFirst.CheckedChanged += new System.EventHandler(this.rbHPFFirst_CheckedChanged);
-            // 
-            // rbLPFFirst
-            // 
-            this.rbLPFFirst.AutoSize = true;
-            this.rbLPFFirst.Location = new System.Drawing.Point(356, 19);
-            this.rbLPFFirst.Name = "rbLPFFirst";
-            this.rbLPFFirst.Size = new System.Drawing.Size(92, 17);
-            this.rbLPFFirst.TabIndex = 0;
-            this.rbLPFFirst.Text = "LPF then HPF";
-            this.rbLPFFirst.UseVisualStyleBackColor = true;
-            this.rbLPFFirst.CheckedChanged += new System.EventHandler(this.rbLPFFirst_CheckedChanged);
-            // 
-            // groupBox3
-            // 
-            this.groupBox3.Controls.Add(this.lblGain);
-            this.groupBox3.Controls.Add(this.tbGain);
-            this.groupBox3.Location = new System.Drawing.Point(5, 202);
-            this.groupBox3.Name = "groupBox3";
-            this.groupBox3.Size = new System.Drawing.Size(911, 70);
-            this.groupBox3.TabIndex = 8;
-            this.groupBox3.TabStop = false;
-            this.groupBox3.Text = "Gain After Filters";
-            // 
-            // lblGain
-            // 
-            this.lblGain.AutoSize = true;
-            this.lblGain.Location = new System.Drawing.Point(440, 52);
-            this.lblGain.Name = "lblGain";
-            this.lblGain.Size = new System.Drawing.Size(35, 13);
-            this.lblGain.TabIndex = 2;
-            this.lblGain.Text = "label1";
-            // 
-            // tbGain
-            // 
-            this.tbGain.Location = new System.Drawing.Point(6, 19);
-            this.tbGain.Maximum = 50;
-            this.tbGain.Minimum = 1;
-            this.tbGain.Name = "tbGain";
-            this.tbGain.Size = new System.Drawing.Size(899, 45);
-            this.tbGain.TabIndex = 0;
-            this.tbGain.Value = 6;
-            this.tbGain.Scroll += new System.EventHandler(this.tbGain_Scroll);
-            // 
-            // groupBox1
-            // 
-            this.groupBox1.Controls.Add(this.lblLPFBandwidth);
-            this.groupBox1.Controls.Add(this.tbLPFBandwidth);
-            this.groupBox1.Controls.Add(this.chkLPF);
-            this.groupBox1.Location = new System.Drawing.Point(5, 12);
-            this.groupBox1.Name = "groupBox1";
-            this.groupBox1.Size = new System.Drawing.Size(453, 100);
-            this.groupBox1.TabIndex = 6;
-            this.groupBox1.TabStop = false;
-            this.groupBox1.Text = "LowPass Filter";
-            // 
-            // lblLPFBandwidth
-            // 
-            this.lblLPFBandwidth.AutoSize = true;
-            this.lblLPFBandwidth.Location = new System.Drawing.Point(141, 74);
-            this.lblLPFBandwidth.Name = "lblLPFBandwidth";
-            this.lblLPFBandwidth.Size = new System.Drawing.Size(35, 13);
-            this.lblLPFBandwidth.TabIndex = 8;
-            this.lblLPFBandwidth.Text = "label1";
-            // 
-            // tbLPFBandwidth
-            // 
-            this.tbLPFBandwidth.Location = new System.Drawing.Point(5, 42);
-            this.tbLPFBandwidth.Maximum = 50;
-            this.tbLPFBandwidth.Minimum = 1;
-            this.tbLPFBandwidth.Name = "tbLPFBandwidth";
-            this.tbLPFBandwidth.Size = new System.Drawing.Size(442, 45);
-            this.tbLPFBandwidth.TabIndex = 7;
-            this.tbLPFBandwidth.Value = 1;
-            this.tbLPFBandwidth.Scroll += new System.EventHandler(this.tbLPFBandwidth_Scroll);
-            // 
-            // chkLPF
-            // 
-            this.chkLPF.AutoSize = true;
-            this.chkLPF.Checked = true;
-            this.chkLPF.CheckState = System.Windows.Forms.CheckState.Checked;
-            this.chkLPF.Location = new System.Drawing.Point(6, 19);
-            this.chkLPF.Name = "chkLPF";
-            this.chkLPF.Size = new System.Drawing.Size(59, 17);
-            this.chkLPF.TabIndex = 1;
-            this.chkLPF.Text = "Enable";
-            this.chkLPF.UseVisualStyleBackColor = true;
-            this.chkLPF.CheckedChanged += new System.EventHandler(this.chkLPF_CheckedChanged);
-            // 
-            // groupBox2
-            // 
-            this.groupBox2.Controls.Add(this.lblHPFBandwidth);
-            this.groupBox2.Controls.Add(this.tbHPFBandwidth);
-            this.groupBox2.Controls.Add(this.chkHPF);
-            this.groupBox2.Location = new System.Drawing.Point(464, 12);
-            this.groupBox2.Name = "groupBox2";
-            this.groupBox2.Size = new System.Drawing.Size(452, 100);
-            this.groupBox2.TabIndex = 7;
-            this.groupBox2.TabStop = false;
-            this.groupBox2.Text = "HighPass Filter";
-            // 
-            // chkHPF
-            // 
-            this.chkHPF.AutoSize = true;
-            this.chkHPF.Checked = true;
-            this.chkHPF.CheckState = System.Windows.Forms.CheckState.Checked;
-            this.chkHPF.Location = new System.Drawing.Point(6, 19);
-            this.chkHPF.Name = "chkHPF";
-            this.chkHPF.Size = new System.Drawing.Size(59, 17);
-            this.chkHPF.TabIndex = 1;
-            this.chkHPF.Text = "Enable";
-            this.chkHPF.UseVisualStyleBackColor = true;
-            this.chkHPF.CheckedChanged += new System.EventHandler(this.chkHPF_CheckedChanged);
-            // 
-            // groupBox6
-            // 
-            this.groupBox6.Controls.Add(this.btnPresetSaveNew);
-            this.groupBox6.Controls.Add(this.btnPresetSave);
-            this.groupBox6.Controls.Add(this.btnPresetDelete);
-            this.groupBox6.Controls.Add(this.cbPreset);
-            this.groupBox6.Location = new System.Drawing.Point(5, 278);
-            this.groupBox6.Name = "groupBox6";
-            this.groupBox6.Size = new System.Drawing.Size(911, 55);
-            this.groupBox6.TabIndex = 12;
-            this.groupBox6.TabStop = false;
-            this.groupBox6.Text = "Presets";
-            // 
-            // btnPresetSaveNew
-            // 
-            this.btnPresetSaveNew.Location = new System.Drawing.Point(532, 17);
-            this.btnPresetSaveNew.Name = "btnPresetSaveNew";
-            this.btnPresetSaveNew.Size = new System.Drawing.Size(124, 23);
-            this.btnPresetSaveNew.TabIndex = 15;
-            this.btnPresetSaveNew.Text = "Save As New Preset";
-            this.btnPresetSaveNew.UseVisualStyleBackColor = true;
-            this.btnPresetSaveNew.Click += new System.EventHandler(this.btnPresetSaveNew_Click);
-            // 
-            // btnPresetSave
-            // 
-            this.btnPresetSave.Location = new System.Drawing.Point(425, 17);
-            this.btnPresetSave.Name = "btnPresetSave";
-            this.btnPresetSave.Size = new System.Drawing.Size(101, 23);
-            this.btnPresetSave.TabIndex = 14;
-            this.btnPresetSave.Text = "Save Preset";
-            this.btnPresetSave.UseVisualStyleBackColor = true;
-            this.btnPresetSave.Click += new System.EventHandler(this.btnPresetSave_Click);
-            // 
-            // btnPresetDelete
-            // 
-            this.btnPresetDelete.Location = new System.Drawing.Point(662, 17);
-            this.btnPresetDelete.Name = "btnPresetDelete";
-            this.btnPresetDelete.Size = new System.Drawing.Size(101, 23);
-            this.btnPresetDelete.TabIndex = 13;
-            this.btnPresetDelete.Text = "Delete Preset";
-            this.btnPresetDelete.UseVisualStyleBackColor = true;
-            this.btnPresetDelete.Click += new System.EventHandler(this.btnPresetDelete_Click);
-            // 
-            // cbPreset
-            // 
-            this.cbPreset.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
-            this.cbPreset.FormattingEnabled = true;
-            this.cbPreset.Location = new System.Drawing.Point(155, 19);
-            this.cbPreset.Name = "cbPreset";
-            this.cbPreset.Size = new System.Drawing.Size(264, 21);
-            this.cbPreset.TabIndex = 12;
-            // 
-            // pbWaveForm
-            // 
-            this.pbWaveForm.BackColor = System.Drawing.Color.Black;
-            this.pbWaveForm.Location = new System.Drawing.Point(5, 552);
-            this.pbWaveForm.Name = "pbWaveForm";
-            this.pbWaveForm.Size = new System.Drawing.Size(911, 148);
-            this.pbWaveForm.TabIndex = 13;
-            this.pbWaveForm.TabStop = false;
-            this.pbWaveForm.Visible = false;
-            // 
-            // frmTweakFilters
-            // 
-            this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None;
-            this.ClientSize = new System.Drawing.Size(924, 340);
-            this.Controls.Add(this.pbWaveForm);
-            this.Controls.Add(this.groupBox6);
-            this.Controls.Add(this.groupBox5);
-            this.Controls.Add(this.groupBox4);
-            this.Controls.Add(this.groupBox3);
-            this.Controls.Add(this.groupBox1);
-            this.Controls.Add(this.groupBox2);
-            this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle;
-            this.MaximizeBox = false;
-            this.Name = "frmTweakFilters";
-            this.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide;
-            this.Text = "Stethoscope Sound Filters";
-            this.Load += new System.EventHandler(this.frmTweakFilters_Load);
-            ((System.ComponentModel.ISupportInitialize)(this.tbHPFBandwidth)).EndInit();
-            this.groupBox5.ResumeLayout(false);
-            this.groupBox4.ResumeLayout(false);
-            this.groupBox4.PerformLayout();
-            this.groupBox3.ResumeLayout(false);
-            this.groupBox3.PerformLayout();
-            ((System.ComponentModel.ISupportInitialize)(this.tbGain)).EndInit();
-            this.groupBox1.ResumeLayout(false);
-            this.groupBox1.PerformLayout();
-            ((System.ComponentModel.ISupportInitialize)(this.tbLPFBandwidth)).EndInit();
-            this.groupBox2.ResumeLayout(false);
-            this.groupBox2.PerformLayout();
-            this.groupBox6.ResumeLayout(false);
-            ((System.ComponentModel.ISupportInitialize)(this.pbWaveForm)).EndInit();
-            this.ResumeLayout(false);
+            // DataSource must be cleared before Items.Clear, because the Items of a bound ComboBox
+            // can't be modified.
+            this.cbPreset.DataBindings.Clear();
+            this.cbPreset.DataSource = null;
+            this.cbPreset.Items.Clear();
+
+            // List<T> raises no change notifications, so the combo only sees added or removed
+            // presets after this rebind.
+            this.cbPreset.DataSource = this.filterPresets;
+            this.cbPreset.DisplayMember = "Name";
+            if (lastIndexUsed > -1)
+            {
+                this.cbPreset.SelectedItem = this.cbPreset.Items[lastIndexUsed - 1];
+                this.cbPreset_SelectedValueChanged(this, new EventArgs());
+            }
+        }
+
+        /// <summary>
+        /// Built-in modes with fixed Guids, so that LastFilterPreset can point at them across runs.
+        /// btnPresetSave_Click also recognises them by these exact names.
+        /// </summary>
+        private void LoadDefaultConfigPreset()
+        {
+            FilterPreset filterPresetBell = new FilterPreset();
+            filterPresetBell.Guid = "ce276acb-70f4-40da-870f-2a90d2ffdcc1";
+            filterPresetBell.Name = "Intense Bell Mode";
+            filterPresetBell.OrderHPFFirst = true;
+            filterPresetBell.Gain = 2;
+            filterPresetBell.CutOffFreqAbove = 500;
+            filterPresetBell.CutOffFreqBelow = 30;
+            filterPresetBell.LPFEnabled = true;
+            filterPresetBell.HPFEnabled = true;
+            filterPresetBell.LPFBandwidth = 1;
+            filterPresetBell.HPFBandwidth = 1;
+            filterPresetBell.AllowDeleteAndSave = false;
+            this.filterPresets.Add(filterPresetBell);
+
+            
+
+            filterPresetBell = new FilterPreset();
+            filterPresetBell.Guid = "c695346e-4e11-4abc-ba0c-020bc57b0a80";
+            filterPresetBell.Name = "Bell Mode";
+            filterPresetBell.OrderHPFFirst = true;
+            filterPresetBell.Gain = 2;
+            filterPresetBell.CutOffFreqAbove = 500;
+            filterPresetBell.CutOffFreqBelow = 60;
+            filterPresetBell.LPFEnabled = true;
+            filterPresetBell.HPFEnabled = true;
+            filterPresetBell.LPFBandwidth = 1;
+            filterPresetBell.HPFBandwidth = 1;
+            filterPresetBell.AllowDeleteAndSave = false;
+            this.filterPresets.Add(filterPresetBell);
+
+            filterPresetBell = new FilterPreset();
+            filterPresetBell.Guid = "6f9c8138-7944-4cef-a366-3dcbc951466c";
+            filterPresetBell.Name = "Diaphragm Mode";
+            filterPresetBell.OrderHPFFirst = true;
+            filterPresetBell.Gain = 2;
+            filterPresetBell.CutOffFreqAbove = 500;
+            filterPresetBell.CutOffFreqBelow = 80;
+            filterPresetBell.LPFEnabled = true;
+            filterPresetBell.HPFEnabled = true;
+            filterPresetBell.LPFBandwidth = 1;
+            filterPresetBell.HPFBandwidth = 1;
+            filterPresetBell.AllowDeleteAndSave = false;
+            this.filterPresets.Add(filterPresetBell);
 
         }
 
-        private System.Windows.Forms.TrackBar tbHPFBandwidth;
-        private System.Windows.Forms.GroupBox groupBox5;
-        private System.Windows.Forms.Label lblHPFBandwidth;
-        private System.Windows.Forms.GroupBox groupBox4;
-        private System.Windows.Forms.RadioButton rbHPFFirst;
-        private System.Windows.Forms.RadioButton rbLPFFirst;
-        private System.Windows.Forms.GroupBox groupBox3;
-        private System.Windows.Forms.Label lblGain;
-        private System.Windows.Forms.TrackBar tbGain;
-        private System.Windows.Forms.GroupBox groupBox1;
-        private System.Windows.Forms.Label lblLPFBandwidth;
-        private System.Windows.Forms.TrackBar tbLPFBandwidth;
-        private System.Windows.Forms.CheckBox chkLPF;
-        private System.Windows.Forms.GroupBox groupBox2;
-        private System.Windows.Forms.CheckBox chkHPF;
-        private SORangeBar.SORangeBar soRangeBar1;
-        private System.Windows.Forms.GroupBox groupBox6;
-        private System.Windows.Forms.Button btnPresetSaveNew;
-        private System.Windows.Forms.Button btnPresetSave;
-        private System.Windows.Forms.Button btnPresetDelete;
-        private System.Windows.Forms.ComboBox cbPreset;
-        private System.Windows.Forms.PictureBox pbWaveForm;
+        /// <summary>
+        /// Applies a preset to the controls, then pushes them to filters. Setting Value in code
+        /// raises no Scroll, which is why TriggerAllChanged runs at the end. Each apply also saves
+        /// this preset's Guid as LastFilterPreset.
+        /// </summary>
+        private void cbPreset_SelectedValueChanged(object sender, EventArgs e)
+        {
+            FilterPreset selectedPreset = this.cbPreset.SelectedItem as FilterPreset;
+            if (selectedPreset.AllowDeleteAndSave)
+                this.btnPresetDelete.Enabled = this.btnPresetSave.Enabled = true;
+            else
+                this.btnPresetDelete.Enabled = this.btnPresetSave.Enabled = false;
 
-        private System.ComponentModel.IContainer components = null;
+            this.tbGain.Value = selectedPreset.Gain;
+
+            if (selectedPreset.OrderHPFFirst)
+                this.rbHPFFirst.Checked = true;
+            else
+                this.rbLPFFirst.Checked = true;
+            this.tbLPFBandwidth.Value = selectedPreset.LPFBandwidth;
+            this.tbHPFBandwidth.Value = selectedPreset.HPFBandwidth;
+            
+            this.chkLPF.Checked = selectedPreset.LPFEnabled;
+            this.chkHPF.Checked = selectedPreset.HPFEnabled;
+
+            // A range bound is copied only for an enabled filter. A disabled filter's bound keeps
+            // whatever the bar showed before.
+            if (selectedPreset.HPFEnabled && selectedPreset.LPFEnabled)
+            {
+                this.soRangeBar1.RangeMinimum = selectedPreset.CutOffFreqBelow;
+                this.soRangeBar1.RangeMaximum = selectedPreset.CutOffFreqAbove;
+            }
+
+            if (selectedPreset.HPFEnabled && !selectedPreset.LPFEnabled)
+            {
+                this.soRangeBar1.RangeMinimum = selectedPreset.CutOffFreqBelow;
+            }
+
+            if (!selectedPreset.HPFEnabled && selectedPreset.LPFEnabled)
+            {
+                this.soRangeBar1.RangeMaximum = selectedPreset.CutOffFreqAbove;
+            }
+
+            if (!selectedPreset.HPFEnabled && !selectedPreset.LPFEnabled)
+            {
+            }
+
+            this.chkLPF.Checked = selectedPreset.LPFEnabled;
+            this.chkHPF.Checked = selectedPreset.HPFEnabled;
+
+            this.TriggerAllChanged();
+
+            SoConfigFile.ConfigFile cF = SoConfigFile.ConfigFile.Instance();
+            cF.SetString("steth/LastFilterPreset", selectedPreset.Guid);
+            cF.Save();
+        }
+
+        #region Interal Interface Methods
+
+        /// <summary>
+        /// Removes the bottom item of the window's system menu. The position is count - 1 because
+        /// positions are zero-based.
+        /// </summary>
+        private void frmTweakFilters_Load(object sender, EventArgs e)
+        {
+            IntPtr systemMenuHandle = GetSystemMenu(this.Handle, false);
+            int menuItemCount = GetMenuItemCount(systemMenuHandle);
+            RemoveMenu(systemMenuHandle, menuItemCount - 1, MF_BYPOSITION);
+        }
+
+        private void soRangeBar1_RangeChanging(object sender, EventArgs e)
+        {
+            this.GetUsingRange();
+        }
+
+        /// <summary>
+        /// Both radio buttons read rbHPFFirst. Whichever one fires, on check or uncheck, filters
+        /// gets the same answer.
+        /// </summary>
+        private void rbLPFFirst_CheckedChanged(object sender, EventArgs e)
+        {
+            filters.OrderHPFFirst = this.rbHPFFirst.Checked;
+        }
+
+        private void rbHPFFirst_CheckedChanged(object sender, EventArgs e)
+        {
+            filters.OrderHPFFirst = this.rbHPFFirst.Checked;
+        }
+
+        private void chkHPF_CheckedChanged(object sender, EventArgs e)
+        {
+            this.GetUsingRange();
+        }
+
+        private void chkLPF_CheckedChanged(object sender, EventArgs e)
+        {
+            this.GetUsingRange();
+        }
+
+        /// <summary>
+        /// Maps positions 1–50 to 0.2–10. For example, 6 becomes 1.2.
+        /// </summary>
+        private void tbLPFBandwidth_Scroll(object sender, EventArgs e)
+        {
+            TrackBar t1 = sender as TrackBar;
+            this.lblLPFBandwidth.Text = "Bandwidth/Quality: " + ((double.Parse(t1.Value.ToString())) / 5).ToString();
+            filters.LPFBandWidth = (float.Parse(t1.Value.ToString())) / 5;
+        }
+
+        private void tbHPFBandwidth_Scroll(object sender, EventArgs e)
+        {
+            TrackBar t1 = sender as TrackBar;
+            this.lblHPFBandwidth.Text = "Bandwidth/Quality: " + ((double.Parse(t1.Value.ToString()))/5).ToString();
+            filters.HPFBandWidth = (float.Parse(t1.Value.ToString()))/5;
+        }
+
+        private void soRangeBar1_Load(object sender, EventArgs e)
+        {
+
+        }
+
+        private void tbGain_Scroll(object sender, EventArgs e)
+        {
+            TrackBar t1 = sender as TrackBar;
+            this.lblGain.Text = "Final Gain: " + t1.Value.ToString();
+            // Gain goes to filters unscaled, 1–50.
+            filters.FinalGain = t1.Value;
+        }
+
+        #endregion
+
+        #region Private Methods
+
+        /// <summary>
+        /// Syncs the enable flags and the controls that depend on them. The high mark is the
+        /// low-pass cutoff (CutOffFreqAbove) and the low mark is the high-pass cutoff
+        /// (CutOffFreqBelow). The filter order only matters when both filters are on.
+        /// </summary>
+        private void GetUsingRange()
+        {
+            filters.EnableHPF = this.chkHPF.Checked;
+            filters.EnableLPF = this.chkLPF.Checked;
+
+            tbHPFBandwidth.Enabled = filters.EnableHPF;
+            tbLPFBandwidth.Enabled = filters.EnableLPF;
+
+            groupBox4.Enabled = filters.EnableHPF && filters.EnableLPF;
+
+            if (chkLPF.Checked && chkHPF.Checked)
+            {
+                this.soRangeBar1.ShowHighMark = true;
+                this.soRangeBar1.ShowLowMark = true;
+            }
+
+            if (chkLPF.Checked && !chkHPF.Checked)
+            {
+                this.soRangeBar1.ShowHighMark = true;
+                this.soRangeBar1.ShowLowMark = false;
+            }
+
+            if (!chkLPF.Checked && chkHPF.Checked)
+            {
+                this.soRangeBar1.ShowHighMark = false;
+                this.soRangeBar1.ShowLowMark = true;
+            }
+
+            if (!chkLPF.Checked && !chkHPF.Checked)
+            {
+                this.soRangeBar1.ShowHighMark = false;
+                this.soRangeBar1.ShowLowMark = false;
+            }
+
+            // Both bounds are always copied, even for a disabled filter.
+            filters.CutOffFreqAbove = this.soRangeBar1.RangeMaximum;
+            filters.CutOffFreqBelow = this.soRangeBar1.RangeMinimum;
+        }
+
+        /// <summary>
+        /// Overwrites the selected preset's settings, but not its Name, with the current state.
+        /// Built-ins are blocked by name, so a user preset named like a built-in is refused too.
+        /// </summary>
+        private void btnPresetSave_Click(object sender, EventArgs e)
+        {
+            FilterPreset selectedPreset = this.cbPreset.SelectedItem as FilterPreset;
+            if (selectedPreset.Name != "Intense Bell Mode" &&
+                selectedPreset.Name != "Bell Mode" &&
+                selectedPreset.Name != "Diaphragm Mode")
+            {
+                SoConfigFile.ConfigFile cF = SoConfigFile.ConfigFile.Instance();
+                
+                cF.SetBoolean("steth/FilterPreset" + selectedPreset.Guid + "/OrderHPFFirst", filters.OrderHPFFirst);
+                cF.SetInteger("steth/FilterPreset" + selectedPreset.Guid + "/Gain", this.tbGain.Value);
+                cF.SetInteger("steth/FilterPreset" + selectedPreset.Guid + "/CutOffFreqAbove", filters.CutOffFreqAbove);
+                cF.SetInteger("steth/FilterPreset" + selectedPreset.Guid + "/CutOffFreqBelow", filters.CutOffFreqBelow);
+                cF.SetBoolean("steth/FilterPreset" + selectedPreset.Guid + "/LPFEnabled", filters.EnableLPF);
+                cF.SetBoolean("steth/FilterPreset" + selectedPreset.Guid + "/HPFEnabled", filters.EnableHPF);
+                // Bandwidths are saved as raw trackbar positions, matching what the load code
+                // feeds back into Value.
+                cF.SetInteger("steth/FilterPreset" + selectedPreset.Guid + "/LPFBandwidth", this.tbLPFBandwidth.Value);
+                cF.SetInteger("steth/FilterPreset" + selectedPreset.Guid + "/HPFBandwidth", this.tbHPFBandwidth.Value);
+                cF.Save();
+
+                // The reload reselects this preset, because selecting it already stored its Guid
+                // as LastFilterPreset.
+                this.LoadConfigPresets();
+            }
+            else
+            {
+                MessageBox.Show("You can not modify a default preset. You can however save a new preset with these settings.");
+            }
+           
+        }
+
+        private void btnPresetSaveNew_Click(object sender, EventArgs e)
+        {
+            frmNewFilterName frmNewFilterName = new frmNewFilterName();
+            DialogResult ds = frmNewFilterName.ShowDialog();
+            if (ds == DialogResult.OK)
+            {
+                string guid = System.Guid.NewGuid().ToString();
+                SoConfigFile.ConfigFile cF = SoConfigFile.ConfigFile.Instance();
+                string filterPresets = cF.GetString("steth/FilterPresets", "");
+                // The trailing comma keeps the "guid1,guid2," format that the load and delete code
+                // rely on.
+                filterPresets += guid + ",";
+                cF.SetString("steth/FilterPresets", filterPresets);
+                // Makes the reload below select the new preset.
+                cF.SetString("steth/LastFilterPreset", guid);
+
+                cF.SetString("steth/FilterPreset" + guid + "/Name", frmNewFilterName.newName);
+                cF.SetBoolean("steth/FilterPreset" + guid + "/OrderHPFFirst", filters.OrderHPFFirst);
+                cF.SetInteger("steth/FilterPreset" + guid + "/Gain", this.tbGain.Value);
+                cF.SetInteger("steth/FilterPreset" + guid + "/CutOffFreqAbove", filters.CutOffFreqAbove);
+                cF.SetInteger("steth/FilterPreset" + guid + "/CutOffFreqBelow", filters.CutOffFreqBelow);
+                cF.SetBoolean("steth/FilterPreset" + guid + "/LPFEnabled", filters.EnableLPF);
+                cF.SetBoolean("steth/FilterPreset" + guid + "/HPFEnabled", filters.EnableHPF);
+                cF.SetInteger("steth/FilterPreset" + guid + "/LPFBandwidth", this.tbLPFBandwidth.Value);
+                cF.SetInteger("steth/FilterPreset" + guid + "/HPFBandwidth", this.tbHPFBandwidth.Value);
+                cF.Save();
+
+                this.LoadConfigPresets();
+            }
+        }
+
+        /// <summary>
+        /// The button is enabled only for user presets (AllowDeleteAndSave). This removes the
+        /// preset's settings node and its "guid," token from the list.
+        /// </summary>
+        private void btnPresetDelete_Click(object sender, EventArgs e)
+        {
+            FilterPreset selectedPreset = this.cbPreset.SelectedItem as FilterPreset;
+
+            SoConfigFile.ConfigFile cF = SoConfigFile.ConfigFile.Instance();
+            System.Xml.XmlNode rootNode = cF.GetNode("steth");
+            System.Xml.XmlNode filterNode =  cF.GetNode("steth/FilterPreset" + selectedPreset.Guid);
+            // XmlNode.RemoveChild throws if filterNode is not a direct child of rootNode.
+            rootNode.RemoveChild(filterNode);
+
+            string filterPresets = cF.GetString("steth/FilterPresets", "");
+            filterPresets = filterPresets.Replace(selectedPreset.Guid + ",", "");
+            cF.SetString("steth/FilterPresets", filterPresets);
+            
+            cF.Save();
+
+            // A new list rather than Remove: on a rebind Mono's combo takes the position the old
+            // list's binding kept, which is past the end of the shorter list.
+            this.filterPresets = this.filterPresets.Where(x => x != selectedPreset).ToList();
+            // SelectedIndex still holds the removed item's position, because the unbound List<T>
+            // change has not reached the combo yet.
+            this.BindPresetDropDown(this.cbPreset.SelectedIndex);
+        }
+
+        #endregion
     }
 }
