@@ -1,2 +1,0 @@
-Namespace ValbeFen
-End Namespace
