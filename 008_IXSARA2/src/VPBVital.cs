@@ -80,12 +80,12 @@ namespace IXSARA2
         public System.Globalization.CultureInfo _Culture;
 
         /// <summary>
-        /// Same steps as StopPB. Does nothing if the status is 0, so disposing an idle instance
+        /// Same steps as StopPB. Does nothing while NotInitialized, so disposing an idle instance
         /// raises no event.
         /// </summary>
         private void Destroy()
         {
-            if ((int)this._LastPBStatus != 0)
+            if (this._LastPBStatus != PBStatus.NotInitialized)
             {
                 this._StopRequested = true;
                 this.SetStatus(PBStatus.Stopping);
@@ -118,7 +118,7 @@ namespace IXSARA2
             // The caller's culture is captured here so the worker thread can apply the same
             // culture through SetCurrentThreadCulture.
             this._Culture = Thread.CurrentThread.CurrentCulture;
-            if ((int)this._LastPBStatus != 0)
+            if (this._LastPBStatus != PBStatus.NotInitialized)
             {
                 Debug.WriteLine("_AcquireDataThread thread is already running", "IXSARA2");
             }
@@ -138,7 +138,7 @@ namespace IXSARA2
         {
             // Only records the request and raises PBStopping; the worker thread is not joined, so
             // it may still be running after this returns.
-            if ((int)this._LastPBStatus != 0)
+            if (this._LastPBStatus != PBStatus.NotInitialized)
             {
                 this._StopRequested = true;
                 this.SetStatus(PBStatus.Stopping);
@@ -170,7 +170,7 @@ namespace IXSARA2
         private void SetStatus(PBStatus status)
         {
             this._LastPBStatus = status;
-            Debug.WriteLine(string.Format("SetStatus={0}", (object)status.ToString()), "IXSARA2");
+            Debug.WriteLine(string.Format("SetStatus={0}", status), "IXSARA2");
         }
 
         /// <summary>
@@ -219,7 +219,7 @@ namespace IXSARA2
                     {
                         // Trace rather than Debug, so this failure is still logged in builds
                         // without the DEBUG symbol.
-                        Trace.WriteLine(string.Format("InitializeHandler() ResetHandler() could not reset handler. returned {0}", (object)Err), "IXSARA2");
+                        Trace.WriteLine(string.Format("InitializeHandler() ResetHandler() could not reset handler. returned {0}", Err), "IXSARA2");
                         pbErrorEventHandler = this.PBError;
                         if (pbErrorEventHandler != null)
                         {
@@ -231,10 +231,10 @@ namespace IXSARA2
                     // The InitHandler result is only logged; success is judged on the next pass by
                     // GetHandlerState.
                     uint result = Module1.InitHandler(serPort);
-                    Debug.WriteLine(string.Format("IXSARA2.InitializeHandler() InitHandler() returned {0}", (object)result));
+                    Debug.WriteLine(string.Format("IXSARA2.InitializeHandler() InitHandler() returned {0}", result));
                 }
                 --num;
-                Debug.WriteLine(string.Format("IXSARA2.InitializeHandler() {0} tries left", (object)num));
+                Debug.WriteLine(string.Format("IXSARA2.InitializeHandler() {0} tries left", num));
                 // With num starting at 15, the 15th pass that does not reach _run or _init raises
                 // CannotInitialize and returns false.
                 if (num <= 0)
