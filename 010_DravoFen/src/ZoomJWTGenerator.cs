@@ -36,7 +36,6 @@ namespace DravoFen
         }
 
         // Payload
-        private string _payload { get; set; }
         /// <summary>
         /// The payload is built afresh on every read, so each GetToken call carries its own exp.
         /// </summary>
@@ -44,9 +43,7 @@ namespace DravoFen
         {
             get
             {
-                _payload = GetPayload();
-
-                return _payload;
+                return GetPayload();
             }
         }
 

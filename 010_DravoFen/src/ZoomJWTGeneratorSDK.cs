@@ -36,7 +36,6 @@ namespace DravoFen
         }
 
         // Payload
-        private string _payload { get; set; }
         /// <summary>
         /// The payload is built afresh on every read, so each GetToken call carries its own iat
         /// and exp.
@@ -45,9 +44,7 @@ namespace DravoFen
         {
             get
             {
-                _payload = GetPayload();
-
-                return _payload;
+                return GetPayload();
             }
         }
 
