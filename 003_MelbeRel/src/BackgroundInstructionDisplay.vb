@@ -66,13 +66,13 @@ Public Class BackgroundInstructionDisplay
                 PerformWebbrowserSizing()
             Case ".jpg", ".jpeg", ".png", ".bmp", ".gif"
                 'put image into text file
-                finalText = "<center><img src='" & contentLocation & "' height='100%' /></center>"
+                finalText = "<center><img src='" & contentLocation.Replace("&", "&amp;").Replace("'", "&#39;") & "' height='100%' /></center>"
                 File.WriteAllText(finalTextFile, finalText)
                 webBrowser.Navigate(finalTextFile)
             Case ".avi", ".mpg", ".mpeg", ".3gp", ".mp4"
                 'use ActiveX's begetting of windows media player to play these video types
                 'put media into text file
-                finalText = "<center><embed src='" & contentLocation & "' height='100%' width='100%' /></center>"
+                finalText = "<center><embed src='" & contentLocation.Replace("&", "&amp;").Replace("'", "&#39;") & "' height='100%' width='100%' /></center>"
                 File.WriteAllText(finalTextFile, finalText)
                 webBrowser.Navigate(finalTextFile)
         End Select
