@@ -303,7 +303,7 @@ Public Class cntrlVsession
     ''' </summary>
     Public Sub VitalQueue()
         ' A "NEXT" can still be queued when disposal starts.
-        If Disposing Then Exit Sub
+        If Disposing OrElse IsDisposed Then Exit Sub
 
 
 
@@ -481,10 +481,11 @@ Public Class cntrlVsession
         If Not mvar_VitalDevs.PBVital Is Nothing Then
             Dim maxNIBPAttempts As Short = 3
             Do While NIBPStatus <> 3
-                If mvar_VitalDevs Is Nothing Then Exit Do
+                Dim devs As Vitals = mvar_VitalDevs
+                If devs Is Nothing Then Exit Do
 
-                If mvar_VitalDevs.PBVital.N_NIBP_SYS.Status <> 3 Then
-                    mvar_VitalDevs.PBVital.StartStopNIBP()
+                If devs.PBVital.N_NIBP_SYS.Status <> 3 Then
+                    devs.PBVital.StartStopNIBP()
                     System.Threading.Thread.Sleep(5000)
 
                 End If
@@ -530,6 +531,7 @@ Public Class cntrlVsession
             Dim msgLoopTimer As New Timer
             msgLoopTimer.Interval = 50
             AddHandler msgLoopTimer.Tick, AddressOf MessageLoop
+            AddHandler Me.Disposed, Sub(s As Object, ev As EventArgs) msgLoopTimer.Dispose()
             msgLoopTimer.Enabled = True
 
             Call NextVital()
@@ -623,13 +625,13 @@ Public Class cntrlVsession
                             'if readytoread then change the newBPSession flag to false
                             newBPSession = False
                         ' Ends nothing; the step waits for another status or for the timeout.
-                        Case IXSARA2.NIBPStatus.ReadingError
+                        Case IXSARA2.NIBPStatus.ReadingError,
+                             IXSARA2.NIBPStatus.ReadInProgress,
+                             IXSARA2.NIBPStatus.DeflationInProgress,
+                             IXSARA2.NIBPStatus.InflationInProgress
                             Exit Sub
                         ' Each of these statuses moves on to the next vital.
-                        Case IXSARA2.NIBPStatus.ReadInProgress,
-                             IXSARA2.NIBPStatus.PulseNotDetected,
-                             IXSARA2.NIBPStatus.DeflationInProgress,
-                             IXSARA2.NIBPStatus.InflationInProgress,
+                        Case IXSARA2.NIBPStatus.PulseNotDetected,
                              IXSARA2.NIBPStatus.MovementArtifactDetected,
                              IXSARA2.NIBPStatus.ErrorBPNotEstablished,
                              IXSARA2.NIBPStatus.ErrorPRG_ReadingNotComplete
@@ -892,9 +894,9 @@ Public Class cntrlVsession
             mvar_VitalDevs.PBVital.BRecording_Wave = False
 
             mvar_VitalDevs.PBVital.RecordStream.Seek(0, System.IO.SeekOrigin.Begin)
-            ' VB array bounds are inclusive, so ByteBuf has Length + 1 bytes. A 1000-byte stream
-            ' yields 1001 bytes with the last one left 0, and all of them are base64-encoded.
-            Dim ByteBuf(mvar_VitalDevs.PBVital.RecordStream.Length) As Byte
+            ' VB array bounds are inclusive, so the upper bound is Length - 1 and ByteBuf holds
+            ' exactly the stream's bytes, all of which are base64-encoded.
+            Dim ByteBuf(mvar_VitalDevs.PBVital.RecordStream.Length - 1) As Byte
             mvar_VitalDevs.PBVital.RecordStream.Read(ByteBuf, 0, mvar_VitalDevs.PBVital.RecordStream.Length)
 
 
@@ -992,7 +994,8 @@ Public Class cntrlVsession
 
     End Sub
     ''' <summary>
-    ''' The date and time parts are not zero-padded, so 9:05:07 contributes "957".
+    ''' The date and time parts are zero-padded and include milliseconds, so 9:05:07.003
+    ''' contributes "090507003".
     ''' FileMode.CreateNew throws an IOException when the file already exists.
     ''' </summary>
     Public Function CreateECGFile() As IO.Stream
@@ -1008,8 +1011,8 @@ Public Class cntrlVsession
         Dim sec As Integer = T.Second
         Dim msec As Integer = T.Millisecond
 
-        d = String.Format("{0}{1}{2}", yshort, mshort, mday)
-        d = d + String.Format("{0}{1}{2}", hour, min, sec, msec.ToString)
+        d = String.Format("{0:0000}{1:00}{2:00}", yshort, mshort, mday)
+        d = d + String.Format("{0:00}{1:00}{2:00}{3:000}", hour, min, sec, msec)
 
         Dim FileName = String.Format("VIG{0}.SOV", d)
 

@@ -86,7 +86,10 @@ Public Class VitalsSessionTests
         Assert.True(Pump(Function() session.IsDisposed AndAlso Not Directory.EnumerateFiles(PatientUploadPath).Any, 60))
         station.Stop()
         Dim received = Directory.GetFiles(Path.Combine(_dir, "received"))
-        Assert.Single(received, Function(f) f.EndsWith(".SOV"))
+        Dim ecg As New XmlDocument
+        ecg.Load(received.Single(Function(f) f.EndsWith(".SOV")))
+        ' Packets are a lead and 16-bit samples, so the recording has an even length: no byte added.
+        Assert.Equal(0, Convert.FromBase64String(ecg.DocumentElement("ECG").InnerText).Length Mod 2)
         Dim vitals = Decrypt(received.Single(Function(f) Path.GetExtension(f) = ""))
         Assert.Equal("NIBP=120/80 PULS=70 HR=72 SPO2=97 PP=71 WEIGHT=155.43 Temp=36.9 Temp=98 GLUCOSE=104", Values(vitals))
         Assert.Equal(New Date(2026, 12, 15, 7, 30, 0), CDate(vitals("GLUCOSE").GetAttribute("TIMESTAMP")))
