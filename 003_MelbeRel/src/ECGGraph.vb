@@ -80,12 +80,14 @@ Public Class ECGGraph
         Try
             ' More than 10 waiting packets means drawing has fallen behind. The whole backlog is
             ' dropped so the trace shows current samples instead of catching up.
-            If GraphQ.Count > 10 Then
-                GraphQ.Clear()
-            End If
-            Dim ecgw(count - 1) As Byte
-            Array.Copy(buffer, ecgw, count)
-            GraphQ.Enqueue(ecgw)
+            SyncLock GraphQLock
+                If GraphQ.Count > 10 Then
+                    GraphQ.Clear()
+                End If
+                Dim ecgw(count - 1) As Byte
+                Array.Copy(buffer, offset, ecgw, 0, count)
+                GraphQ.Enqueue(ecgw)
+            End SyncLock
             ' Wakes drawing threads that were suspended while the queue was empty.
             If Not g_Drawing Is Nothing AndAlso _
                 g_Drawing.ThreadState = System.Threading.ThreadState.Suspended Then
@@ -408,7 +410,7 @@ Public Class ECGGraph
                     mvarShowGraph = False
                     Exit Do
                 End If
-            Loop While mvarShowGraph
+            Loop While mvarShowGraph AndAlso CanWrite
 
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             '' END of main loop
@@ -420,6 +422,10 @@ Public Class ECGGraph
         Finally
         End Try
 1:
+        SyncLock _deviceLock
+            dxReady = False
+            If Not _device Is Nothing Then _device.Dispose()
+        End SyncLock
         ' Pairs with BeginThreadAffinity above.
         Thread.EndThreadAffinity()
         ' threadDone is False from loop start until the thread exits.
