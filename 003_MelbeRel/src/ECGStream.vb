@@ -46,7 +46,7 @@ Public Class ECGStream
 
     Public Overrides ReadOnly Property CanRead() As Boolean
         Get
-            Return True
+            Return False
         End Get
     End Property
 
@@ -97,15 +97,23 @@ Public Class ECGStream
         Try
             ' Once more than 10 packets are waiting, the whole backlog is dropped. A stalled
             ' sender or drawer therefore falls behind by at most about 10 packets.
-            If Q.Count > 10 Then Q.Clear()
-            If GraphQ.Count > 10 Then GraphQ.Clear()
+            SyncLock Q
+                If Q.Count > 10 Then Q.Clear()
+            End SyncLock
+            SyncLock GraphQLock
+                If GraphQ.Count > 10 Then GraphQ.Clear()
+            End SyncLock
             Dim bytes() As Byte = Nothing
             ReDim bytes(count - 1)
             ' The slice is copied so the caller may reuse its buffer. The same copy goes into both
             ' queues, so neither reader may change it.
             Array.Copy(buffer, offset, bytes, 0, count)
-            Q.Enqueue(bytes)
-            GraphQ.Enqueue(bytes)
+            SyncLock Q
+                Q.Enqueue(bytes)
+            End SyncLock
+            SyncLock GraphQLock
+                GraphQ.Enqueue(bytes)
+            End SyncLock
             If g_SendData IsNot Nothing Then
                 If _SendNextDataWaitHandle IsNot Nothing Then _SendNextDataWaitHandle.Set()
             End If
@@ -121,6 +129,7 @@ Public Class ECGStream
     End Sub
 
     Public Overrides Sub Close()
+        Dim wasWritable As Boolean = mvar_CanWrite
         mvar_CanWrite = False
         ' Ends the drawing loop too.
         mvarShowGraph = False
@@ -128,7 +137,7 @@ Public Class ECGStream
         ' its loop.
         If g_SendData IsNot Nothing Then _SendNextDataWaitHandle.Set()
         ' Undoes the +1000 requested in the constructor; the two must stay paired.
-        If _NetClient IsNot Nothing Then _NetClient.RequestedUploadBandwidth -= 1000
+        If wasWritable AndAlso _NetClient IsNot Nothing Then _NetClient.RequestedUploadBandwidth -= 1000
         ' With the handle gone, the sender's Finally no longer blocks on it.
         _SendNextDataWaitHandle = Nothing
     End Sub
@@ -328,6 +337,12 @@ Public Class ECGStream
 
                     End If
                 Loop While mvarShowGraph
+                waiter.Close()
+                SyncLock _deviceLock
+                    dxReady = False
+                    If _device IsNot Nothing Then _device.Dispose()
+                    _device = Nothing
+                End SyncLock
 
             Catch ex As Exception
                 MsgBox(ex.ToString, MsgBoxStyle.Exclamation, frMain.crvECGView.pbView.Text)
@@ -450,7 +465,10 @@ Public Class ECGStream
             Try
                 ' Nothing is sent while disconnected; packets stay queued until Write trims them.
                 While Q.Count > 0 AndAlso _NetClient IsNot Nothing AndAlso _NetClient.IsConnected
-                    Dim Bytes As Byte() = Q.Dequeue
+                    Dim Bytes As Byte() = Nothing
+                    SyncLock Q
+                        If Q.Count > 0 Then Bytes = Q.Dequeue
+                    End SyncLock
                     If Bytes IsNot Nothing Then
                         _NetClient.SendCommand("ECGSTREAM", "", Bytes)
                     End If
@@ -460,7 +478,8 @@ Public Class ECGStream
                 Trace.Write(ex.ToString)
             Finally
                 ' Every pass blocks here until the next Write or Close signals the handle.
-                If _SendNextDataWaitHandle IsNot Nothing Then _SendNextDataWaitHandle.WaitOne()
+                Dim waitHandle As AutoResetEvent = _SendNextDataWaitHandle
+                If waitHandle IsNot Nothing Then waitHandle.WaitOne()
             End Try
 
         End While
