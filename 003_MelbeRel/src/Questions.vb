@@ -89,7 +89,7 @@ Public Class Questions
             AVP = Nothing
         End If
 
-        pButtonHolder.Controls.Clear()
+        ClearButtons()
         GC.Collect()
         lblMsg.Text = ""
 
@@ -106,7 +106,7 @@ Public Class Questions
             AVP = Nothing
         End If
         lblMsg.Text = ""
-        pButtonHolder.Controls.Clear()
+        ClearButtons()
         GC.Collect()
 
         ' A button without a tag carries no answer and only advances.
@@ -176,7 +176,7 @@ Public Class Questions
     Public Sub ShowNote(ByVal Note As XmlNode)
         Try
 
-            pButtonHolder.Controls.Clear()
+            ClearButtons()
             GC.Collect()
 
             lblMsg.Text = Note.Item("NOTE").InnerText
@@ -207,7 +207,7 @@ Public Class Questions
         Dim Answers As XmlNode
         Try
 
-            pButtonHolder.Controls.Clear()
+            ClearButtons()
             GC.Collect()
 
             If Queue.Count = 0 Then 'Done
@@ -258,8 +258,8 @@ Public Class Questions
 
             Count = CShort(Answers.Item("ANSWERS").ChildNodes.Count)
             ' Buttons share the panel width equally. A panel 612 wide with 3 answers gives buttons
-            ' 204 wide. With no answers the conversion overflows, and the catch leaves the
-            ' question without buttons.
+            ' 204 wide. With no answers the conversion overflows, and the catch shows a single
+            ' Next Question button instead.
             Size = New Size(CInt(pButtonHolder.Width / Count), pButtonHolder.Height)
             i = 0
             Dim oButton As Button
@@ -294,6 +294,16 @@ Public Class Questions
                 i += 1S
             Next
         Catch ex As Exception
+            Trace.Write(ex.Message & vbNewLine)
+            ClearButtons()
+            Dim sButton As New Button
+            sButton.Name = "NextQ"
+            sButton.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+            sButton.TabIndex = 1
+            sButton.Dock = DockStyle.Fill
+            sButton.Text = "Next Question"
+            AddHandler sButton.Click, AddressOf Start_Click
+            pButtonHolder.Controls.Add(sButton)
         End Try
         ' The question at the head of the queue stays there while it is on screen and is removed
         ' only here, after its buttons are built. This also runs when building fails, so a broken
@@ -352,6 +362,18 @@ Public Class Questions
         Catch ex As Exception
             Trace.Write(ex.Message & vbNewLine)
         End Try
+    End Sub
+
+    Private Sub ClearButtons()
+        Dim c As Control
+        Dim f As Font
+        Do While pButtonHolder.Controls.Count > 0
+            c = pButtonHolder.Controls(0)
+            f = c.Font
+            pButtonHolder.Controls.RemoveAt(0)
+            c.Dispose()
+            If f IsNot pButtonHolder.Font Then f.Dispose()
+        Loop
     End Sub
 
 #End Region

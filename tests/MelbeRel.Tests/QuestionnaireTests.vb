@@ -77,6 +77,15 @@ Public Class QuestionnaireTests
     End Sub
 
     <Fact>
+    Public Sub AQuestionWithoutAnswersIsPassedWithNextQuestion()
+        frMain.ShowEvents("<GROUP NAME=""Rest""><ALERTS/><QUESTION><TEXT>Sit down for a minute.</TEXT><ANSWERS/></QUESTION>" &
+                          "<QUESTION><TEXT>Done?</TEXT><ANSWERS><ANSWER><TEXT>Yes</TEXT><BCOLOR>0</BCOLOR><FCOLOR>0</FCOLOR><RESULT><VALUE>0</VALUE></RESULT></ANSWER></ANSWERS></QUESTION></GROUP>")
+        Assert.True(Click("NextQ"))
+        ' Not answered: the answers would stay queued for the next test's station.
+        Assert.Single(frMain.PWork.Controls.Find("Yes", True))
+    End Sub
+
+    <Fact>
     Public Sub AQuestionsMediaPlaysOverAndOverUntilAnswered()
         ' Media is looked up beside the running program: here the test host.
         Dim media As String = Path.Combine(Application.StartupPath, "Media", "breathing.wmv")
