@@ -235,9 +235,11 @@ Public Class Vitals
                     Case "B"
                         VitNIBP = New BPComm(BPComm.BPType.BP506N)
                 End Select
-                VitNIBP.Open_Port(BP_PORT)
-                If VitNIBP.IsConnected Then
+                If Not VitNIBP Is Nothing Then
+                    VitNIBP.Open_Port(BP_PORT)
+                    If VitNIBP.IsConnected Then
 
+                    End If
                 End If
             End If
         End If
@@ -496,10 +498,10 @@ Partial Public Class Vitals
     End Sub
     Public Sub PBVital_NIBPReceived(ByVal Systolic As Short, ByVal Diastolic As Short, ByVal Mean As Short, ByVal Puls As Short, ByVal Status As IXSARA2.NIBPStatus) Handles PBVital.NIBPReceived
         Try
-            ' The reading is stored only for NIBPCanceled; every other status clears it. The event
-            ' always carries the raw values.
+            ' The reading is stored only for status 0, a successful measurement; every other status
+            ' clears it. The event always carries the raw values.
             Select Case Status
-                Case IXSARA2.NIBPStatus.NIBPCanceled
+                Case IXSARA2.NIBPStatus.ReadingGood
                     Me.BP = New __BP(Systolic, Diastolic, Mean, Puls)
 
                 Case Else
