@@ -14,7 +14,8 @@ Public Class cntlPhone
         Try
             oConfig.Save()
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
         iIndex = Me.Parent.Controls.IndexOf(Me)
