@@ -149,6 +149,7 @@ Public Class cntrECGView
         ' StatusLoop takes no arguments but still matches Timer.Tick through VB relaxed delegate
         ' conversion.
         AddHandler timerGUI.Tick, AddressOf StatusLoop
+        AddHandler Me.Disposed, Sub() timerGUI.Dispose()
         timerGUI.Start()
 
         pbView.Enabled = True
@@ -408,7 +409,9 @@ Public Class cntrECGView
             Dim g As Graphics = System.Drawing.Graphics.FromImage(imgECG)
 
             ' Draw background.
-            g.FillRectangle(New SolidBrush(Color.Black), 0, 0, imgECG.Width, imgECG.Height)
+            Using blackBrush As New SolidBrush(Color.Black)
+                g.FillRectangle(blackBrush, 0, 0, imgECG.Width, imgECG.Height)
+            End Using
 
 
             ' Draw grid.
@@ -496,7 +499,9 @@ Public Class cntrECGView
             Dim g As Graphics = System.Drawing.Graphics.FromImage(imgECG)
 
             ' Draw background.
-            g.FillRectangle(New SolidBrush(Color.White), 0, 0, imgECG.Width, imgECG.Height)
+            Using whiteBrush As New SolidBrush(Color.White)
+                g.FillRectangle(whiteBrush, 0, 0, imgECG.Width, imgECG.Height)
+            End Using
 
 
             ' Draw grid.
@@ -556,6 +561,8 @@ Public Class cntrECGView
         gr.DrawString("Speed 25 mm/sec", textFont, textBrush, 50, Img.Height - 50)
 
         tracePen.Dispose()
+        textBrush.Dispose()
+        textFont.Dispose()
         gr.Dispose()
     End Sub
 End Class
