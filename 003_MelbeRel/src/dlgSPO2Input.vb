@@ -50,13 +50,12 @@ Public Class dlgSPO2Input
     Private Sub txtSPO2_TextChanged(sender As Object, e As System.EventArgs) Handles txtSPO2.TextChanged
         'allow only numbers
         If (Not txtSPO2.Text = "SPO2") And (Not txtSPO2.Text = "") Then
-            ' Only the last character is checked, since typing appends there. TrimEnd drops every
-            ' trailing copy of that character.
-            Dim strChar As String = txtSPO2.Text.Chars(txtSPO2.TextLength - 1)
+            ' The whole text is checked, since a paste or an edit can put a character anywhere.
+            ' Replace drops every non-digit.
             Dim objAlphaPattern As New Regex("\D")
-            Dim objAlphaMatcher As Match = objAlphaPattern.Match(strChar)
+            Dim objAlphaMatcher As Match = objAlphaPattern.Match(txtSPO2.Text)
             If objAlphaMatcher.Success Then
-                txtSPO2.Text = txtSPO2.Text.TrimEnd(strChar)
+                txtSPO2.Text = objAlphaPattern.Replace(txtSPO2.Text, "")
                 ' Setting Text moves the caret to the start, so it is put back at the end for the
                 ' next keystroke.
                 txtSPO2.Select(txtSPO2.Text.Length, 0)
@@ -80,11 +79,10 @@ Public Class dlgSPO2Input
 
     Private Sub txtPP_TextChanged(sender As Object, e As System.EventArgs) Handles txtPP.TextChanged
         If (Not txtPP.Text = "PP") And (Not txtPP.Text = "") Then
-            Dim strChar As String = txtPP.Text.Chars(txtPP.TextLength - 1)
             Dim objAlphaPattern As New Regex("\D")
-            Dim objAlphaMatcher As Match = objAlphaPattern.Match(strChar)
+            Dim objAlphaMatcher As Match = objAlphaPattern.Match(txtPP.Text)
             If objAlphaMatcher.Success Then
-                txtPP.Text = txtPP.Text.TrimEnd(strChar)
+                txtPP.Text = objAlphaPattern.Replace(txtPP.Text, "")
                 txtPP.Select(txtPP.Text.Length, 0)
             End If
         End If
