@@ -76,6 +76,11 @@ Public Class dlgTemperatureInput
             Dim invalidChar As String = Me.txtTempF.Text(Me.txtTempF.TextLength - 1)
             Dim chkInvalid As Match
             chkInvalid = New Regex("\D").Match(invalidChar)
+            If (chkInvalid.Success AndAlso (invalidChar <> ".")) Then
+                Me.txtTempF.Text = Me.txtTempF.Text.TrimEnd(invalidChar)
+                ' Setting Text moves the caret to the start, so it is put back at the end.
+                Me.txtTempF.Select(Me.txtTempF.Text.Length, 0)
+            End If
             If (Me.calculate = True) Then Me.FtoC()
         End If
     End Sub
