@@ -67,7 +67,7 @@ Public Class dlgWeightInput
                     txtLBS.Select(txtLBS.Text.Length, 0)
                 Else
                     If txtLBS.Text.Substring(0, txtLBS.Text.Length - 1).Contains(".") Then
-                        txtLBS.Text = txtLBS.Text.TrimEnd(CChar(strCurrentNextChar))
+                        txtLBS.Text = txtLBS.Text.Substring(0, txtLBS.Text.Length - 1)
                         txtLBS.Select(txtLBS.Text.Length, 0)
                     End If
                 End If
@@ -75,6 +75,10 @@ Public Class dlgWeightInput
 
             If calculate = True Then LBSToKGS()
 
+        ElseIf (txtLBS.Text = "") And (calculate = True) And (txtKGS.Text <> "Kilograms") Then
+            calculate = False
+            txtKGS.Text = ""
+            calculate = True
         End If
     End Sub
 
@@ -108,7 +112,7 @@ Public Class dlgWeightInput
                     txtKGS.Select(txtKGS.Text.Length, 0)
                 Else
                     If txtKGS.Text.Substring(0, txtKGS.Text.Length - 1).Contains(".") Then
-                        txtKGS.Text = txtKGS.Text.TrimEnd(CChar(strCurrentNextChar))
+                        txtKGS.Text = txtKGS.Text.Substring(0, txtKGS.Text.Length - 1)
                         txtKGS.Select(txtKGS.Text.Length, 0)
                     End If
                 End If
@@ -116,6 +120,10 @@ Public Class dlgWeightInput
 
             If calculate = True Then KGSToLBS()
 
+        ElseIf (txtKGS.Text = "") And (calculate = True) And (txtLBS.Text <> "Pounds") Then
+            calculate = False
+            txtLBS.Text = ""
+            calculate = True
         End If
     End Sub
 
