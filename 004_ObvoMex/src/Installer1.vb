@@ -88,7 +88,7 @@ Imports System.Reflection
         Dim typeName As Type
         Dim someMethod As MethodInfo
 
-        Dim melbeRelPath = "C:\Program Files (x86)\Northwind Health\Home Unit"
+        Dim melbeRelPath = Context.Parameters("InstallDir")
 
         fileAssembly = Assembly.LoadFile(Path.Combine(melbeRelPath, "SOPSetPermissions.dll"))
 
