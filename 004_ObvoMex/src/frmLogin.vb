@@ -83,18 +83,23 @@ Public Class frmLogin
         ' The server lookup runs only when the view is limited to one login type. In the "All"
         ' view the communication server is whatever is typed in the Professional box.
         If LoginType = "Enterprise" And LoginView <> "All" Then
-            Dim net As New ValbeFen.utility
-            net.Url = txtNETWebAddress.Text & "/ws/utility.asmx"
-            ' A cookie container is needed so the session set by AndroidAuth is sent again with
-            ' GetVital_ComServer.
-            net.CookieContainer = New System.Net.CookieContainer()
-            Dim auth As ValbeFen.AndroidAuthClassResponse = net.AndroidAuth(txtNETUsername.Text, txtNETPassword.Text)
-            If auth.Authenticated Then
-                Dim ComServer As String = net.GetVital_ComServer
-                If Not String.IsNullOrEmpty(ComServer) Then
-                    txtPROServer.Text = ComServer
+            Try
+                Dim net As New ValbeFen.utility
+                net.Url = txtNETWebAddress.Text & "/ws/utility.asmx"
+                ' A cookie container is needed so the session set by AndroidAuth is sent again with
+                ' GetVital_ComServer.
+                net.CookieContainer = New System.Net.CookieContainer()
+                Dim auth As ValbeFen.AndroidAuthClassResponse = net.AndroidAuth(txtNETUsername.Text, txtNETPassword.Text)
+                If auth.Authenticated Then
+                    Dim ComServer As String = net.GetVital_ComServer
+                    If Not String.IsNullOrEmpty(ComServer) Then
+                        txtPROServer.Text = ComServer
+                    End If
                 End If
-            End If
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
         End If
 
         ' OK is returned even if authentication fails or no server comes back; txtPROServer then
