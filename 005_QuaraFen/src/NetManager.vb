@@ -44,7 +44,13 @@ Public Class NetManager
         If _StatisticsTimer Is Nothing Then
             _StopRunning = False
             _IsRunning = True
-            _NetStatistics.LastUpdatedMs = _NetStatistics.StatisticsStopwatch.ElapsedMilliseconds
+            SyncLock _NetStatisticsLock
+                ' Samples from before a stop are dropped so the next sample is a fresh baseline.
+                For Each interfaceStats As InterfaceStatistics In _NetStatistics.Interfaces.Values
+                    interfaceStats.Statistics = Nothing
+                Next
+                _NetStatistics.LastUpdatedMs = _NetStatistics.StatisticsStopwatch.ElapsedMilliseconds
+            End SyncLock
             ' The first tick comes one interval (1000 ms) after the start, then every 1000 ms.
             _StatisticsTimer = New System.Threading.Timer(AddressOf OnStatisticsTimedEvent, Nothing, _SamplingInterval, _SamplingInterval)
         End If
