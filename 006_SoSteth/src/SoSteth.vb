@@ -239,8 +239,8 @@ Public Class SoSteth
 
             SyncLock _SendDataLockObject
 
-                For Each b As Byte In streambuffer
-                    _SendData.Enqueue(b)
+                For i As Integer = 0 To length - 1
+                    _SendData.Enqueue(streambuffer(i))
                 Next
 
                 ' Signal the sender only after enough bytes have built up, so small reads are sent
@@ -683,6 +683,7 @@ Public Class SoSteth
         If Not _SendAvailableDataWaitHandle Is Nothing Then
             _SendAvailableDataWaitHandle.Set()
         End If
+        _SendAvailableDataThread = Nothing
 
         If Not _sPort Is Nothing Then
             If _sPort.IsOpen Then _sPort.Close()
@@ -691,13 +692,13 @@ Public Class SoSteth
         End If
 
         If Not _stethoscope Is Nothing Then
-            If _stethoscope.IsConnected Then
+            If _isThreadRunning Then
+                ' The flag is cleared before the abort so the stream loop does not carry on.
+                _isThreadRunning = False
+                _streamThread.Abort()
+            End If
 
-                If _isThreadRunning Then
-                    ' The flag is cleared before the abort so the stream loop does not carry on.
-                    _isThreadRunning = False
-                    _streamThread.Abort()
-                End If
+            If _stethoscope.IsConnected Then
 
                 _stethoscope.Disconnect()
 
