@@ -115,15 +115,14 @@ Public Class dlgGlucoseInput
     Private Sub txtGlucose_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGlucose.TextChanged
         If txtGlucose.Text = "Glucose" Then Return
         If txtGlucose.Text = "" Then Return
-        ' Each keystroke is checked as typed, so only the last character can be a non-digit.
-        Dim lastChar As String = CStr(txtGlucose.Text.Chars(txtGlucose.TextLength - 1))
+        ' The whole text is checked, since a paste or an edit can put a non-digit anywhere.
         Dim mMatch As System.Text.RegularExpressions.Match
 
         Dim objPat As New System.Text.RegularExpressions.Regex("\D") ''not a number
-        mMatch = objPat.Match(lastChar)
+        mMatch = objPat.Match(txtGlucose.Text)
 
         If mMatch.Success Then
-            txtGlucose.Text = txtGlucose.Text.TrimEnd(CChar(lastChar))
+            txtGlucose.Text = objPat.Replace(txtGlucose.Text, "")
             ' Setting Text moves the caret, so it is put back at the end.
             txtGlucose.Select(txtGlucose.Text.Length, 0)
         End If

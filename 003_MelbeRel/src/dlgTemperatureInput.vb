@@ -44,12 +44,13 @@ Public Class dlgTemperatureInput
 
     Private Sub txtTempC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTempC.TextChanged
         If (Me.txtTempC.Text <> "°C") And (Me.txtTempC.Text <> "") Then
-            ' Only the last character is checked; TrimEnd removes every trailing copy of it.
-            Dim invalidChar As String = Me.txtTempC.Text(Me.txtTempC.TextLength - 1)
+            ' The whole text is checked, since a paste or an edit can put a character anywhere:
+            ' all but digits and the first decimal point is dropped.
+            Dim invalidChars As New Regex("[^\d.]|(?<=\..*)\.")
             Dim chkInvalid As Match
-            chkInvalid = New Regex("\D").Match(invalidChar)
-            If (chkInvalid.Success AndAlso (invalidChar <> ".")) Then
-                Me.txtTempC.Text = Me.txtTempC.Text.TrimEnd(invalidChar)
+            chkInvalid = invalidChars.Match(Me.txtTempC.Text)
+            If chkInvalid.Success Then
+                Me.txtTempC.Text = invalidChars.Replace(Me.txtTempC.Text, "")
                 ' Setting Text moves the caret to the start, so it is put back at the end.
                 Me.txtTempC.Select(Me.txtTempC.Text.Length, 0)
             End If
@@ -73,11 +74,11 @@ Public Class dlgTemperatureInput
 
     Private Sub txtTempF_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTempF.TextChanged
         If (Me.txtTempF.Text <> "°F") And (Me.txtTempF.Text <> "") Then
-            Dim invalidChar As String = Me.txtTempF.Text(Me.txtTempF.TextLength - 1)
+            Dim invalidChars As New Regex("[^\d.]|(?<=\..*)\.")
             Dim chkInvalid As Match
-            chkInvalid = New Regex("\D").Match(invalidChar)
-            If (chkInvalid.Success AndAlso (invalidChar <> ".")) Then
-                Me.txtTempF.Text = Me.txtTempF.Text.TrimEnd(invalidChar)
+            chkInvalid = invalidChars.Match(Me.txtTempF.Text)
+            If chkInvalid.Success Then
+                Me.txtTempF.Text = invalidChars.Replace(Me.txtTempF.Text, "")
                 ' Setting Text moves the caret to the start, so it is put back at the end.
                 Me.txtTempF.Select(Me.txtTempF.Text.Length, 0)
             End If

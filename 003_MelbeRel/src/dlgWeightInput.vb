@@ -45,32 +45,21 @@ Public Class dlgWeightInput
     End Sub
 
     ''' <summary>
-    ''' Only the last character is checked, so pasted text is filtered only at its end. A non-digit
-    ''' other than the first decimal point is trimmed; for example, "12.5." becomes "12.5".
+    ''' The whole text is checked, so pasted text is filtered too. All but digits and the first
+    ''' decimal point is dropped; for example, "12.5." becomes "12.5".
     ''' </summary>
     Private Sub txtLBS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLBS.TextChanged
         If (txtLBS.Text <> "Pounds") And (txtLBS.Text <> "") Then
 
-            Dim strCurrentNextChar As String = txtLBS.Text.Chars(txtLBS.TextLength - 1)
-
-            Dim regNamePattern As New Regex("\D")
-            Dim match As Match = regNamePattern.Match(strCurrentNextChar)
+            Dim regNamePattern As New Regex("[^\d.]|(?<=\..*)\.")
+            Dim match As Match = regNamePattern.Match(txtLBS.Text)
 
             Dim success As Boolean = match.Success
 
             If success = True Then
-                If strCurrentNextChar <> "." Then
-                    ' Setting Text raises TextChanged again, so trailing non-digits are removed
-                    ' one character kind at a time until a digit or decimal point ends the text.
-                    txtLBS.Text = txtLBS.Text.TrimEnd(CChar(strCurrentNextChar))
-                    ' Replacing Text moves the caret, so put it back at the end.
-                    txtLBS.Select(txtLBS.Text.Length, 0)
-                Else
-                    If txtLBS.Text.Substring(0, txtLBS.Text.Length - 1).Contains(".") Then
-                        txtLBS.Text = txtLBS.Text.Substring(0, txtLBS.Text.Length - 1)
-                        txtLBS.Select(txtLBS.Text.Length, 0)
-                    End If
-                End If
+                txtLBS.Text = regNamePattern.Replace(txtLBS.Text, "")
+                ' Replacing Text moves the caret, so put it back at the end.
+                txtLBS.Select(txtLBS.Text.Length, 0)
             End If
 
             If calculate = True Then LBSToKGS()
@@ -99,23 +88,14 @@ Public Class dlgWeightInput
     Private Sub txtKGS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKGS.TextChanged
         If (txtKGS.Text <> "Kilograms") And (txtKGS.Text <> "") Then
 
-            Dim strCurrentNextChar As String = txtKGS.Text.Chars(txtKGS.TextLength - 1)
-
-            Dim regNamePattern As New Regex("\D")
-            Dim match As Match = regNamePattern.Match(strCurrentNextChar)
+            Dim regNamePattern As New Regex("[^\d.]|(?<=\..*)\.")
+            Dim match As Match = regNamePattern.Match(txtKGS.Text)
 
             Dim success As Boolean = match.Success
 
             If success = True Then
-                If strCurrentNextChar <> "." Then
-                    txtKGS.Text = txtKGS.Text.TrimEnd(CChar(strCurrentNextChar))
-                    txtKGS.Select(txtKGS.Text.Length, 0)
-                Else
-                    If txtKGS.Text.Substring(0, txtKGS.Text.Length - 1).Contains(".") Then
-                        txtKGS.Text = txtKGS.Text.Substring(0, txtKGS.Text.Length - 1)
-                        txtKGS.Select(txtKGS.Text.Length, 0)
-                    End If
-                End If
+                txtKGS.Text = regNamePattern.Replace(txtKGS.Text, "")
+                txtKGS.Select(txtKGS.Text.Length, 0)
             End If
 
             If calculate = True Then KGSToLBS()
