@@ -55,6 +55,10 @@ Public Class dlgTemperatureInput
                 Me.txtTempC.Select(Me.txtTempC.Text.Length, 0)
             End If
             If (Me.calculate = True) Then Me.CtoF()
+        ElseIf (Me.txtTempC.Text = "") And (Me.calculate = True) And (Me.txtTempF.Text <> "°F") Then
+            Me.calculate = False
+            Me.txtTempF.Text = ""
+            Me.calculate = True
         End If
     End Sub
 
@@ -83,6 +87,10 @@ Public Class dlgTemperatureInput
                 Me.txtTempF.Select(Me.txtTempF.Text.Length, 0)
             End If
             If (Me.calculate = True) Then Me.FtoC()
+        ElseIf (Me.txtTempF.Text = "") And (Me.calculate = True) And (Me.txtTempC.Text <> "°C") Then
+            Me.calculate = False
+            Me.txtTempC.Text = ""
+            Me.calculate = True
         End If
     End Sub
 
