@@ -472,19 +472,19 @@ Public Class cntrlVsession
     End Sub
 
     ''' <summary>
-    ''' Makes at most 3 attempts. Each one calls StartStopNIBP while the SYS status is not 3 and
-    ''' then waits 5 s, so this runs about 15 s at most. It stops early when NIBPStatus becomes 3 at
-    ''' the top of the loop, or when the devices are released.
+    ''' Makes at most 3 attempts. Each one calls StartStopNIBP while the SYS status is not Measuring
+    ''' and then waits 5 s, so this runs about 15 s at most. It stops early when NIBPStatus becomes
+    ''' Measuring at the top of the loop, or when the devices are released.
     ''' </summary>
     Private Sub NIBPManage()
         SetCurrentThreadCulture()
         If Not mvar_VitalDevs.PBVital Is Nothing Then
             Dim maxNIBPAttempts As Short = 3
-            Do While NIBPStatus <> 3
+            Do While NIBPStatus <> IXSARA2.NIBPStatus.Measuring
                 Dim devs As Vitals = mvar_VitalDevs
                 If devs Is Nothing Then Exit Do
 
-                If devs.PBVital.N_NIBP_SYS.Status <> 3 Then
+                If devs.PBVital.N_NIBP_SYS.Status <> IXSARA2.NIBPStatus.Measuring Then
                     devs.PBVital.StartStopNIBP()
                     System.Threading.Thread.Sleep(5000)
 
