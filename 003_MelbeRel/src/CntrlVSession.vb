@@ -531,7 +531,7 @@ Public Class cntrlVsession
             Dim msgLoopTimer As New Timer
             msgLoopTimer.Interval = 50
             AddHandler msgLoopTimer.Tick, AddressOf MessageLoop
-            AddHandler Me.Disposed, Sub(s As Object, ev As EventArgs) msgLoopTimer.Dispose()
+            AddHandler Me.Disposed, Sub() msgLoopTimer.Dispose()
             msgLoopTimer.Enabled = True
 
             Call NextVital()
