@@ -95,23 +95,19 @@ Public Class ECGStream
 
     Public Overloads Overrides Sub Write(ByVal buffer() As Byte, ByVal offset As Integer, ByVal count As Integer)
         Try
-            ' Once more than 10 packets are waiting, the whole backlog is dropped. A stalled
-            ' sender or drawer therefore falls behind by at most about 10 packets.
-            SyncLock Q
-                If Q.Count > 10 Then Q.Clear()
-            End SyncLock
-            SyncLock GraphQLock
-                If GraphQ.Count > 10 Then GraphQ.Clear()
-            End SyncLock
             Dim bytes() As Byte = Nothing
             ReDim bytes(count - 1)
             ' The slice is copied so the caller may reuse its buffer. The same copy goes into both
             ' queues, so neither reader may change it.
             Array.Copy(buffer, offset, bytes, 0, count)
+            ' Once more than 10 packets are waiting, the whole backlog is dropped. A stalled
+            ' sender or drawer therefore falls behind by at most about 10 packets.
             SyncLock Q
+                If Q.Count > 10 Then Q.Clear()
                 Q.Enqueue(bytes)
             End SyncLock
             SyncLock GraphQLock
+                If GraphQ.Count > 10 Then GraphQ.Clear()
                 GraphQ.Enqueue(bytes)
             End SyncLock
             If g_SendData IsNot Nothing Then
