@@ -410,7 +410,7 @@ Public Class ECGGraph
                     mvarShowGraph = False
                     Exit Do
                 End If
-            Loop While mvarShowGraph AndAlso CanWrite
+            Loop While mvarShowGraph
 
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             '' END of main loop
