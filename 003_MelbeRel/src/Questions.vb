@@ -187,15 +187,7 @@ Public Class Questions
                 ShowMedia(Media.InnerText)
             End If
 
-            Dim sButton As New Button
-            sButton.Location = New Point(pButtonHolder.Width * 0.33, 0)
-            sButton.Name = "NextQ"
-            sButton.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-            sButton.TabIndex = 1
-            sButton.Dock = DockStyle.Fill
-            sButton.Text = "Next Question"
-            AddHandler sButton.Click, AddressOf Start_Click
-            pButtonHolder.Controls.Add(sButton)
+            AddNextQuestionButton()
 
 
         Catch ex As Exception
@@ -296,14 +288,7 @@ Public Class Questions
         Catch ex As Exception
             Trace.Write(ex.Message & vbNewLine)
             ClearButtons()
-            Dim sButton As New Button
-            sButton.Name = "NextQ"
-            sButton.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-            sButton.TabIndex = 1
-            sButton.Dock = DockStyle.Fill
-            sButton.Text = "Next Question"
-            AddHandler sButton.Click, AddressOf Start_Click
-            pButtonHolder.Controls.Add(sButton)
+            AddNextQuestionButton()
         End Try
         ' The question at the head of the queue stays there while it is on screen and is removed
         ' only here, after its buttons are built. This also runs when building fails, so a broken
@@ -362,6 +347,21 @@ Public Class Questions
         Catch ex As Exception
             Trace.Write(ex.Message & vbNewLine)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The single button that only moves on: it fills the panel and calls Start_Click.
+    ''' </summary>
+    Private Sub AddNextQuestionButton()
+        Dim sButton As New Button
+        sButton.Location = New Point(pButtonHolder.Width * 0.33, 0)
+        sButton.Name = "NextQ"
+        sButton.Font = New Font("Microsoft Sans Serif", 14, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        sButton.TabIndex = 1
+        sButton.Dock = DockStyle.Fill
+        sButton.Text = "Next Question"
+        AddHandler sButton.Click, AddressOf Start_Click
+        pButtonHolder.Controls.Add(sButton)
     End Sub
 
     Private Sub ClearButtons()
