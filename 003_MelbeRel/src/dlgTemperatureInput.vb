@@ -6,6 +6,10 @@ Public Class dlgTemperatureInput
     ''' does not convert back and loop.
     ''' </summary>
     Dim calculate As Boolean = True
+    ''' <summary>
+    ''' What the two boxes drop: every character but digits, and every decimal point after the first.
+    ''' </summary>
+    Dim invalidChars As New Regex("[^\d.]|(?<=\..*)\.")
     Public CValue As Double
     Public FValue As Double
 
@@ -44,9 +48,7 @@ Public Class dlgTemperatureInput
 
     Private Sub txtTempC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTempC.TextChanged
         If (Me.txtTempC.Text <> "°C") And (Me.txtTempC.Text <> "") Then
-            ' The whole text is checked, since a paste or an edit can put a character anywhere:
-            ' all but digits and the first decimal point is dropped.
-            Dim invalidChars As New Regex("[^\d.]|(?<=\..*)\.")
+            ' The whole text is checked, since a paste or an edit can put a character anywhere.
             Dim chkInvalid As Match
             chkInvalid = invalidChars.Match(Me.txtTempC.Text)
             If chkInvalid.Success Then
@@ -78,7 +80,6 @@ Public Class dlgTemperatureInput
 
     Private Sub txtTempF_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTempF.TextChanged
         If (Me.txtTempF.Text <> "°F") And (Me.txtTempF.Text <> "") Then
-            Dim invalidChars As New Regex("[^\d.]|(?<=\..*)\.")
             Dim chkInvalid As Match
             chkInvalid = invalidChars.Match(Me.txtTempF.Text)
             If chkInvalid.Success Then

@@ -6,6 +6,10 @@ Public Class dlgWeightInput
     ''' convert back into the first box, looping.
     ''' </summary>
     Private calculate As Boolean = True
+    ''' <summary>
+    ''' What the two boxes drop: every character but digits, and every decimal point after the first.
+    ''' </summary>
+    Private invalidChars As New Regex("[^\d.]|(?<=\..*)\.")
     Public LBSValue As Double
     Public KGSValue As Double
 
@@ -51,13 +55,12 @@ Public Class dlgWeightInput
     Private Sub txtLBS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLBS.TextChanged
         If (txtLBS.Text <> "Pounds") And (txtLBS.Text <> "") Then
 
-            Dim regNamePattern As New Regex("[^\d.]|(?<=\..*)\.")
-            Dim match As Match = regNamePattern.Match(txtLBS.Text)
+            Dim match As Match = invalidChars.Match(txtLBS.Text)
 
             Dim success As Boolean = match.Success
 
             If success = True Then
-                txtLBS.Text = regNamePattern.Replace(txtLBS.Text, "")
+                txtLBS.Text = invalidChars.Replace(txtLBS.Text, "")
                 ' Replacing Text moves the caret, so put it back at the end.
                 txtLBS.Select(txtLBS.Text.Length, 0)
             End If
@@ -88,13 +91,12 @@ Public Class dlgWeightInput
     Private Sub txtKGS_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKGS.TextChanged
         If (txtKGS.Text <> "Kilograms") And (txtKGS.Text <> "") Then
 
-            Dim regNamePattern As New Regex("[^\d.]|(?<=\..*)\.")
-            Dim match As Match = regNamePattern.Match(txtKGS.Text)
+            Dim match As Match = invalidChars.Match(txtKGS.Text)
 
             Dim success As Boolean = match.Success
 
             If success = True Then
-                txtKGS.Text = regNamePattern.Replace(txtKGS.Text, "")
+                txtKGS.Text = invalidChars.Replace(txtKGS.Text, "")
                 txtKGS.Select(txtKGS.Text.Length, 0)
             End If
 
