@@ -55,10 +55,10 @@ namespace DravoFen
                 }
             }
 
-            // The declaration names ISO-8859-1, but POST_XML encodes the body as ASCII.
+            // The declaration names ISO-8859-1, the encoding POST_XML sends the body in.
             string XMLMessage = @"" +
             @"<?xml version=""1.0"" encoding=""ISO-8859-1""?>" +
-            @"<serv:message xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">" +
+            @"<serv:message xmlns:serv=""http://www.webex.com/schemas/2002/06/service"" xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">" +
     	        @"<header>" +
     	        _securityContext +
 	            @"</header>" +
@@ -115,10 +115,10 @@ namespace DravoFen
             {
                 HttpWebRequest HTTPRequest = (HttpWebRequest)WebRequest.Create(_siteInfo.XMLServiceURL);
                 String XMLString = XMLMessage;
-                ASCIIEncoding ASCIIEncoding = new ASCIIEncoding();
-                // ASCIIEncoding turns any character above 127 into '?'. The length is taken from
+                Encoding Latin1Encoding = Encoding.GetEncoding("ISO-8859-1");
+                // ISO-8859-1 turns any character above 255 into '?'. The length is taken from
                 // this byte buffer, not from the string.
-                Byte[] Buffer = ASCIIEncoding.GetBytes(XMLString);
+                Byte[] Buffer = Latin1Encoding.GetBytes(XMLString);
                 HTTPRequest.Method = "POST";
                 HTTPRequest.ContentLength = Buffer.Length;
                 // The service receives the XML as the raw body under this content type; nothing is

@@ -4,9 +4,11 @@ using System.IO;
 using System.Linq;
 using System.Net;
 using System.Net.Security;
+using System.Security;
 using System.Security.Cryptography;
 using System.Security.Cryptography.X509Certificates;
 using System.Text;
+using System.Text.RegularExpressions;
 using System.Xml;
 using S3DSEncDec;
 using System.Threading;
@@ -199,11 +201,11 @@ namespace DravoFen
             string SOAPEnvelope;
             if (password == "")
             {
-                SOAPEnvelope = HelperMethods.buildSOAPEnvelope("<AuthRequest xmlns=\"urn:zimbraAccount\"><account by=\"name\">" + user + "</account><preauth timestamp=\"" + timestamp + "\">" + HelperMethods.generate_preAuthVal(user, timestamp) + "</preauth></AuthRequest>");
+                SOAPEnvelope = HelperMethods.buildSOAPEnvelope("<AuthRequest xmlns=\"urn:zimbraAccount\"><account by=\"name\">" + SecurityElement.Escape(user) + "</account><preauth timestamp=\"" + timestamp + "\">" + HelperMethods.generate_preAuthVal(user, timestamp) + "</preauth></AuthRequest>");
             }
             else
             {
-                SOAPEnvelope = HelperMethods.buildSOAPEnvelope("<AuthRequest xmlns=\"urn:zimbraAccount\"><account by=\"name\">" + user + "</account><password>" + password + "</password></AuthRequest>");
+                SOAPEnvelope = HelperMethods.buildSOAPEnvelope("<AuthRequest xmlns=\"urn:zimbraAccount\"><account by=\"name\">" + SecurityElement.Escape(user) + "</account><password>" + SecurityElement.Escape(password) + "</password></AuthRequest>");
             }
 
             XmlDocument docResponse = HelperMethods.POST_SOAP(SOAPEnvelope);
@@ -229,7 +231,7 @@ namespace DravoFen
         {
             string timestamp = HelperMethods.generate_TimeStamp();
 
-            string SOAPEnvelope = HelperMethods.buildSOAPEnvelope("<AuthRequest xmlns=\"urn:zimbraAdmin\"><name>" + user + "</name><password>" + password + "</password></AuthRequest>");
+            string SOAPEnvelope = HelperMethods.buildSOAPEnvelope("<AuthRequest xmlns=\"urn:zimbraAdmin\"><name>" + SecurityElement.Escape(user) + "</name><password>" + SecurityElement.Escape(password) + "</password></AuthRequest>");
 
             XmlDocument docResponse = HelperMethods.POST_SOAP(SOAPEnvelope);
 
@@ -293,9 +295,10 @@ namespace DravoFen
             WebClientWithCookies webclient = new WebClientWithCookies(cookies);
             Uri uri = new Uri(this.ZimbraWebAddress + "service/upload");
 
-            webclient.UploadFileAsync(uri, filePath);
+            // The handlers are in place before the upload starts, so a quick end is not missed.
             webclient.UploadProgressChanged += new UploadProgressChangedEventHandler(WebClientUploadProgressChanged);
             webclient.UploadFileCompleted += new UploadFileCompletedEventHandler(WebClientUploadCompleted);
+            webclient.UploadFileAsync(uri, filePath);
 
         }
 
@@ -307,7 +310,7 @@ namespace DravoFen
 
         void WebClientUploadProgressChanged(object sender, UploadProgressChangedEventArgs e)
         {
-            this.asyncUploadProgressChanged(e.ProgressPercentage);
+            this.asyncUploadProgressChanged?.Invoke(e.ProgressPercentage);
         }
 
         public event AsyncUploadCompletedEventHandler AsyncUploadCompleted
@@ -318,6 +321,13 @@ namespace DravoFen
 
         void WebClientUploadCompleted(object sender, UploadFileCompletedEventArgs e)
         {
+            // A failed or cancelled upload has no Result: it is reported as "Error".
+            if (e.Error != null || e.Cancelled)
+            {
+                this.asyncUploadCompleted?.Invoke("Error");
+                return;
+            }
+
             //Convert bytes to string, split and show at index for fileId
             string str = System.Text.Encoding.UTF8.GetString(e.Result);
             string[] fileIDSplit = str.Split(',');
@@ -328,7 +338,7 @@ namespace DravoFen
                 index++;
                 if (fileIDSplitItem.Trim() == "'null'")
                 {
-                    this.asyncUploadCompleted(fileIDSplit[index].Split('\'')[1]);
+                    this.asyncUploadCompleted?.Invoke(fileIDSplit[index].Split('\'')[1]);
                     found = true;
                     break;
                 }
@@ -336,7 +346,7 @@ namespace DravoFen
 
             if (!found)
             {
-                this.asyncUploadCompleted("Error");
+                this.asyncUploadCompleted?.Invoke("Error");
             }
         }
 
@@ -357,7 +367,7 @@ namespace DravoFen
 
             string attachment = "<attach aid=\"";
             bool first = false;
-            foreach (string fileId in emailMessage.attachmentIds)
+            foreach (string fileId in emailMessage.attachmentIds ?? new string[0])
             {
                 if (fileId != "" && fileId != null)
                 {
@@ -407,8 +417,8 @@ namespace DravoFen
         public bool create_UserAccount(UserInfo User, authTokenInfo AuthTokenInfo)
         {
             string envelope = HelperMethods.buildSOAPEnvelope("<CreateAccountRequest xmlns=\"urn:zimbraAdmin\">" +
-                                                                "<name>" + User.GeneralInfo.emailaddress + "</name>" +
-                                                                "<password>" + User.GeneralInfo.password + "</password>" +
+                                                                "<name>" + SecurityElement.Escape(User.GeneralInfo.emailaddress) + "</name>" +
+                                                                "<password>" + SecurityElement.Escape(User.GeneralInfo.password) + "</password>" +
 
                                                                     "<a n=\"givenName\">" + User.GeneralInfo.firstname + "</a>" +
                                                                     "<a n=\"initials\">" + User.GeneralInfo.initials + "</a>" +
@@ -603,7 +613,7 @@ namespace DravoFen
 
             string attachment = "<attach aid=\"";
             bool first = false;
-            foreach (string fileId in emailMessage.attachmentIds)
+            foreach (string fileId in emailMessage.attachmentIds ?? new string[0])
             {
                 if (fileId != "" && fileId != null)
                 {
@@ -736,7 +746,7 @@ namespace DravoFen
 
             if (FromDateTime != new DateTime() && ToDateTime != new DateTime())
             {
-                types = "types=\"appointment\" calExpandInstStar=\"" + HelperMethods.TimeInMSEC_FromEpoch(FromDateTime) + "\" calExpandInstEnd=\"" + HelperMethods.TimeInMSEC_FromEpoch(ToDateTime) + "\" offset=\"" + offset + "\"  fetch=\"all\" limit=\"" + limit + "\">";
+                types = "types=\"appointment\" calExpandInstStart=\"" + HelperMethods.TimeInMSEC_FromEpoch(FromDateTime) + "\" calExpandInstEnd=\"" + HelperMethods.TimeInMSEC_FromEpoch(ToDateTime) + "\" offset=\"" + offset + "\"  fetch=\"all\" limit=\"" + limit + "\">";
             }
             else
             {
@@ -797,7 +807,7 @@ namespace DravoFen
             int index = 0;
             foreach (XmlNode node in contactNodes)
             {
-                if (result.Contains(node.Attributes["id"].InnerText))
+                if ((";" + result).Contains(";" + node.Attributes["id"].InnerText + ";"))
                 {
                     foreach (XmlNode element in node.ChildNodes)
                     {
@@ -805,6 +815,7 @@ namespace DravoFen
                         {
                             result2[index] = element.InnerText;
                             index++;
+                            break;
                         }
                     }
                 }
@@ -862,7 +873,7 @@ namespace DravoFen
                 DateTime epochTime;
                 DateTime.TryParse("1/1/1970", out epochTime);
                 long result;
-                long.TryParse(datetime.Subtract(epochTime).TotalMilliseconds.ToString(), out result);
+                result = (long)datetime.Subtract(epochTime).TotalMilliseconds;
                 return result.ToString();
             }
 
@@ -936,9 +947,10 @@ namespace DravoFen
                         request = (HttpWebRequest)WebRequest.Create(ZimbraWebAddress + "service/soap/");
                     }
 
-                    string modifiedString = SOAPMessage.Replace("&", "&amp;");
+                    // A bare '&' is escaped; the entities of escaped values are kept.
+                    string modifiedString = Regex.Replace(SOAPMessage, "&(?!(amp|lt|gt|quot|apos);)", "&amp;");
 
-                    ASCIIEncoding encoding = new ASCIIEncoding();
+                    UTF8Encoding encoding = new UTF8Encoding();
                     byte[] data = encoding.GetBytes(modifiedString);
 
                     request.Method = "POST";

@@ -5,7 +5,7 @@
 // ("secret" without one) is the API secret the REST calls' tokens must be signed with, the client
 // secret /oauth/token asks for (with an account id), the mail server's pre-auth key and the
 // password of its "admin" account. It keeps what it is given in memory and answers from that;
-// unknown items and bad credentials answer an error.
+// unknown items, bad credentials and messages that are not namespace-well-formed answer an error.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -57,7 +57,8 @@ public static class MeetingServices
 
     static void Answer(HttpListenerContext c)
     {
-        string path = c.Request.Url.AbsolutePath, body = new StreamReader(c.Request.InputStream, Encoding.UTF8).ReadToEnd();
+        // The XML service's messages are ISO-8859-1, as their declaration says; the others UTF-8.
+        string path = c.Request.Url.AbsolutePath, body = new StreamReader(c.Request.InputStream, path.EndsWith("/xmlservice") ? Encoding.GetEncoding("ISO-8859-1") : Encoding.UTF8).ReadToEnd();
         Console.WriteLine(c.Request.HttpMethod + " " + path);
         if (c.Request.HttpMethod == "HEAD") return;
         if (path.EndsWith("/xmlservice")) Write(c, 200, MeetingXml(Parse(body)));
@@ -78,9 +79,13 @@ public static class MeetingServices
         c.Response.OutputStream.Write(data, 0, data.Length);
     }
 
-    // Namespace prefixes and declarations dropped: the XML service's messages use undeclared ones.
-    static XElement Parse(string xml) =>
-        XDocument.Parse(Regex.Replace(Regex.Replace(xml, @"\s(xmlns|\w+:\w+)(:\w+)?=""[^""]*""", ""), @"(</?)\w+:", "$1")).Root;
+    // A message that isn't namespace-well-formed is refused; then prefixes and declarations are
+    // dropped, as the answers go by local names.
+    static XElement Parse(string xml)
+    {
+        XDocument.Parse(xml);
+        return XDocument.Parse(Regex.Replace(Regex.Replace(xml, @"\s(xmlns|\w+:\w+)(:\w+)?=""[^""]*""", ""), @"(</?)\w+:", "$1")).Root;
+    }
 
     static string Text(XElement x, string name) => x.Descendants(name).Select(e => e.Value.Trim()).FirstOrDefault();
 
@@ -162,7 +167,16 @@ public static class MeetingServices
                 box.Add(appt);
                 reply.Add(new XAttribute("calItemId", appt.Attribute("id").Value));
             }
-            else if (op == "SearchRequest") reply.Add(new XAttribute("more", "0"), box.Elements("appt"));
+            else if (op == "SearchRequest")
+            {
+                // calExpandInstStart/End: ms since 1970 on the appointments' own clock; either one left out leaves that side open.
+                long from = (long?)req.Attribute("calExpandInstStart") ?? long.MinValue, to = (long?)req.Attribute("calExpandInstEnd") ?? long.MaxValue;
+                reply.Add(new XAttribute("more", "0"), box.Elements("appt").Where(a =>
+                {
+                    long s = (long)(DateTime.ParseExact((string)a.Attribute("s"), "yyyyMMdd'T'HHmmss", System.Globalization.CultureInfo.InvariantCulture) - new DateTime(1970, 1, 1)).TotalMilliseconds;
+                    return s >= from && s < to;
+                }));
+            }
             else { Fault(c, "service.UNKNOWN_DOCUMENT"); return; }
         }
         Write(c, 200, Envelope(reply));

@@ -42,6 +42,8 @@ public class DravoFenTests : IClassFixture<StandIn>
         var doc = new WebExAPI(info).createMeeting(meeting);
         Assert.Equal("SUCCESS", doc.SelectSingleNode("//result").InnerText);
         Assert.Equal("Visit <1>|03/05/2024 14:07:09|1", string.Join("|", new[] { "confName", "startDate", "attendees" }.Select(n => doc.SelectSingleNode("//" + n).InnerText)));
+        meeting.meetingName = "Réunion";
+        Assert.Equal("Réunion", new WebExAPI(info).createMeeting(meeting).SelectSingleNode("//confName").InnerText);
         meeting.meetingName = "";
         Assert.StartsWith("FAILURE", new WebExAPI(info).createMeeting(meeting).SelectSingleNode("//result").InnerText);
     }
@@ -59,6 +61,10 @@ public class DravoFenTests : IClassFixture<StandIn>
         Assert.NotNull(mail.generate_UserAuthToken("ann@mail").authToken);
         Assert.Null(mail.generate_UserAuthToken("ann@mail", "wrong").authToken);
         Assert.Null(new ZimbraAPI(site, site, "other key").generate_UserAuthToken("ann@mail").authToken);
+        var eve = new ZimbraAPI.UserInfo { GeneralInfo = { emailaddress = "o'neil&co@mail", password = "p<w>&\"'" } };
+        Assert.True(mail.create_UserAccount(eve, admin));
+        Assert.NotNull(mail.generate_UserAuthToken("o'neil&co@mail", "p<w>&\"'").authToken);
+        Assert.NotNull(mail.generate_UserAuthToken("o'neil&co@mail").authToken);
     }
 
     [Fact]
@@ -72,6 +78,20 @@ public class DravoFenTests : IClassFixture<StandIn>
         var msg = new ZimbraAPI.EMailMessageInfo { subject = "s", body = "b", attachmentIds = new[] { id }, emailList = new[] { new ZimbraAPI.EMailMessageInfo.email { address = "ann@mail" } } };
         Assert.Matches("service/preauth\\?isredirect=1&redirectURL=/\\?id=\\d+&authtoken=" + bob.authToken, mail.save_Draft(msg, bob));
         Assert.True(mail.send_Email(msg, bob));
+        msg.attachmentIds = null;
+        Assert.StartsWith(site, mail.save_Draft(msg, bob));
+        Assert.True(mail.send_Email(msg, bob));
+        // Uploads without a progress handler; the second one's server is down.
+        var uploaded = new System.Collections.Concurrent.BlockingCollection<string>();
+        mail.AsyncUploadCompleted += uploaded.Add;
+        mail.upload_FileAsync(file, bob);
+        Assert.True(uploaded.TryTake(out id, 5000));
+        Assert.Matches("^[0-9a-f]{32}$", id);
+        var down = new ZimbraAPI("http://127.0.0.1:" + StandIn.FreePort(), site, "secret");
+        down.AsyncUploadCompleted += uploaded.Add;
+        down.upload_FileAsync(file, bob);
+        Assert.True(uploaded.TryTake(out id, 5000));
+        Assert.Equal("Error", id);
         msg.attachmentIds = new[] { "unknown" };
         Assert.Equal("Error", mail.save_Draft(msg, bob));
         Assert.False(mail.send_Email(msg, new ZimbraAPI.authTokenInfo()));
@@ -91,6 +111,11 @@ public class DravoFenTests : IClassFixture<StandIn>
         string refs = string.Concat(all.Select(c => "<m type=\"C\" value=\"cy:" + c.contactid + "\"/>"));
         mail.HelperMethods.POST_SOAP(mail.HelperMethods.buildSOAPEnvelope("<CreateContactRequest xmlns=\"urn:zimbraMail\"><cn><a n=\"nickname\">Team</a>" + refs + "</cn></CreateContactRequest>", cy));
         Assert.Equal(new[] { "di@y", "ed@x" }, mail.get_emailListFromGroup("Team", cy).Select(e => e.address).OrderBy(a => a));
+        // A contact with two addresses gives its first.
+        string fay = mail.HelperMethods.POST_SOAP(mail.HelperMethods.buildSOAPEnvelope("<CreateContactRequest xmlns=\"urn:zimbraMail\"><cn><a n=\"firstName\">Fay</a><a n=\"email\">fay@x</a><a n=\"email\">fay@y</a></cn></CreateContactRequest>", cy))
+            .GetElementsByTagName("cn")[0].Attributes["id"].Value;
+        mail.HelperMethods.POST_SOAP(mail.HelperMethods.buildSOAPEnvelope("<CreateContactRequest xmlns=\"urn:zimbraMail\"><cn><a n=\"nickname\">Fay's</a><m type=\"C\" value=\"cy:" + fay + "\"/></cn></CreateContactRequest>", cy));
+        Assert.Equal("fay@x", mail.get_emailListFromGroup("Fay's", cy).Single().address);
     }
 
     [Fact]
@@ -103,6 +128,11 @@ public class DravoFenTests : IClassFixture<StandIn>
         Assert.True(mail.create_CalendarAppointment(appt, dee));
         var found = (XmlElement)mail.get_CalendarAppointments(dee).GetElementsByTagName("appt")[0];
         Assert.Equal("Check-up room 2 20240501T090000", found.GetAttribute("name") + " " + found.GetAttribute("loc") + " " + found.GetAttribute("s"));
+        appt.subject = "Contrôle";
+        appt.startdatetime = new ZimbraAPI.ZimbraDateTime(new DateTime(2024, 5, 20, 9, 0, 0));
+        Assert.True(mail.create_CalendarAppointment(appt, dee));
+        var inRange = mail.get_CalendarAppointments(dee, new DateTime(2024, 5, 10), new DateTime(2024, 5, 31).AddTicks(5000)).GetElementsByTagName("appt");
+        Assert.Equal("Contrôle", ((XmlElement)inRange.Cast<XmlNode>().Single()).GetAttribute("name"));
         appt.attendeeList = null;
         Assert.False(mail.create_CalendarAppointment(appt, dee));
     }
