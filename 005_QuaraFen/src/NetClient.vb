@@ -230,7 +230,7 @@ Public Class NetClient
       _ClientConn = clientConn
       If _ClientConn IsNot Nothing Then
         ReDim _ReadBuffer(READ_BUFFER_SIZE)
-        _ClientConn.GetStream.BeginRead(_ReadBuffer, 0, READ_BUFFER_SIZE, _NetworkStreamDelegate, 0)
+        _ClientConn.GetStream.BeginRead(_ReadBuffer, 0, READ_BUFFER_SIZE, _NetworkStreamDelegate, _ClientConn)
 
         Debug.WriteLine("Attach waiting for connection...", "NetClient " & _Id)
         tmoMs = 4000
@@ -299,8 +299,10 @@ Public Class NetClient
       Debug.WriteLine(ex.ToString, "NetClient " & _Id)
     Finally
       _StopRunning = True
-      _MonitorConnectionThread = Nothing
       DetachClientConn()
+      ' Cleared once the connection is closed: Disconnect waits for this, so a Connect right
+      ' after it keeps its new connection.
+      _MonitorConnectionThread = Nothing
       Dim e As New DisconnectedEventArgs
       RaiseEvent Disconnected(Me, e)
       Trace.WriteLine("MonitorConnection exiting", "NetClient " & _Id)
@@ -530,7 +532,8 @@ Public Class NetClient
     Dim bytesRead As Integer
     Try
       SyncLock _ClientConnLock
-        If _ClientConn Is Nothing OrElse Not _ClientConn.IsConnected Then Exit Sub
+        ' A read begun on a connection that has since been replaced is left alone.
+        If _ClientConn Is Nothing OrElse _ClientConn IsNot ar.AsyncState OrElse Not _ClientConn.IsConnected Then Exit Sub
         bytesRead = _ClientConn.GetStream.EndRead(ar)
       End SyncLock
       If bytesRead < 1 Then
@@ -545,8 +548,8 @@ Public Class NetClient
     Finally
       'if still connected... then fetch some more data
       SyncLock _ClientConnLock
-        If _ClientConn IsNot Nothing AndAlso _ClientConn.IsConnected Then
-          _ClientConn.GetStream.BeginRead(_ReadBuffer, 0, READ_BUFFER_SIZE, _NetworkStreamDelegate, 0)
+        If _ClientConn IsNot Nothing AndAlso _ClientConn Is ar.AsyncState AndAlso _ClientConn.IsConnected Then
+          _ClientConn.GetStream.BeginRead(_ReadBuffer, 0, READ_BUFFER_SIZE, _NetworkStreamDelegate, _ClientConn)
         End If
       End SyncLock
     End Try
@@ -800,9 +803,9 @@ Public Class NetClient
           IO.File.Move(fileStreamFileName, filePath)
         End If
         element = dataDoc.DocumentElement().Item("CreationTime")
-        Dim creationTime As DateTime = CDate(element.InnerText)
+        Dim creationTime As DateTime = Date.Parse(element.InnerText, Globalization.CultureInfo.InvariantCulture)
         element = dataDoc.DocumentElement().Item("LastWriteTime")
-        Dim lastWriteTime As DateTime = CDate(element.InnerText)
+        Dim lastWriteTime As DateTime = Date.Parse(element.InnerText, Globalization.CultureInfo.InvariantCulture)
 
         Dim fileInfo As New IO.FileInfo(filePath)
         fileInfo.CreationTime = creationTime

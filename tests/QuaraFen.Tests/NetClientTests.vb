@@ -88,11 +88,25 @@ Public Class NetClientTests
     End Sub
 
     <Fact>
+    Public Sub AClientConnectsAgainRightAfterDisconnect()
+        For i As Integer = 1 To 3
+            _client.Disconnect()
+            _client.Connect("127.0.0.1", CShort(CType(_listener.LocalEndpoint, IPEndPoint).Port))
+            Using peer As Socket = _listener.AcceptSocket()
+                Thread.Sleep(300)
+                Assert.True(_client.IsConnected, "connection " & i & " closed")
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>The receiving side reads day first: the file's times still come through.</summary>
+    <Fact>
     Public Sub AFileFrameIsSavedIntoFilePath()
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-GB")
         Dim src As String = Path.GetTempFileName(), dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
         Directory.CreateDirectory(dir)
         File.WriteAllText(src, "ECG data")
-        File.SetLastWriteTime(src, New DateTime(2020, 5, 6, 7, 8, 9))
+        File.SetLastWriteTime(src, New DateTime(2020, 5, 16, 7, 8, 9))
         _server.FilePath = dir
         Dim saved As String = Nothing, done As New ManualResetEventSlim
         AddHandler _server.ReceivedFile, Sub(s, e)
@@ -102,7 +116,8 @@ Public Class NetClientTests
         Assert.True(_client.SendFile(src))
         Assert.True(done.Wait(5000))
         Assert.Equal("ECG data", File.ReadAllText(Path.Combine(dir, Path.GetFileName(src))))
-        Assert.Equal(New DateTime(2020, 5, 6, 7, 8, 9), File.GetLastWriteTime(saved))
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
+        Assert.Equal(New DateTime(2020, 5, 16, 7, 8, 9), File.GetLastWriteTime(saved))
     End Sub
 
     <Fact>
