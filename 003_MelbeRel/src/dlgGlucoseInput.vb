@@ -29,10 +29,10 @@ Public Class dlgGlucoseInput
         dateFormat = frMain.ComputerCulureInfo.DateTimeFormat.ShortDatePattern
 
         ' Single M and d are padded so the pattern fills the ten-place mask, e.g. "M/d/yyyy"
-        ' becomes "MM/dd/yyyy".
+        ' becomes "MM/dd/yyyy"; a double one stays, e.g. "d/MM/yyyy" becomes "dd/MM/yyyy".
         If dateFormat.Length < 10 Then
-            dateFormat = dateFormat.Replace("M", "MM")
-            dateFormat = dateFormat.Replace("d", "dd")
+            dateFormat = System.Text.RegularExpressions.Regex.Replace(dateFormat, "M+", "MM")
+            dateFormat = System.Text.RegularExpressions.Regex.Replace(dateFormat, "d+", "dd")
         End If
 
         lblDate.Text = dateFormat
@@ -57,11 +57,16 @@ Public Class dlgGlucoseInput
             Case "M/d/yyyy", "MM/dd/yyyy"
             Case Else 'dd/MM/yyyy
                 convertedDate = True
-                ' Positions 0-1, 3-4 and 6-9 follow the fixed "00/00/0000" mask on txtDate.
-                Dim dStr As String = txtDate.Text.Substring(0, 2)
-                Dim mStr As String = txtDate.Text.Substring(3, 2)
-                Dim yStr As String = txtDate.Text.Substring(6, 4)
-                dateTxt = mStr & "/" & dStr & "/" & yStr
+                ' Positions 0-1, 3-4 and 6-9 follow the fixed "00/00/0000" mask on txtDate; a
+                ' cleared or partly filled date is left empty, so it shows as invalid.
+                If txtDate.MaskCompleted Then
+                    Dim dStr As String = txtDate.Text.Substring(0, 2)
+                    Dim mStr As String = txtDate.Text.Substring(3, 2)
+                    Dim yStr As String = txtDate.Text.Substring(6, 4)
+                    dateTxt = mStr & "/" & dStr & "/" & yStr
+                Else
+                    dateTxt = ""
+                End If
         End Select
 
         lblDate.ForeColor = Color.Black

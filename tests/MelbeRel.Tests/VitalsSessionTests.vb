@@ -95,11 +95,14 @@ Public Class VitalsSessionTests
         Assert.Equal(New Date(2026, 12, 15, 7, 30, 0), CDate(vitals("GLUCOSE").GetAttribute("TIMESTAMP")))
     End Sub
 
-    ''' <summary>Each dialog filled in; the glucose OK'd empty first stays open, marked.</summary>
+    ''' <summary>Each dialog filled in; the glucose OK'd empty first stays open, marked. This
+    ''' computer writes dates day first, with a single-letter day.</summary>
     <Fact>
     Public Sub ManualEntriesAreSaved()
         BP_PORT = 999 : SPO2_PORT = 999 : SCALE_PORT = 999 : TEMPERATURE_PORT = 999 : GL_PORT = 999
-        Dim emptyKept As Boolean
+        frMain.ComputerCulureInfo = CType(New Globalization.CultureInfo("en-GB").Clone(), Globalization.CultureInfo)
+        frMain.ComputerCulureInfo.DateTimeFormat.ShortDatePattern = "d/MM/yyyy"
+        Dim emptyKept, todayShown As Boolean
         AddHandler _user.Tick, Sub()
                                    Dim f As Form = Application.OpenForms.Cast(Of Form).Last
                                    If TypeOf f Is dlgBPInput Then
@@ -124,16 +127,27 @@ Public Class VitalsSessionTests
                                                .Cancel_Button.PerformClick()
                                                Return
                                            End If
+                                           todayShown = .txtDate.Text = Date.Now.ToString("dd/MM/yyyy")
+                                           .txtDate.Text = ""
                                            .txtTime.Text = "07:30"
-                                           .OK_Button.PerformClick()
-                                           emptyKept = .Visible AndAlso .lblGlucoseUnits.ForeColor = Drawing.Color.Red
+                                           Try
+                                               .OK_Button.PerformClick()
+                                           Catch ex As ArgumentOutOfRangeException ' the cleared date crashed the dialog
+                                               .Cancel_Button.PerformClick()
+                                               Return
+                                           End Try
+                                           emptyKept = .Visible AndAlso .lblGlucoseUnits.ForeColor = Drawing.Color.Red AndAlso .lblDate.ForeColor = Drawing.Color.Red
+                                           .txtDate.Text = "15/12/2026"
                                            Type(.txtGlucose, "104") : .OK_Button.PerformClick()
                                        End With
                                    End If
                                End Sub
         _user.Start()
-        Assert.Equal("NIBP=120/80 PULS=70 SPO2=97 PP=71 WEIGHT=154.32 Temp=36.9 Temp=98 GLUCOSE=104", Values(RunSession()))
+        Dim vitals = RunSession()
+        Assert.Equal("NIBP=120/80 PULS=70 SPO2=97 PP=71 WEIGHT=154.32 Temp=36.9 Temp=98 GLUCOSE=104", Values(vitals))
         Assert.True(emptyKept)
+        Assert.True(todayShown)
+        Assert.Equal(New Date(2026, 12, 15, 7, 30, 0), CDate(vitals("GLUCOSE").GetAttribute("TIMESTAMP")))
     End Sub
 
     ''' <summary>The cuff answers; the oximeter's port has no device, so its step times out.</summary>
