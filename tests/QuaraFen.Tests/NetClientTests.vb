@@ -25,6 +25,7 @@ Public Class NetClientTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
         _client.Dispose()
         _server.Dispose()
         _listener.Stop()
@@ -116,7 +117,6 @@ Public Class NetClientTests
         Assert.True(_client.SendFile(src))
         Assert.True(done.Wait(5000))
         Assert.Equal("ECG data", File.ReadAllText(Path.Combine(dir, Path.GetFileName(src))))
-        Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
         Assert.Equal(New DateTime(2020, 5, 16, 7, 8, 9), File.GetLastWriteTime(saved))
     End Sub
 
